@@ -1,0 +1,50 @@
+Partial Class FrmAM01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents F4724_3 As TextBox
+    Friend WithEvents F4723_3 As TextBox
+    Friend WithEvents F4722_3 As TextBox
+    Friend WithEvents F4721_3 As TextBox
+    Friend WithEvents F4720_3 As TextBox
+    Friend WithEvents F4719_3 As TextBox
+    Friend WithEvents F4718_3 As TextBox
+    Friend WithEvents F4717_3 As TextBox
+    Friend WithEvents F4716_3 As TextBox
+    Friend WithEvents F4715_3 As TextBox
+    Friend WithEvents F4714_3 As TextBox
+    Friend WithEvents F4713_3 As TextBox
+    Friend WithEvents F4712_3 As TextBox
+    Friend WithEvents F4711_3 As TextBox
+    Friend WithEvents F4710_3 As TextBox
+    Friend WithEvents F4709_3 As TextBox
+    Friend WithEvents F4708_3 As TextBox
+    Friend WithEvents F4707_3 As TextBox
+    Friend WithEvents F4706_3 As TextBox
+    Friend WithEvents F4705_3 As TextBox
+    Friend WithEvents F4704_3 As TextBox
+    Friend WithEvents F4703_3 As TextBox
+    Friend WithEvents F4702_3 As TextBox
+    Friend WithEvents F4701_3 As TextBox
+    Friend WithEvents F4726_2 As TextBox
+    Friend WithEvents F4725_2 As TextBox
+    Friend WithEvents F4724_2 As TextBox
+    Friend WithEvents F4723_2 As TextBox
+    Friend WithEvents F4722_2 As TextBox
+    Friend WithEvents F4721_2 As TextBox
+    Friend WithEvents F4720_2 As TextBox
+    Friend WithEvents F4719_2 As TextBox
+    Friend WithEvents F4718_2 As TextBox
+    Friend WithEvents F4717_2 As TextBox
+    Friend WithEvents F4716_2 As TextBox
+    Friend WithEvents F4715_2 As TextBox
+    Friend WithEvents F4714_2 As TextBox
+    Friend WithEvents F4713_2 As TextBox
+    Friend WithEvents F4712_2 As TextBox
+    Friend WithEvents F4711_2 As TextBox
+    Friend WithEvents F4710_2 As TextBox
+    Friend WithEvents F4709_2 As TextBox
+    Friend WithEvents F4708_2 As TextBox
+    Friend WithEvents F4707_2 As TextBox
+    Friend WithEvents F4706_2 As TextBox
+    Friend WithEvents F4705_2 As TextBox
+End Class
