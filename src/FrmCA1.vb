@@ -313,9 +313,15 @@ Public Class FrmCA1
     Private Sub Label13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label13.Click
         On Error Resume Next
         ' The currency text is kept so it can be selected again after Read_SMoney reloads the list
-        ' when FrmCA0 closes.
-        Dim N As String = Money.Text
-        FrmCA0.ShowDialog(Me)
+        ' when the currency card FrmCN0 closes. It opens on the chosen currency, or blank for a new one.
+        Dim N As String = Money.Text, DS As New DataSet
+        Read_To_DataSet("SELECT * FROM [ACC_Y] Order By Money", "ACC_Y", DS)
+        T_UUID = ""
+        For Each R As DataRow In DS.Tables("ACC_Y").Rows
+            If R("Money").ToString = N Then T_UUID = R("UUID").ToString
+        Next
+        New_Edit(11) = Users_CheckL(132)
+        FrmCN0.ShowDialog(Me)
         Call Read_SMoney(Money)
         Money.Text = N
     End Sub

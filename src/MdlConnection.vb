@@ -1,7 +1,6 @@
 Imports ADODB
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports System.String
 Imports System.Guid
 Imports System.DateTime
 Imports System.Management
@@ -535,7 +534,7 @@ L0:
                 ' failed reopen, or the second successful one, shows the error and calls
                 ' Close_All_Forms_And_Return.
                 Trying = Check_Connection()
-                If Trying = False Or Count_Check_Connection = 2 Then : MsgBox(ex.Message, MsgBoxStyle.OkOnly, STitle) : Close_All_Forms_And_Return() : End If
+                If Trying = False Or Count_Check_Connection = 2 Then : MsgBox(ex.Message, MsgBoxStyle.OkOnly, STitle) : Close_All_Forms_And_Return() : Trying = False : End If
             End Try
         End While
     End Sub
@@ -570,7 +569,7 @@ L0:
                 Check_Net = Flag : Trying = False
             Catch ex As Exception
                 Trying = Check_Connection()
-                If Trying = False Or Count_Check_Connection = 2 Then : MsgBox(ex.Message, MsgBoxStyle.OkOnly, STitle) : Close_All_Forms_And_Return() : End If
+                If Trying = False Or Count_Check_Connection = 2 Then : MsgBox(ex.Message, MsgBoxStyle.OkOnly, STitle) : Close_All_Forms_And_Return() : Trying = False : End If
             End Try
         End While
     End Function

@@ -1,0 +1,110 @@
+Imports System.IO
+''' <summary>
+''' The declaration card FrmAN01 and its continuation sheets FrmAM01, each on a fresh copy of the
+''' empty company database.
+''' </summary>
+Public Class CardTests
+    Private Shared Sub Open_Company()
+        Dim F As String = Path.Combine(Path.GetTempPath(), "CardTests_" & Guid.NewGuid.ToString("N") & ".dat")
+        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
+        DatabaseType = 1 : S_Date = "dd/MM/yyyy"
+        GeneralConnection(F, False)
+        Assert.True(PassGo)
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
+        For i As Integer = 0 To 40 : Users_CheckL(i) = True : Users_Check(i) = False : Next
+    End Sub
+
+    ''' <summary>Runs Act while the modal dialog of type T, once shown, is handed to Fill.</summary>
+    Private Shared Sub With_Dialog(Of T As Form)(ByVal Fill As Action(Of T), ByVal Act As Action)
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim D As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If D Is Nothing OrElse Not D.Visible Then Exit Sub
+                                Tm.Stop()
+                                Fill(D)
+                            End Sub
+        Tm.Start()
+        Act()
+        Tm.Stop()
+    End Sub
+
+    ''' <summary>A new declaration with the given header and item 1, saved; returns its UUID.</summary>
+    Private Shared Function New_Declaration(ByVal ParamArray Values() As String) As FrmAN01
+        T_UUID = "" : New_Edit(0) = True : Is_Save(0) = False : GSearch(0) = ""
+        Dim F As New FrmAN01
+        F.Show()
+        F.Customer.Text = "O'Neil"
+        For i As Integer = 0 To Values.Length - 1 Step 2
+            F.Box(Values(i)).Text = Values(i + 1)
+        Next
+        F.CmdSave.PerformClick()
+        Assert.True(Is_Save(0))
+        Return F
+    End Function
+
+    Private Shared Function Rows(ByVal SQL As String, ByVal Table As String) As DataRowCollection
+        Dim DS As New DataSet
+        Read_To_DataSet(SQL, Table, DS)
+        Return DS.Tables(Table).Rows
+    End Function
+
+    <Fact>
+    Public Sub Declaration_is_saved_and_reread_with_its_items()
+        Open_Company()
+        Dim F As FrmAN01 = New_Declaration("F0101", "IM", "F2501", "3", "F_2601", "بري", "F3107_1", "شاي", "F_3104_1", "صناديق", "F4201_1", "12.5")
+        ' Item 2 goes on the first continuation sheet.
+        With_Dialog(Of FrmAM01)(Sub(D)
+                                    D.F3107_1.Text = "بن"
+                                    D.F4102_1.Text = "7"
+                                    D.CmdSave1.PerformClick()
+                                    D.CmdExit1.PerformClick()
+                                End Sub, Sub() F.CmdAM01.PerformClick())
+        F.Close()
+        Dim UUID As String = Rows("SELECT [UUID] FROM CardA", "CardA")(0)("UUID").ToString
+        ' FrmAA01 lists the declaration once, by item 1.
+        Assert.Equal(1, Rows("SELECT * FROM CardA_B Where [Code] = 0", "CardA_B").Count)
+        T_UUID = UUID : New_Edit(0) = True
+        Dim G As New FrmAN01
+        G.Show()
+        Assert.Equal("O'Neil", G.Customer.Text)
+        Assert.Equal("IM", G.Box("F0101").Text)
+        Assert.Equal("3", G.Box("F2501").Text)
+        Assert.Equal("بري", G.Box("F_2601").Text)
+        Assert.Equal("شاي", G.Box("F3107_1").Text)
+        Assert.Equal("صناديق", G.Box("F_3104_1").Text)
+        Assert.Equal("12.5", G.Box("F4201_1").Text)
+        Assert.False(G.CmdSave.Enabled)
+        G.Close()
+        Dim Items = Rows("SELECT * FROM CardB Where [B_UUID] = '" & UUID & "' Order By [F3201]", "CardB")
+        Assert.Equal({"1 0 شاي", "2 1 بن", "3 1 ", "4 1 "}, Items.Cast(Of DataRow).Select(Function(R) R("F3201") & " " & R("Code") & " " & R("F3107")).ToArray)
+        Assert.Equal(7.0, CDbl(Items(1)("F4102")))
+    End Sub
+
+    <Fact>
+    Public Sub Item_duties_on_the_continuation_sheet_follow_the_card_rates()
+        Open_Company()
+        ' Rate = (1500 + 100 + 50 + 50 - 200) / 1000 + 0.5 = 2.
+        Dim F As FrmAN01 = New_Declaration("F22A1", "1000", "F22A3", "0.5", "F22A8", "1500", "F2212", "100", "F2216", "50", "F2220", "50", "F2224", "200")
+        Dim Got As String = ""
+        With_Dialog(Of FrmAM01)(Sub(D)
+                                    D.F4703_1.Text = "5"
+                                    D.F4708_1.Text = "10"
+                                    D.F4201_1.Text = "200"
+                                    D.F4707_1.Text = D.F4601_1.Text
+                                    D.F4201_2.Text = "100"
+                                    D.F4703_2.Text = "5"
+                                    Got = String.Join(" ", D.F4601_1.Text, D.F4702_1.Text, D.F4704_1.Text, D.F4709_1.Text, D.F4726_1.Text, D.F4704.Text, D.F4726.Text)
+                                    D.CmdExit1.PerformClick()
+                                End Sub, Sub() F.CmdAM01.PerformClick())
+        Assert.Equal("400 400 20 40 60 30 70", Got)
+        ' An export declaration keeps the duty base apart from the local value.
+        F.Box("F0102").Text = "EX"
+        With_Dialog(Of FrmAM01)(Sub(D)
+                                    D.F4201_1.Text = "300"
+                                    Got = D.F4601_1.Text & " " & D.F4702_1.Text
+                                    D.CmdExit1.PerformClick()
+                                End Sub, Sub() F.CmdAM01.PerformClick())
+        Assert.Equal("600 ", Got)
+        F.Close()
+    End Sub
+End Class
