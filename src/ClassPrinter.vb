@@ -14,26 +14,35 @@ Public Class ClassPrinter
         Doc.DocumentName = Header
         Dim N As Integer = 0
         AddHandler Doc.BeginPrint, Sub() N = 0
+        ' Text is drawn at points, cut to fit its cell: under Mono a layout rectangle too small for
+        ' its text, or the right-to-left flag, makes the printer's Graphics draw no text at all.
         AddHandler Doc.PrintPage,
             Sub(sender As Object, e As PrintPageEventArgs)
+                Dim G As Graphics = e.Graphics
                 Dim B As Rectangle = e.MarginBounds
                 Dim Scale As Single = B.Width / Math.Max(1, Cols.Sum(Function(C) C.Width))
-                Dim SF As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
-                If DG.RightToLeft = RightToLeft.Yes Then SF.FormatFlags = SF.FormatFlags Or StringFormatFlags.DirectionRightToLeft
+                Dim RTL As Boolean = DG.RightToLeft = RightToLeft.Yes
                 Using F As New Font(DG.Font.FontFamily, 8), FB As New Font(DG.Font.FontFamily, 8, FontStyle.Bold), FH As New Font(DG.Font.FontFamily, 12, FontStyle.Bold)
-                    Dim H As Single = F.GetHeight(e.Graphics) + 6
+                    Dim H As Single = F.GetHeight(G) + 6
                     Dim Y As Single = B.Top
-                    e.Graphics.DrawString(Header, FH, Brushes.Black, New RectangleF(B.Left, Y, B.Width, FH.GetHeight(e.Graphics)), New StringFormat With {.Alignment = StringAlignment.Center})
-                    Y += FH.GetHeight(e.Graphics) + 8
+                    ' Draws T in the span X..X+W: centred, or at the reading side.
+                    Dim Put = Sub(T As String, Fn As Font, X As Single, W As Single, Centre As Boolean)
+                                  While T <> "" AndAlso G.MeasureString(T, Fn).Width > W
+                                      T = T.Substring(0, T.Length - 1)
+                                  End While
+                                  Dim TW As Single = G.MeasureString(T, Fn).Width
+                                  G.DrawString(T, Fn, Brushes.Black, If(Centre, X + (W - TW) / 2, If(RTL, X + W - TW, X)), Y + 3)
+                              End Sub
+                    Put(Header, FH, B.Left, B.Width, True)
+                    Y += FH.GetHeight(G) + 8
                     ' One line of cells: the column headers (Row = Nothing) or a grid row.
                     Dim Line = Sub(R As DataGridViewRow)
                                    Dim X As Single = B.Left
                                    For Each C As DataGridViewColumn In Cols
-                                       Dim Cell As New RectangleF(X, Y, C.Width * Scale, H)
-                                       Dim T As String = If(R Is Nothing, C.HeaderText, CStr(If(R.Cells(C.Index).FormattedValue, "")))
-                                       e.Graphics.DrawRectangle(Pens.Black, Cell.X, Cell.Y, Cell.Width, Cell.Height)
-                                       e.Graphics.DrawString(T, If(R Is Nothing, FB, F), Brushes.Black, New RectangleF(Cell.X + 2, Cell.Y + 3, Cell.Width - 4, Cell.Height - 3), SF)
-                                       X += Cell.Width
+                                       Dim W As Single = C.Width * Scale
+                                       G.DrawRectangle(Pens.Black, X, Y, W, H)
+                                       Put(If(R Is Nothing, C.HeaderText, CStr(If(R.Cells(C.Index).FormattedValue, ""))), If(R Is Nothing, FB, F), X + 2, W - 4, False)
+                                       X += W
                                    Next
                                    Y += H
                                End Sub
@@ -44,7 +53,8 @@ Public Class ClassPrinter
                         N += 1
                     End While
                     If Y + H + 6 > B.Bottom Then e.HasMorePages = True : Return
-                    e.Graphics.DrawString(Footer, FB, Brushes.Black, New RectangleF(B.Left, Y + 6, B.Width, H), New StringFormat With {.Alignment = StringAlignment.Center})
+                    Y += 6
+                    Put(Footer, FB, B.Left, B.Width, True)
                 End Using
             End Sub
         Doc.Print()

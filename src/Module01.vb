@@ -144,8 +144,11 @@ Public Module Module01
         Dim Args As New List(Of Object) From {UUID}
         Select Case Kind
             Case 2
-                Fields &= ", [Net], [Code]" : Values &= ", " & F & ", " & F
-                For I As Integer = 1 To 169 : Fields &= ", [U" & I & "]" : Values &= ", " & F : Next
+                ' A new user starts with every right: the first user of a new database is its
+                ' owner, and FrmCA2 writes its own choice over a user it adds.
+                Dim T As String = Change_To_String(True)
+                Fields &= ", [Net], [Code]" : Values &= ", " & F & ", " & T
+                For I As Integer = 1 To 169 : Fields &= ", [U" & I & "]" : Values &= ", " & T : Next
             Case 4
                 For I As Integer = 0 To 39 : Fields &= ", [Check" & I & "]" : Values &= ", " & F : Next
             Case 3

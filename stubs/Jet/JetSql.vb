@@ -53,7 +53,7 @@ Namespace Global.System.Data.OleDb
         Private Function IsoDate(ByVal S As String, ByVal Fail As String) As String
             Dim D As Date
             If Not ParseJetDate(S, D) Then Return Fail.Trim("'"c)
-            Return If(D.TimeOfDay.Ticks = 0, D.ToString("yyyy-MM-dd"), D.ToString("yyyy-MM-dd HH:mm:ss"))
+            Return D.ToString(If(D.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), Globalization.CultureInfo.InvariantCulture)
         End Function
 
         Private Function ParseJetDate(ByVal S As String, ByRef D As Date) As Boolean
@@ -65,7 +65,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>A value as it is stored: Date as ISO text, Boolean as 1/0, Nothing as NULL.</summary>
         Public Function DbValue(ByVal V As Object) As Object
             If V Is Nothing Then Return DBNull.Value
-            If TypeOf V Is Date Then Return IsoDate(CDate(V).ToString("yyyy-MM-dd HH:mm:ss"), "")
+            If TypeOf V Is Date Then Return IsoDate(CDate(V).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture), "")
             If TypeOf V Is Boolean Then Return If(CBool(V), 1, 0)
             Return V
         End Function

@@ -37,7 +37,7 @@ Public Class ModulesTests
         Dim DS As DataSet = Nothing
         Read_To_DataSet("SELECT * FROM Users Where [UUID] = '" & UUID & "'", "Users", DS)
         Assert.Equal(N, CLng(DS.Tables("Users").Rows(0)("Number")))
-        Assert.False(CBool(DS.Tables("Users").Rows(0)("U169")))
+        Assert.True(CBool(DS.Tables("Users").Rows(0)("Code")) And CBool(DS.Tables("Users").Rows(0)("U169")))
         ' A customer card keeps its name; CardB lines go to CardB and Card_B under the card UUID.
         UUID = ""
         Add_Empty_Rec(8, "CardA", 0, "O'Neil", "", UUID)

@@ -1,3 +1,4 @@
+Imports System.IO
 ''' <summary>
 ''' The start sequence and the rules it rests on.
 ''' </summary>
@@ -10,5 +11,52 @@ Public Class StartTests
         DatabaseType = 0
         Assert.Equal("Shop", Safe_Datafile("Shop"))
         DatabaseType = 1
+    End Sub
+
+    Private Shared Sub Files_Execute(ByVal SQL As String, ByVal ParamArray Values() As Object)
+        Open_DatabaseAccess(Cn, Application.StartupPath & "\DataBase.Mdb")
+        Cmd.Connection = Cn : Cmd.CommandText = SQL : Cmd.Parameters.Clear()
+        For I As Integer = 0 To Values.Length - 1 : Cmd.Parameters.AddWithValue("@P" & I, Values(I)) : Next
+        Cmd.ExecuteNonQuery() : Cmd.Parameters.Clear()
+        Close_DataBaseAccess(Cn)
+    End Sub
+
+    <Fact>
+    Public Sub Main_window_opens_a_listed_database_logs_in_and_enables_the_menu_by_rights()
+        ' A company database with its first user, as FrmNew makes one, listed in [Files].
+        Dim F As String = Path.Combine(Path.GetTempPath(), "StartTests_" & Guid.NewGuid.ToString("N") & ".DAT")
+        CreateObject("JRO.JetEngine").CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.dat", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & F)
+        GetConnection() : GeneralConnection(F, False)
+        Dim UUID As String = ""
+        Dim N As Long = Add_Empty_Rec(2, "Users", 0, "", "", UUID)
+        Add_Empty_Rec(4, "Constants", 0, "", "", UUID)
+        UpDateData("Constants", "[UserName] = '" & STitle & "'", "")
+        Files_Execute("INSERT INTO [Files] ([DataName], [FileName], [Type], [SType]) VALUES (?, ?, False, 1)", "شركة الاختبار", F)
+        Dim Main As FrmMain = SAD.My.MyProject.Forms.FrmMain
+        Try
+            Main.Show()
+            Assert.Equal(CByte(1), DatabaseType)
+            Assert.Equal("dd/MM/yyyy", S_Date)
+            Assert.False(Main.MenuA1.Enabled)
+            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag = F)
+            Assert.True(Main.Open_Database(Item.Text, Item.Tag))
+            ' The first user of a new database is its owner, with every right and no password.
+            Assert.True(Main.Log_In(N, ""))
+            Assert.Equal("شركة الاختبار", Main.SP7.Text)
+            Assert.True(Main.MenuA1.Enabled And Main.T1.Enabled And Main.MenuC3.Enabled And Main.MenuF6.Enabled)
+            ' A password is asked for once set; a user without the show right of a list loses it.
+            UpDateData("Users", "[PassWord] = 'سر', [Code] = False, [U1] = False", " Where [Number] = " & N)
+            Assert.False(Main.Log_In(N, "خطأ"))
+            Assert.True(Main.Log_In(N, "سر"))
+            Assert.False(Main.MenuA1.Enabled Or Main.T1.Enabled Or Main.MenuC3.Enabled)
+            Assert.True(Main.MenuA2.Enabled)
+            ' Losing the connection returns the window to choosing a database.
+            Close_All_Forms_And_Return()
+            Assert.Equal("", DataName)
+            Assert.False(Main.MenuA2.Enabled)
+        Finally
+            Files_Execute("DELETE FROM [Files] WHERE [FileName] = ?", F)
+            Main.Close_Database()
+        End Try
     End Sub
 End Class
