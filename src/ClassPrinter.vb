@@ -14,12 +14,14 @@ Public Class ClassPrinter
         Doc.DocumentName = Header
         Dim N As Integer = 0
         AddHandler Doc.BeginPrint, Sub() N = 0
-        ' Text is drawn at points, cut to fit its cell: under Mono a layout rectangle too small for
-        ' its text, or the right-to-left flag, makes the printer's Graphics draw no text at all.
+        ' Drawn in points (Mono's printer Graphics places text in points whatever the PageUnit), and
+        ' text at a point, cut to fit its cell: under Mono a layout rectangle too small for its
+        ' text, or the right-to-left flag, makes the printer's Graphics draw no text at all.
         AddHandler Doc.PrintPage,
             Sub(sender As Object, e As PrintPageEventArgs)
                 Dim G As Graphics = e.Graphics
-                Dim B As Rectangle = e.MarginBounds
+                G.PageUnit = GraphicsUnit.Point
+                Dim B As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
                 Dim Scale As Single = B.Width / Math.Max(1, Cols.Sum(Function(C) C.Width))
                 Dim RTL As Boolean = DG.RightToLeft = RightToLeft.Yes
                 Using F As New Font(DG.Font.FontFamily, 8), FB As New Font(DG.Font.FontFamily, 8, FontStyle.Bold), FH As New Font(DG.Font.FontFamily, 12, FontStyle.Bold)

@@ -32,7 +32,12 @@ Public Class FrmAM04
     End Sub
 
     Private Sub CmdOpen_Click(sender As Object, e As EventArgs) Handles CmdOpen.Click, List1.DoubleClick
-        If List1.SelectedIndex >= 0 Then Process.Start(IO.Path.Combine(Folder, List1.Text))
+        If List1.SelectedIndex < 0 Then Exit Sub
+        Try
+            Process.Start(IO.Path.Combine(Folder, List1.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, STitle)
+        End Try
     End Sub
 
     Private Sub CmdDel_Click(sender As Object, e As EventArgs) Handles CmdDel.Click

@@ -261,12 +261,13 @@ Public Class FrmAN01
             Dim S() As String = P.Split(" "c)
             If S(1) = sender.Name And e.KeyCode.ToString = S(0) Then
                 If S(0) = "F3" Then tCode = sender.Text : Type_Code = 3 Else tCode = ""
-                Dim F As Object = Activator.CreateInstance(Type.GetType("SAD.Frm" & S(2)))
+                Dim F As Form = Activator.CreateInstance(Type.GetType("SAD.Frm" & S(2)))
                 Dim I As Integer = F.ShowDialog(Me)
+                Dim DG As DataGridView = F.Controls.Find("DG", True)(0)
                 If I = 1 Or I = 6 Then
                     For J As Integer = 3 To S.Length - 1
                         Dim T() As String = S(J).Split(":"c)
-                        Box(T(0)).Text = F.DG.Item(CInt(T(1)), F.DG.CurrentRow.Index).Value.ToString
+                        Box(T(0)).Text = DG.Item(CInt(T(1)), DG.CurrentRow.Index).Value.ToString
                     Next
                 End If
                 Exit Sub
@@ -453,7 +454,7 @@ Public Class FrmAN01
         Id_Number.SelectedIndex = I
         ShowPosition()
         NewEdit = New_Edit(Slot)
-        UUID = Id_Number.Text
+        UUID = Id_Number.Items(I).ToString
         Fill_Card()
     End Sub
 #End Region

@@ -73,10 +73,10 @@ Partial Public Class FrmAN02
     Dim DS As DataSet
     ''' <summary>
     ''' Id_Number is a ListBox held without WithEvents, so no Handles clause can attach to its
-    ''' events. Declaring it here does not put it in any Controls collection, so it is not shown on
-    ''' the form unless code adds it.
+    ''' events. It is created here (ShowPosition reads it on every load) but put in no Controls
+    ''' collection, so it is not shown on the form.
     ''' </summary>
-    Dim Id_Number As ListBox
+    Dim Id_Number As New ListBox
     Dim IsChanged As Boolean
     Dim bDoNotEdit As Boolean
     Dim Ok As Boolean

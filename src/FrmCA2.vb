@@ -420,7 +420,7 @@ Public Class FrmCA2
 
     Private Sub CmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdNew.Click
         Dim I As Integer
-        NumRec = 0
+        NumRec = 0 : UUID = "" ' بطاقة جديدة: Add_Empty_Rec ينشئ لها UUID جديداً
         PassW = ""
         UserName.Clear()
         Check0.Checked = True

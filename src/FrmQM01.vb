@@ -377,7 +377,7 @@ Public Class FrmQM01
     ''' <summary>
     ''' Turns a key pressed on the grid into an edit. F2 opens the overlay with the cell's current
     ''' value and puts the caret at the end. Any other character opens an empty overlay and replays
-    ''' that character into it with SendKeys, so typing starts the entry. Enter and Escape never
+    ''' that character into it, so typing starts the entry. Enter and Escape never
     ''' open an editor.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
@@ -419,18 +419,18 @@ Public Class FrmQM01
                         End If
                         Call Activation_Item(1)
                         ACombo1.Text = ""
-                        ' The typed key is sent again after the overlay has focus, so the first
-                        ' character reaches the new editor instead of being lost.
-                        SendKeys.Send(KeyCode)
+                        ' The typed key goes straight into the overlay (SendKeys delivers nothing
+                        ' under Mono), so the first character is not lost.
+                        ACombo1.SelectedText = KeyCode
                     ElseIf Col = 8 Then
                         Call Read_Text(ACombo1, "CardR", "Lines")
                         Call Activation_Item(1)
                         ACombo1.Text = ""
-                        SendKeys.Send(KeyCode)
+                        ACombo1.SelectedText = KeyCode
                     Else
                         Call Activation_Item(2)
                         Text1.Text = ""
-                        SendKeys.Send(KeyCode)
+                        Text1.SelectedText = KeyCode
                         SendKeys.Send("{End}")
                     End If
                 End If

@@ -328,18 +328,17 @@ Partial Public Class FrmQN02
                     End If
                     Call Activation_Item(1)
                     ACombo1.Text = ""
-                    ' The editor must already have focus from Activation_Item, so the re-sent key
-                    ' lands in it and not in DG.
-                    SendKeys.Send(KeyCode)
+                    ' The key goes straight into the editor: SendKeys delivers nothing under Mono.
+                    ACombo1.SelectedText = KeyCode
                 ElseIf Col = 10 Then
                     Read_Text(ACombo1, "CardP", "Lines")
                     Call Activation_Item(1)
                     ACombo1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    ACombo1.SelectedText = KeyCode
                 Else
                     Call Activation_Item(2)
                     Text1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If

@@ -378,7 +378,7 @@ Public Class FrmQN03
     ''' Starts editing from a keystroke. Enter (13) and Escape (27) are ignored. Code 113 equals
     ''' Keys.F2, which DG_KeyDown passes through Chr: it opens the editor with the existing value
     ''' and sends End to put the caret after it. Any other character opens an empty editor and
-    ''' replays that character with SendKeys, so the first keystroke becomes the first typed letter.
+    ''' puts that character into it, so the first keystroke becomes the first typed letter.
     ''' </summary>
     Private Sub pEditGrid(KeyCode As Char, Col As Integer, Row As Integer)
 
@@ -418,12 +418,12 @@ Public Class FrmQN03
                     Activation_Item(1)
 
                     ACombo1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    ACombo1.SelectedText = KeyCode
                 Else
                     Activation_Item(2)
                     Text1.Text = ""
 
-                    SendKeys.Send(KeyCode)
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If

@@ -70,8 +70,16 @@ Namespace Global.ADODB
             Get
                 Return RS.Current()(Index)
             End Get
+            ' As ADO does, a value is converted to the field's type (text by the current culture);
+            ' one that does not convert raises an error.
             Set(ByVal V As Object)
-                RS.Current()(Index) = If(V, DBNull.Value)
+                Dim T As Type = RS.Types(Index)
+                If V Is Nothing OrElse IsDBNull(V) Then
+                    V = DBNull.Value
+                ElseIf T IsNot GetType(Object) AndAlso T IsNot GetType(String) AndAlso Not T.IsInstanceOfType(V) Then
+                    V = Convert.ChangeType(V, T, Globalization.CultureInfo.CurrentCulture)
+                End If
+                RS.Current()(Index) = V
                 RS.Dirty.Add(Index)
             End Set
         End Property
@@ -96,6 +104,7 @@ Namespace Global.ADODB
 
     Public Class Recordset
         Friend Names As New List(Of String)
+        Friend Types As New List(Of Type)
         Friend Rows As New List(Of Object())
         Friend RowIds As New List(Of Long)   ' rowid of each row in the table; -1 = not yet inserted
         Friend Dirty As New HashSet(Of Integer)
@@ -121,10 +130,10 @@ Namespace Global.ADODB
             Dim DS As New DataSet
             Dim DA As New OleDbDataAdapter(Sql, Conn.Con)
             DA.Fill(DS, "R")
-            Names.Clear() : Rows.Clear() : RowIds.Clear()
+            Names.Clear() : Types.Clear() : Rows.Clear() : RowIds.Clear()
             Dim T As DataTable = DS.Tables("R")
             For Each C As DataColumn In T.Columns
-                If C.ColumnName <> "ADODB_RowId" Then Names.Add(C.ColumnName)
+                If C.ColumnName <> "ADODB_RowId" Then Names.Add(C.ColumnName) : Types.Add(C.DataType)
             Next
             For Each R As DataRow In T.Rows
                 Dim V As New List(Of Object)
@@ -206,7 +215,7 @@ Namespace Global.ADODB
 
         Public Sub Close()
             IsOpen = False
-            Names.Clear() : Rows.Clear() : RowIds.Clear() : Dirty.Clear()
+            Names.Clear() : Types.Clear() : Rows.Clear() : RowIds.Clear() : Dirty.Clear()
             Conn = Nothing
         End Sub
     End Class

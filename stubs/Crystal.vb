@@ -71,13 +71,17 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             AddHandler Doc.BeginPrint, Sub() N = 0
             AddHandler Doc.PrintPage,
                 Sub(sender As Object, e As PrintPageEventArgs)
+                    ' Drawn in points: Mono's printer Graphics places text in points whatever the
+                    ' PageUnit, and draws nothing for text its layout rectangle cannot hold.
+                    e.Graphics.PageUnit = GraphicsUnit.Point
+                    Dim B As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
                     Using F As New Font(FontFamily.GenericSansSerif, 9)
-                        Dim Y As Single = e.MarginBounds.Top
+                        Dim Y As Single = B.Top
                         While N < P.Count
                             Dim S As String = If(P(N) = "", " ", P(N))
-                            Dim H As Single = e.Graphics.MeasureString(S, F, e.MarginBounds.Width).Height
-                            If Y + H > e.MarginBounds.Bottom AndAlso Y > e.MarginBounds.Top Then e.HasMorePages = True : Return
-                            e.Graphics.DrawString(S, F, Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, e.MarginBounds.Width, e.MarginBounds.Bottom - Y))
+                            Dim H As Single = e.Graphics.MeasureString(S, F, CInt(B.Width)).Height
+                            If Y + H > B.Bottom AndAlso Y > B.Top Then e.HasMorePages = True : Return
+                            e.Graphics.DrawString(S, F, Brushes.Black, New RectangleF(B.Left, Y, B.Width, B.Bottom - Y))
                             Y += H
                             N += 1
                         End While

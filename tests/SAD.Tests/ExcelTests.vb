@@ -6,39 +6,6 @@ Imports NPOI.SS.UserModel
 ''' and read back here with NPOI directly, not through the Excel stand-in.
 ''' </summary>
 Public Class ExcelTests
-    Private Shared Sub Open_Company()
-        Dim F As String = Path.Combine(Path.GetTempPath(), "ExcelTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
-        DatabaseType = 1 : S_Date = "dd/MM/yyyy"
-        GeneralConnection(F, False)
-        Assert.True(PassGo)
-        For i As Integer = 0 To 25 : Users_CheckL(i) = True : Next
-    End Sub
-
-    ''' <summary>
-    ''' Runs Act, and hands each modal window it opens (file dialogs and message boxes included) to
-    ''' the next of Steps, which works it as a person would.
-    ''' </summary>
-    Private Shared Sub Through_Dialogs(ByVal Act As Action, ByVal ParamArray Steps() As Action(Of Form))
-        Dim n As Integer = 0, Done As New List(Of Form)
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                If n >= Steps.Length Then Tm.Stop() : Exit Sub
-                                Dim D As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(X) X.Visible AndAlso X.Modal AndAlso Not Done.Contains(X))
-                                If D Is Nothing Then Exit Sub
-                                Done.Add(D) : n += 1
-                                D.BeginInvoke(Steps(n - 1), D)
-                            End Sub
-        Tm.Start()
-        Act()
-        Tm.Stop()
-        Assert.Equal(Steps.Length, n)
-    End Sub
-
-    Private Shared Sub Click_OK(ByVal D As Form)
-        CType(D.AcceptButton, Button).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub Declaration_list_exports_to_an_xlsx()
         Open_Company()
@@ -75,10 +42,6 @@ Public Class ExcelTests
         ' Newest first, as the list shows them; dates as text with a leading space.
         Assert.Equal({"التاريخ|الزبون|نوع التصريح", " 15/02/2024|O'Neil|IM4", " 10/01/2024|شركة النور|EX1"}, Rows)
     End Sub
-
-    Private Shared Function All_Controls(ByVal C As Control) As IEnumerable(Of Control)
-        Return C.Controls.Cast(Of Control).SelectMany(Function(X) {X}.Concat(All_Controls(X)))
-    End Function
 
     <Fact>
     Public Sub Workbook_rows_import_into_the_goods_lines()

@@ -4,15 +4,6 @@ Imports System.IO
 ''' FrmAA03 (search, filter, columns, delete), each on a fresh copy of the empty company database.
 ''' </summary>
 Public Class ListTests
-    ''' <summary>Opens a copy of Data.dat the way the program opens a company database (Access path).</summary>
-    Private Shared Sub Open_Company()
-        Dim F As String = Path.Combine(Path.GetTempPath(), "ListTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
-        DatabaseType = 1 : S_Date = "dd/MM/yyyy"
-        GeneralConnection(F, False)
-        Assert.True(PassGo)
-    End Sub
-
     ''' <summary>Replaces the layout set Table by the given fields: name, caption, type, width.</summary>
     Private Shared Sub Layout(ByVal Table As Integer, ByVal ParamArray Fields()() As String)
         DeleteData("List", " Where [Table_Number] = " & Table)
@@ -20,29 +11,6 @@ Public Class ListTests
             InsertData("List", "[Table_Number], [Serial_Number], [Field_Name], [Field_Caption1], [Field_Caption2], [Field_Width], [Def_Field_Caption2], [Def_Field_Width], [Field_Type], [Def_Serial_Number]",
                        Table & ", " & i + 1 & ", '" & Fields(i)(0) & "', '" & Fields(i)(1) & "', '" & Fields(i)(1) & "', " & Fields(i)(3) & ", '" & Fields(i)(1) & "', 90, '" & Fields(i)(2) & "', " & i + 1)
         Next
-    End Sub
-
-    ''' <summary>
-    ''' Runs Act while the modal dialog of type T, once shown, is handed to Fill. A failure in Fill
-    ''' closes the dialog and is raised after Act, so no dialog is left waiting for a person.
-    ''' </summary>
-    Private Shared Sub With_Dialog(Of T As Form)(ByVal Fill As Action(Of T), ByVal Act As Action)
-        Dim Tm As New Timer With {.Interval = 50}, Failure As Exception = Nothing
-        AddHandler Tm.Tick, Sub()
-                                Dim D As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                If D Is Nothing OrElse Not D.Visible Then Exit Sub
-                                Tm.Stop()
-                                Try
-                                    Fill(D)
-                                Catch ex As Exception
-                                    Failure = ex
-                                End Try
-                                If D.Visible Then D.Close()
-                            End Sub
-        Tm.Start()
-        Act()
-        Tm.Stop()
-        If Failure IsNot Nothing Then Throw Failure
     End Sub
 
     <Fact>

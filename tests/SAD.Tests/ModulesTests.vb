@@ -4,14 +4,6 @@ Imports System.IO
 ''' empty company database (Access path).
 ''' </summary>
 Public Class ModulesTests
-    Private Shared Sub Open_Company()
-        Dim F As String = Path.Combine(Path.GetTempPath(), "ModulesTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
-        DatabaseType = 1
-        GeneralConnection(F, False)
-        Assert.True(PassGo)
-    End Sub
-
     <Fact>
     Public Sub Amount_in_words_in_both_languages()
         Open_Company()

@@ -46,7 +46,7 @@ Public Class PrintTests
         InsertData("List", "[Table_Number], [Serial_Number], [Field_Name], [Field_Caption1], [Field_Caption2], [Field_Width], [Def_Field_Caption2], [Def_Field_Width], [Field_Type], [Def_Serial_Number]",
                    "1, 1, 'Customer', 'الزبون', 'الزبون', 150, 'الزبون', 150, 'S', 1")
         ' The list shows declarations whose search fields are not NULL, by their line with Code 0.
-        InsertData("CardA", "[UUID], [Customer], [Date], [F0102], [F0104], [F0105], [F0202], [F0802], [F1402], [F1601], [F1701]", "'A1', 'Acme Trading', '10/01/2024', '', '', '', '', '', '', '', ''")
+        InsertData("CardA", "[UUID], [Customer], [Date], [F0102], [F0104], [F0105], [F0202], [F0802], [F1402], [F1601], [F1701]", "'A1', 'Acme', '10/01/2024', '', '', '', '', '', '', '', ''")
         InsertData("CardB", "[B_UUID], [Code], [F3107]", "'A1', 0, ''")
         Users_Check(1) = False : Users_Check(28) = True : Users_Check(29) = False
         For i As Integer = 0 To 25 : Users_CheckL(i) = True : Next
@@ -62,18 +62,20 @@ Public Class PrintTests
         ' Preview: the report's rows in the viewer.
         With_Dialogs(New Dictionary(Of Type, Action(Of Form)) From {{GetType(FrmRep), Pick(1)}}, Sub() L.P10.PerformClick())
         Dim V As FrmReport = Application.OpenForms.OfType(Of FrmReport).Last()
-        Assert.Contains("Acme Trading", V.CrystalReportViewer1.Text)
+        Assert.Contains("Acme", V.CrystalReportViewer1.Text)
         V.Close()
         ' E-mail: the report as PDF, attached to a message in Outbox.
         Dim Outbox As String = Path.Combine(Application.StartupPath, "Outbox")
         Directory.CreateDirectory(Outbox)
         Dim Mails As Integer = Directory.GetFiles(Outbox, "*.eml").Length
+        Dim Pdf As String = Path.Combine(Application.StartupPath, "TEMP", "قائمة البيانات الموحدة.PDF")
+        File.Delete(Pdf)
         With_Dialogs(New Dictionary(Of Type, Action(Of Form)) From {{GetType(FrmRep), Pick(4)},
                      {GetType(FrmOutlook), Sub(D)
                                                CType(D, FrmOutlook).TTo.Text = "client@example.com"
                                                CType(D, FrmOutlook).CmdOk.PerformClick()
                                            End Sub}}, Sub() L.P10.PerformClick())
-        Assert.Contains("Acme Trading", Pdf_Text(Path.Combine(Application.StartupPath, "TEMP", "قائمة البيانات الموحدة.PDF")))
+        Assert.Contains("Acme", Pdf_Text(Pdf))
         Dim Mail As String = Directory.GetFiles(Outbox, "*.eml").OrderBy(Function(M) File.GetLastWriteTime(M)).Last()
         Assert.Equal(Mails + 1, Directory.GetFiles(Outbox, "*.eml").Length)
         Assert.Contains("To: client@example.com", File.ReadAllText(Mail))
@@ -89,7 +91,7 @@ Public Class PrintTests
                                          End Sub}}, Sub() L.P10.PerformClick())
         Dim Msg As String = Directory.GetDirectories(Messages).Single(Function(M) Not Before.Contains(M))
         Assert.Contains("to: 963900000001", File.ReadAllText(Path.Combine(Msg, "message.txt")))
-        Assert.Contains("Acme Trading", Pdf_Text(Path.Combine(Msg, "File.PDF")))
+        Assert.Contains("Acme", Pdf_Text(Path.Combine(Msg, "File.PDF")))
         ' Grid: printed on the PDF printer, whose file appears in $HOME/PDF.
         Dim Out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(Out)
@@ -99,9 +101,9 @@ Public Class PrintTests
         For i As Integer = 1 To 100
             Threading.Thread.Sleep(300)
             Printed = Directory.GetFiles(Out).FirstOrDefault(Function(P) Not Old.Contains(P))
-            If Printed IsNot Nothing AndAlso Pdf_Text(Printed).Contains("Acme Trading") Then Exit For
+            If Printed IsNot Nothing AndAlso Pdf_Text(Printed).Contains("Acme") Then Exit For
         Next
-        Assert.Contains("Acme Trading", Pdf_Text(Printed))
+        Assert.Contains("Acme", Pdf_Text(Printed))
         L.Close()
     End Sub
 End Class
