@@ -3,4 +3,10 @@
 cd "$(dirname "$0")"
 OUT=src/bin/Debug
 dotnet build src/SAD.vbproj -nologo -v q || exit 1
-cd "$OUT" && MONO_IOMAP=all LANG=C.UTF-8 exec mono SAD.exe "$@"
+dotnet build stubs/Gateway/Gateway.vbproj -nologo -v q || exit 1
+cd "$OUT" || exit 1
+# The WhatsApp gateway stand-in, on 127.0.0.1, for as long as the program runs.
+mono Gateway.exe 8787 >/dev/null 2>&1 &
+GPID=$!
+trap 'kill $GPID 2>/dev/null' EXIT
+MONO_IOMAP=all LANG=C.UTF-8 mono SAD.exe "$@"

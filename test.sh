@@ -3,7 +3,11 @@
 set -o pipefail
 cd "$(dirname "$0")"
 dotnet build tests/SAD.Tests/SAD.Tests.vbproj -nologo -v q || exit 1
+dotnet build stubs/Gateway/Gateway.vbproj -nologo -v q || exit 1
 OUT=src/bin/Debug
+# The WhatsApp gateway stand-in, on 127.0.0.1.
+(cd "$OUT" && exec mono Gateway.exe 8787 >/dev/null 2>&1) &
+GPID=$!
 # The runner sits beside the program, so Application.StartupPath is the program's folder.
 cp -r "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* "$OUT/"
 if [ -z "$DISPLAY" ]; then
@@ -15,6 +19,7 @@ fi
 rm -f test-results.xml
 (cd "$OUT" && MONO_IOMAP=all LANG=C.UTF-8 timeout 1800 mono xunit.console.exe SAD.Tests.dll -noshadow -noappdomain -parallel none -xml ../../../test-results.xml)
 RC=$?
+kill $GPID 2>/dev/null
 [ -n "$XPID" ] && kill $XPID 2>/dev/null
 PASSED=$(grep -o 'passed="[0-9]*"' test-results.xml 2>/dev/null | head -1 | tr -dc 0-9)
 FAILED=$(grep -o 'failed="[0-9]*"' test-results.xml 2>/dev/null | head -1 | tr -dc 0-9)

@@ -22,7 +22,7 @@ Partial Class FrmAN01
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.GroupBox0 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.Panel0 = New System.Windows.Forms.FlowLayoutPanel()
         Me.CmdExit = New System.Windows.Forms.Button()
         Me.CmdNew = New System.Windows.Forms.Button()
         Me.CmdSave = New System.Windows.Forms.Button()
@@ -42,29 +42,29 @@ Partial Class FrmAN01
         Me.MoveNext = New System.Windows.Forms.Button()
         Me.MoveLast = New System.Windows.Forms.Button()
         Me.Body = New System.Windows.Forms.FlowLayoutPanel()
-        Me.GroupBox0.SuspendLayout()
+        Me.Panel0.SuspendLayout()
         Me.FlowLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'GroupBox0 (the button bar)
+        'Panel0 (the button bar)
         '
-        Me.GroupBox0.Controls.Add(Me.CmdExit)
-        Me.GroupBox0.Controls.Add(Me.CmdNew)
-        Me.GroupBox0.Controls.Add(Me.CmdSave)
-        Me.GroupBox0.Controls.Add(Me.CmdPrint)
-        Me.GroupBox0.Controls.Add(Me.CmdAttached)
-        Me.GroupBox0.Controls.Add(Me.CmdAM01)
-        Me.GroupBox0.Controls.Add(Me.CmdAM02)
-        Me.GroupBox0.Controls.Add(Me.CmdAM03)
-        Me.GroupBox0.Controls.Add(Me.Label1)
-        Me.GroupBox0.Controls.Add(Me.Customer)
-        Me.GroupBox0.Controls.Add(Me.Label6)
-        Me.GroupBox0.Controls.Add(Me.SDate)
-        Me.GroupBox0.Controls.Add(Me.FlowLayoutPanel1)
-        Me.GroupBox0.Dock = System.Windows.Forms.DockStyle.Top
-        Me.GroupBox0.Name = "GroupBox0"
-        Me.GroupBox0.Size = New System.Drawing.Size(1200, 72)
-        Me.GroupBox0.TabIndex = 0
+        Me.Panel0.Controls.Add(Me.CmdExit)
+        Me.Panel0.Controls.Add(Me.CmdNew)
+        Me.Panel0.Controls.Add(Me.CmdSave)
+        Me.Panel0.Controls.Add(Me.CmdPrint)
+        Me.Panel0.Controls.Add(Me.CmdAttached)
+        Me.Panel0.Controls.Add(Me.CmdAM01)
+        Me.Panel0.Controls.Add(Me.CmdAM02)
+        Me.Panel0.Controls.Add(Me.CmdAM03)
+        Me.Panel0.Controls.Add(Me.Label1)
+        Me.Panel0.Controls.Add(Me.Customer)
+        Me.Panel0.Controls.Add(Me.Label6)
+        Me.Panel0.Controls.Add(Me.SDate)
+        Me.Panel0.Controls.Add(Me.FlowLayoutPanel1)
+        Me.Panel0.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel0.Name = "Panel0"
+        Me.Panel0.Size = New System.Drawing.Size(1200, 72)
+        Me.Panel0.TabIndex = 0
         '
         'CmdExit
         '
@@ -200,7 +200,7 @@ Partial Class FrmAN01
         Me.BackColor = System.Drawing.Color.Lavender
         Me.ClientSize = New System.Drawing.Size(1200, 760)
         Me.Controls.Add(Me.Body)
-        Me.Controls.Add(Me.GroupBox0)
+        Me.Controls.Add(Me.Panel0)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
         Me.KeyPreview = True
         Me.Name = "FrmAN01"
@@ -209,13 +209,13 @@ Partial Class FrmAN01
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "البيان الجمركي الموحد ..."
-        Me.GroupBox0.ResumeLayout(False)
-        Me.GroupBox0.PerformLayout()
+        Me.Panel0.ResumeLayout(False)
+        Me.Panel0.PerformLayout()
         Me.FlowLayoutPanel1.ResumeLayout(False)
         Me.FlowLayoutPanel1.PerformLayout()
         Me.ResumeLayout(False)
     End Sub
-    Friend WithEvents GroupBox0 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Panel0 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents CmdExit As System.Windows.Forms.Button
     Friend WithEvents CmdNew As System.Windows.Forms.Button
     Friend WithEvents CmdSave As System.Windows.Forms.Button

@@ -82,12 +82,12 @@ Public Class FrmNew
         FrmMain.OpenFileDialog1.ValidateNames = False
         FrmMain.OpenFileDialog1.ShowDialog()
         If FrmMain.OpenFileDialog1.SafeFileName <> "" Then
-            ' Splits the chosen path into name and folder and uppercases both. The last four
-            ' characters are dropped as the extension. For "C:\Data\shop.mdf" with SafeFileName
-            ' "shop.mdf", SFile becomes "SHOP" (8 − 4 = 4 chars) and Folder becomes "C:\DATA\" (16
-            ' − 8 = 8 chars, trailing backslash kept).
-            SFile.Text = UCase(Mid(FrmMain.OpenFileDialog1.SafeFileName, 1, Len(FrmMain.OpenFileDialog1.SafeFileName) - 4))
-            Folder.Text = UCase(Mid(FrmMain.OpenFileDialog1.FileName, 1, FrmMain.OpenFileDialog1.FileName.Length - FrmMain.OpenFileDialog1.SafeFileName.Length))
+            ' Splits the chosen path into name and folder, keeping their case (file names are
+            ' case-sensitive here). The last four characters are dropped as the extension. For
+            ' "C:\Data\shop.mdf" with SafeFileName "shop.mdf", SFile becomes "shop" (8 − 4 = 4
+            ' chars) and Folder becomes "C:\Data\" (16 − 8 = 8 chars, trailing backslash kept).
+            SFile.Text = Mid(FrmMain.OpenFileDialog1.SafeFileName, 1, Len(FrmMain.OpenFileDialog1.SafeFileName) - 4)
+            Folder.Text = Mid(FrmMain.OpenFileDialog1.FileName, 1, FrmMain.OpenFileDialog1.FileName.Length - FrmMain.OpenFileDialog1.SafeFileName.Length)
         End If
     End Sub
     '//------------------------------------------------------------------------

@@ -150,7 +150,7 @@ Public Class FrmOL2
         On Error Resume Next
         Dim P04FrTitle3 As New FrmON2
         DG.Focus()
-        New_Edit(10) = P04.Enabled
+        New_Edit(11) = P04.Enabled
         ' The current row's Number reaches FrmON2 through T_NumRec, where P05 sets it to 0.
         T_NumRec = CInt(Val(DG(0, DG.CurrentRow.Index).Value))
         Is_Save(11) = False

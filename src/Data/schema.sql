@@ -465,7 +465,7 @@ CREATE TABLE [CardL] (
   [UUID] nvarchar(100));
 CREATE TABLE [CardO] (
   [Number] INTEGER PRIMARY KEY AUTOINCREMENT,
-  [NumRec] int,
+  [NumRec] int DEFAULT 0,
   [Date] date,
   [Customer] nvarchar(255),
   [City] nvarchar(50),

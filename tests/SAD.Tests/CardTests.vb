@@ -1,35 +1,13 @@
 Imports System.IO
 ''' <summary>
-''' The declaration card FrmAN01 and its continuation sheets FrmAM01, each on a fresh copy of the
-''' empty company database.
+''' The declaration card FrmAN01 with its continuation sheets (FrmAM01), documents (FrmAM04) and
+''' printout, each on a fresh copy of the empty company database.
 ''' </summary>
 Public Class CardTests
-    Private Shared Sub Open_Company()
-        Dim F As String = Path.Combine(Path.GetTempPath(), "CardTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
-        DatabaseType = 1 : S_Date = "dd/MM/yyyy"
-        GeneralConnection(F, False)
-        Assert.True(PassGo)
-        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
-        For i As Integer = 0 To 40 : Users_CheckL(i) = True : Users_Check(i) = False : Next
-    End Sub
-
-    ''' <summary>Runs Act while the modal dialog of type T, once shown, is handed to Fill.</summary>
-    Private Shared Sub With_Dialog(Of T As Form)(ByVal Fill As Action(Of T), ByVal Act As Action)
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                Dim D As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                If D Is Nothing OrElse Not D.Visible Then Exit Sub
-                                Tm.Stop()
-                                Fill(D)
-                            End Sub
-        Tm.Start()
-        Act()
-        Tm.Stop()
-    End Sub
-
-    ''' <summary>A new declaration with the given header and item 1, saved; returns its UUID.</summary>
+    ''' <summary>A new declaration with the given boxes (name, value, ...), saved and left open.</summary>
     Private Shared Function New_Declaration(ByVal ParamArray Values() As String) As FrmAN01
+        Open_Company()
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
         T_UUID = "" : New_Edit(0) = True : Is_Save(0) = False : GSearch(0) = ""
         Dim F As New FrmAN01
         F.Show()
@@ -42,15 +20,8 @@ Public Class CardTests
         Return F
     End Function
 
-    Private Shared Function Rows(ByVal SQL As String, ByVal Table As String) As DataRowCollection
-        Dim DS As New DataSet
-        Read_To_DataSet(SQL, Table, DS)
-        Return DS.Tables(Table).Rows
-    End Function
-
     <Fact>
     Public Sub Declaration_is_saved_and_reread_with_its_items()
-        Open_Company()
         Dim F As FrmAN01 = New_Declaration("F0101", "IM", "F2501", "3", "F_2601", "بري", "F3107_1", "شاي", "F_3104_1", "صناديق", "F4201_1", "12.5")
         ' Item 2 goes on the first continuation sheet.
         With_Dialog(Of FrmAM01)(Sub(D)
@@ -82,7 +53,6 @@ Public Class CardTests
 
     <Fact>
     Public Sub Item_duties_on_the_continuation_sheet_follow_the_card_rates()
-        Open_Company()
         ' Rate = (1500 + 100 + 50 + 50 - 200) / 1000 + 0.5 = 2.
         Dim F As FrmAN01 = New_Declaration("F22A1", "1000", "F22A3", "0.5", "F22A8", "1500", "F2212", "100", "F2216", "50", "F2220", "50", "F2224", "200")
         Dim Got As String = ""
@@ -106,5 +76,39 @@ Public Class CardTests
                                 End Sub, Sub() F.CmdAM01.PerformClick())
         Assert.Equal("600 ", Got)
         F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Documents_are_kept_in_the_folder_of_the_declaration()
+        Dim F As FrmAN01 = New_Declaration("F0101", "IM")
+        Users_DocFolder = Path.Combine(Path.GetTempPath(), "CardTests_" & Guid.NewGuid.ToString("N"))
+        Dim Doc As String = Path.Combine(Path.GetTempPath(), "فاتورة.txt")
+        File.WriteAllText(Doc, "invoice")
+        Dim Listed As Integer = 0
+        Through_Dialogs(Sub() F.CmdAttached.PerformClick(),
+                        Sub(D)
+                            CType(D, FrmAM04).CmdAdd.PerformClick()
+                            Listed = CType(D, FrmAM04).List1.Items.Count
+                            D.Close()
+                        End Sub,
+                        Sub(D)
+                            All_Controls(D).OfType(Of ComboBox).First(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown).Text = Doc
+                            Click_OK(D)
+                        End Sub)
+        F.Close()
+        Assert.Equal(1, Listed)
+        Dim UUID As String = Rows("SELECT [UUID] FROM CardA", "CardA")(0)("UUID").ToString
+        Assert.Equal("invoice", File.ReadAllText(Path.Combine(Users_DocFolder, UUID, "فاتورة.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub Declaration_prints_as_the_declaration_report()
+        Dim F As FrmAN01 = New_Declaration("F0101", "IM", "F3107_1", "شاي")
+        Through_Dialogs(Sub() F.CmdPrint.PerformClick(), AddressOf Click_OK)
+        F.Close()
+        Dim V As FrmReport = Application.OpenForms.OfType(Of FrmReport).Last()
+        Assert.Contains("O'Neil", V.CrystalReportViewer1.Text)
+        Assert.Contains("شاي", V.CrystalReportViewer1.Text)
+        V.Close()
     End Sub
 End Class

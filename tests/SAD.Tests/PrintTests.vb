@@ -6,28 +6,6 @@ Imports System.IO
 ''' Needs the CUPS PDF printer "PDF" as default and the gateway running (test.sh starts it).
 ''' </summary>
 Public Class PrintTests
-    ''' <summary>Runs Act while each modal form that opens is handed to the first matching step.</summary>
-    Private Shared Sub With_Dialogs(ByVal Steps As Dictionary(Of Type, Action(Of Form)), ByVal Act As Action)
-        Dim Seen As New HashSet(Of Form)
-        Dim Boxes As New List(Of String)
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                For Each D As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                    If Not D.Visible OrElse Seen.Contains(D) Then Continue For
-                                    If Steps.ContainsKey(D.GetType) Then
-                                        Seen.Add(D) : Steps(D.GetType)(D)
-                                    ElseIf D.GetType.Name = "MessageBoxForm" Then
-                                        ' A message box would wait for a person: note it and close it.
-                                        Seen.Add(D) : Boxes.Add(D.Text) : D.Close()
-                                    End If
-                                Next
-                            End Sub
-        Tm.Start()
-        Act()
-        Tm.Stop()
-        Assert.Empty(Boxes)
-    End Sub
-
     ''' <summary>Text of a PDF file, through poppler's pdftotext.</summary>
     Private Shared Function Pdf_Text(ByVal F As String) As String
         Dim P As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & F & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -38,29 +16,23 @@ Public Class PrintTests
 
     <Fact>
     Public Sub Declaration_list_report_previews_mails_goes_by_WhatsApp_and_its_grid_prints()
-        Dim F0 As String = Path.Combine(Path.GetTempPath(), "PrintTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F0)
-        DatabaseType = 1 : S_Date = "dd/MM/yyyy"
-        GeneralConnection(F0, False)
-        Assert.True(PassGo)
+        Open_Company()
         InsertData("List", "[Table_Number], [Serial_Number], [Field_Name], [Field_Caption1], [Field_Caption2], [Field_Width], [Def_Field_Caption2], [Def_Field_Width], [Field_Type], [Def_Serial_Number]",
                    "1, 1, 'Customer', 'الزبون', 'الزبون', 150, 'الزبون', 150, 'S', 1")
         ' The list shows declarations whose search fields are not NULL, by their line with Code 0.
         InsertData("CardA", "[UUID], [Customer], [Date], [F0102], [F0104], [F0105], [F0202], [F0802], [F1402], [F1601], [F1701]", "'A1', 'Acme', '10/01/2024', '', '', '', '', '', '', '', ''")
         InsertData("CardB", "[B_UUID], [Code], [F3107]", "'A1', 0, ''")
-        Users_Check(1) = False : Users_Check(28) = True : Users_Check(29) = False
-        For i As Integer = 0 To 25 : Users_CheckL(i) = True : Next
+        Users_Check(28) = True
         Users_InstanceID = "instance1" : Users_Token = "token1"
         Dim L As New FrmAA01
         L.Show()
         Assert.Equal(1, L.DG.RowCount)
+        ' The report dialog with output Opt chosen; any other window (a message box) is closed.
         Dim Pick = Function(Opt As Integer) New Action(Of Form)(Sub(D)
-                                                                    Dim R As FrmRep = D
-                                                                    CType(R.GroupBox1.Controls("Option" & Opt), RadioButton).Checked = True
-                                                                    R.CmdOk.PerformClick()
+                                                                    If TypeOf D Is FrmRep Then CType(D.Controls("GroupBox1").Controls("Option" & Opt), RadioButton).Checked = True : Click_OK(D) Else D.Close()
                                                                 End Sub)
         ' Preview: the report's rows in the viewer.
-        With_Dialogs(New Dictionary(Of Type, Action(Of Form)) From {{GetType(FrmRep), Pick(1)}}, Sub() L.P10.PerformClick())
+        Through_Dialogs(Sub() L.P10.PerformClick(), Pick(1))
         Dim V As FrmReport = Application.OpenForms.OfType(Of FrmReport).Last()
         Assert.Contains("Acme", V.CrystalReportViewer1.Text)
         V.Close()
@@ -70,11 +42,10 @@ Public Class PrintTests
         Dim Mails As Integer = Directory.GetFiles(Outbox, "*.eml").Length
         Dim Pdf As String = Path.Combine(Application.StartupPath, "TEMP", "قائمة البيانات الموحدة.PDF")
         File.Delete(Pdf)
-        With_Dialogs(New Dictionary(Of Type, Action(Of Form)) From {{GetType(FrmRep), Pick(4)},
-                     {GetType(FrmOutlook), Sub(D)
-                                               CType(D, FrmOutlook).TTo.Text = "client@example.com"
-                                               CType(D, FrmOutlook).CmdOk.PerformClick()
-                                           End Sub}}, Sub() L.P10.PerformClick())
+        Through_Dialogs(Sub() L.P10.PerformClick(), Pick(4),
+                        Sub(D)
+                            If TypeOf D Is FrmOutlook Then D.Controls("TTo").Text = "client@example.com" : CType(D.Controls("CmdOk"), Button).PerformClick() Else D.Close()
+                        End Sub)
         Assert.Contains("Acme", Pdf_Text(Pdf))
         Dim Mail As String = Directory.GetFiles(Outbox, "*.eml").OrderBy(Function(M) File.GetLastWriteTime(M)).Last()
         Assert.Equal(Mails + 1, Directory.GetFiles(Outbox, "*.eml").Length)
@@ -84,11 +55,10 @@ Public Class PrintTests
         Dim Messages As String = Path.Combine(Application.StartupPath, "Messages")
         Directory.CreateDirectory(Messages)
         Dim Before As New HashSet(Of String)(Directory.GetDirectories(Messages))
-        With_Dialogs(New Dictionary(Of Type, Action(Of Form)) From {{GetType(FrmRep), Pick(5)},
-                     {GetType(WhatsApp), Sub(D)
-                                             CType(D, WhatsApp).Numbers.Text = "963900000001"
-                                             CType(D, WhatsApp).CmdOk.PerformClick()
-                                         End Sub}}, Sub() L.P10.PerformClick())
+        Through_Dialogs(Sub() L.P10.PerformClick(), Pick(5),
+                        Sub(D)
+                            If TypeOf D Is WhatsApp Then D.Controls("Numbers").Text = "963900000001" : CType(D.Controls("CmdOk"), Button).PerformClick() Else D.Close()
+                        End Sub)
         Dim Msg As String = Directory.GetDirectories(Messages).Single(Function(M) Not Before.Contains(M))
         Assert.Contains("to: 963900000001", File.ReadAllText(Path.Combine(Msg, "message.txt")))
         Assert.Contains("Acme", Pdf_Text(Path.Combine(Msg, "File.PDF")))

@@ -12,29 +12,6 @@ Public Class SqlServerTests
         Close_DataBaseAccess(Cn)
     End Sub
 
-    ''' <summary>
-    ''' Runs Act while a timer answers every message box Yes (keeping its text) and hands any other
-    ''' dialog that opens to Dialog.
-    ''' </summary>
-    Private Shared Function Answering(ByVal Act As Action, Optional ByVal Dialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim Boxes As New List(Of String)
-        Using T As New Timer With {.Interval = 100}
-            AddHandler T.Tick, Sub()
-                                   For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If F.GetType().Name = "MessageBoxForm" Then
-                                           Boxes.Add(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F))
-                                           F.DialogResult = DialogResult.Yes
-                                       ElseIf F.Modal AndAlso Dialog IsNot Nothing Then
-                                           Dialog(F)
-                                       End If
-                                   Next
-                               End Sub
-            T.Start()
-            Act()
-        End Using
-        Return Boxes
-    End Function
-
     <Theory>
     <InlineData(0)>
     <InlineData(2)>
@@ -45,28 +22,27 @@ Public Class SqlServerTests
         Try
             GetConnection()
             Assert.Equal(SType, DatabaseType)
-            ' FrmNew makes the database, its tables (Module03) and the rows of POS.dat.
+            ' FrmNew makes the database, its tables (Module03), the rows of POS.dat and the grid layouts.
             Dim F As New FrmNew
             F.Show()
             F.SName.Text = "شركة " & Name : F.SFile.Text = Name
-            Dim Boxes As List(Of String) = Answering(Sub() F.OK_Button.PerformClick())
-            Assert.Equal({"هل أنت متأكد من الإنشاء ؟"}, Boxes)
+            Through_Dialogs(Sub() F.OK_Button.PerformClick(), Sub(Box) Box.DialogResult = DialogResult.Yes)
             Dim Data As String = If(SType = 0, Name, Application.StartupPath & "\Data\" & Name & ".MDF")
             If SType = 0 Then
-                ' The server's databases are listed for FrmNew to take one.
+                ' FrmNew takes a database of the server from the list of FrmLServer.
                 Dim F2 As New FrmNew
                 F2.Show()
-                Answering(Sub() F2.CmdEdit1.PerformClick(), Sub(D)
-                                                                 If TypeOf D Is FrmLServer Then CType(D, FrmLServer).List1.SelectedItem = Name : CType(D, FrmLServer).OK_Button.PerformClick()
-                                                             End Sub)
+                With_Dialog(Of FrmLServer)(Sub(L)
+                                               L.List1.SelectedItem = Name
+                                               Click_OK(L)
+                                           End Sub, Sub() F2.CmdEdit1.PerformClick())
                 Assert.Equal(Name, F2.SFile.Text)
                 F2.Close()
             End If
-            GeneralConnection(Data, True)
+            DataName = Data : GeneralConnection(DataName, True)
             Assert.True(PassGo)
-            Dim DS As New DataSet
-            Read_To_DataSet("SELECT * FROM [Card1]", "Card1", DS)
-            Assert.True(DS.Tables("Card1").Rows.Count > 0)
+            Assert.True(Rows("SELECT * FROM [Card1]", "Card1").Count > 0)
+            Assert.True(Rows("SELECT * FROM [List] Where [Table_Number] = 1", "List").Count > 0)
             ' A declaration, its date written month first as S_Date says for SQL Server.
             Dim UUID As String = ""
             Add_Empty_Rec(8, "CardA", 0, "زبون", "", UUID)
@@ -75,14 +51,14 @@ Public Class SqlServerTests
             Assert.True(File.Exists(Bak))
             DeleteData("CardA", "")
             Assert.False(Database_Restore(Bak))
-            Read_To_DataSet("SELECT Top 1 * FROM [CardA] Order By [Date] DESC", "CardA", DS)
-            Assert.Equal(1, DS.Tables("CardA").Rows.Count)
-            Assert.Equal(New Date(2024, 12, 5), DS.Tables("CardA").Rows(0)("Date"))
-            Assert.Equal("بيان", DS.Tables("CardA").Rows(0)("F0105"))
+            Dim R As DataRowCollection = Rows("SELECT Top 1 * FROM [CardA] Order By [Date] DESC", "CardA")
+            Assert.Equal(1, R.Count)
+            Assert.Equal(New Date(2024, 12, 5), R(0)("Date"))
+            Assert.Equal("بيان", R(0)("F0105"))
             GSQLConnection.Close()
             Assert.True(DropDatabase(Data))
         Finally
-            GSQLConnection.Close()
+            GSQLConnection.Close() : DataName = ""
             File.Delete(Bak)
             Files_Execute("DELETE FROM [Files] WHERE [FileName] LIKE ?", "%" & Name & "%")
             Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 1")

@@ -1,0 +1,86 @@
+Imports System.IO
+''' <summary>
+''' The customs tariff (FrmOA2, FrmON2, FrmOL2, in Document.dat) and the commercial items (FrmOA3,
+''' FrmON3, view Items), each on a fresh copy of the empty company database; Document.dat is
+''' shared by every test, so DocCon points at a copy of it while a test runs.
+''' </summary>
+Public Class TariffTests
+    Implements IDisposable
+
+    Private ReadOnly DocString As String = DocCon.ConnectionString
+
+    Public Sub New()
+        Dim F As String = Path.Combine(Path.GetTempPath(), "TariffTests_" & Guid.NewGuid.ToString("N") & ".dat")
+        File.Copy(Path.Combine(Application.StartupPath, "Document.dat"), F)
+        DocCon.Close() : DocCon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & F
+        Open_Company()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DocCon.Close() : DocCon.ConnectionString = DocString
+    End Sub
+
+    <Fact>
+    Public Sub Tariff_item_is_saved_in_Document_dat_and_found()
+        Dim L As New FrmOA2
+        L.Show()
+        Through_Dialogs(Sub() L.P05.PerformClick(),
+                        Sub(D)
+                            Dim C As FrmON2 = D
+                            C.SCode.Text = "0402.10.00" : C.SType.Text = "كغ" : C.DescA.Text = "حليب مجفف" : C.Fee1.Text = "5"
+                            C.CmdSave.PerformClick()
+                            C.CmdExit.PerformClick()
+                        End Sub)
+        L.SDesc.Text = "حليب"
+        L.P06.PerformClick()
+        Assert.Equal(1, L.DG.RowCount)
+        Assert.Equal("0402.10.00 كغ 5", L.DG(1, 0).Value & " " & L.DG(3, 0).Value & " " & L.DG(4, 0).Value)
+        L.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Commercial_item_is_saved_with_its_lines_and_found()
+        Dim L As New FrmOA3
+        L.Show()
+        Through_Dialogs(Sub() L.P05.PerformClick(),
+                        Sub(D)
+                            Dim C As FrmON3 = D
+                            C.SCode.Text = "0402.10.00" : C.SDesc.Text = "حليب مجفف" : C.Soler.Text = "12"
+                            C.DG1(2, 0).Value = "حليب كامل الدسم" : C.DG1(1, 0).Value = "0402.10.10"
+                            C.DG1(2, 1).Value = "حليب منزوع الدسم" : C.DG1(1, 1).Value = "0402.10.20"
+                            C.CmdSave.PerformClick()
+                            C.CmdExit.PerformClick()
+                        End Sub)
+        L.SDesc.Text = "حليب مجفف"
+        L.P06.PerformClick()
+        Assert.Equal({"0402.10.10 حليب كامل الدسم", "0402.10.20 حليب منزوع الدسم"},
+                     L.DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(5).Value & " " & R.Cells(6).Value).OrderBy(Function(S) S).ToArray)
+        L.Item.Text = "منزوع"
+        L.P06.PerformClick()
+        Assert.Equal(1, L.DG.RowCount)
+        L.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Tariff_picker_edits_an_item_and_hands_it_to_the_declaration_line()
+        T_UUID = Guid.NewGuid.ToString : New_Edit(0) = True : New_Edit(11) = False
+        Dim F As New FrmAM01
+        F.Show()
+        Through_Dialogs(Sub() F.CmdT1.PerformClick(),
+                        Sub(D)
+                            Dim P As FrmOL2 = D
+                            P.Code1.Text = "8471"
+                            P.P04.PerformClick()
+                            P.P02.PerformClick()
+                        End Sub,
+                        Sub(D)
+                            Dim C As FrmON2 = D
+                            C.DescA.Text = "حواسيب محمولة"
+                            C.CmdSave.PerformClick()
+                            C.CmdExit.PerformClick()
+                        End Sub)
+        Assert.Equal("8471.30.00", F.F3302_1.Text)
+        Assert.Equal("حواسيب محمولة", F.Goods_1.Text)
+        F.Close()
+    End Sub
+End Class
