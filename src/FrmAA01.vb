@@ -294,7 +294,7 @@ Public Class FrmAA01
                 ' Stock_I rows linked to the card are removed as well.
                 DeleteData("Stock_I", " Where I_UUID = '" & Replace(T_UUID, "'", "''") & "'")
 
-                DG.Rows.RemoveAt(dgvRow.Index)
+                dgvRow.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
 

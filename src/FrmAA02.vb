@@ -248,7 +248,7 @@ Public Class FrmAA02
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & _
                         "'")
 
-                DG.Rows.RemoveAt(T_Rows.Index)
+                T_Rows.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
             Me.Cursor = Cursors.Default

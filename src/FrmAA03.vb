@@ -145,7 +145,7 @@ Public Class FrmAA03
         For Each dgvr As DataGridViewRow In DG.SelectedRows
             T_UUID = DG.Item(0, dgvr.Index).Value
             Call DeleteData("CardL", " Where [UUID] = '" & T_UUID & "'")
-            DG.Rows.RemoveAt(dgvr.Index)
+            dgvr.DataBoundItem.Row.Delete()
             Application.DoEvents()
         Next
         Cursor = Cursors.Default

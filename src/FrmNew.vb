@@ -415,6 +415,20 @@ Public Class FrmNew
                         Next
                     Next
                 End With
+                ' A database made by Create_Tables_Data has no grid layouts yet: SQL Server takes the
+                ' [List] rows of the template Data.dat, which an Access file is a copy of.
+                If DatabaseType <> 1 Then
+                    DataRc = New OleDbDataAdapter("Select * From [List] Order By [Id]", New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.dat"))
+                    DataRc.Fill(DataPOSSet, "List")
+                    Dim Cols() As String = {"Table_Number", "Serial_Number", "Field_Name", "Field_Caption1", "Field_Caption2", "Field_Width", "Def_Field_Caption2", "Def_Field_Width", "Field_Type", "Def_Serial_Number"}
+                    GSQLCmd.CommandText = "INSERT INTO [List] ([" & String.Join("], [", Cols) & "]) VALUES (@" & String.Join(", @", Cols) & ")"
+                    For Each R As DataRow In DataPOSSet.Tables("List").Rows
+                        GSQLCmd.Parameters.Clear()
+                        For Each C As String In Cols : GSQLCmd.Parameters.AddWithValue("@" & C, R(C)) : Next
+                        GSQLCmd.ExecuteNonQuery()
+                    Next
+                    GSQLCmd.Parameters.Clear()
+                End If
                 ' Clearing DataPOSSet empties every table loaded during the copy.
                 DataPOSSet.Clear()
                 '//=================================================================================

@@ -201,7 +201,7 @@ Public Class FrmQA01
 
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & "'")
 
-                DG.Rows.RemoveAt(row.Index)  'It will remove the selected row from grid.
+                row.DataBoundItem.Row.Delete()  'It will remove the selected row from grid.
                 Application.DoEvents()
 
             Next

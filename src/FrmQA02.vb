@@ -216,7 +216,7 @@ Public Class FrmQA02
                 DeleteData("Card_C", " Where C_UUID = '" & T_UUID & "'")
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & "'")
 
-                DG.Rows.RemoveAt(Selected_Row.Index)
+                Selected_Row.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
 

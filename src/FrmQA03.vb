@@ -220,7 +220,7 @@ Public Class FrmQA03
                 DeleteData("Card_B", " Where B_UUID = '" & T_UUID & "'")
                 DeleteData("Card_C", " Where C_UUID = '" & T_UUID & "'")
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & "'")
-                DG.Rows.RemoveAt(i.Index)
+                i.DataBoundItem.Row.Delete()
                 ' Lets the window repaint between rows during long deletes.
                 Application.DoEvents()
             Next

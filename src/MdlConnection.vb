@@ -733,8 +733,8 @@ L0:
         End If
     End Function
     ''' <summary>
-    ''' Returns the text between the last backslash and the last dot, so "C:\Data\Shop.mdf"
-    ''' gives "Shop". With no backslash the name starts at index 0. With no dot, or a dot before
+    ''' Returns the text between the last backslash or slash and the last dot, so
+    ''' "C:\Data\Shop.mdf" gives "Shop". With no separator the name starts at index 0. With no dot, or a dot before
     ''' the last slash, Substring fails and the error is ignored, so Nothing is returned, just
     ''' as for a Nothing input.
     ''' </summary>
@@ -743,7 +743,7 @@ L0:
         Dim strLastSlashPosition As Integer
         Dim strDotPosition As Integer
         If Not FilePath Is Nothing Then
-            strLastSlashPosition = FilePath.LastIndexOf("\")
+            strLastSlashPosition = FilePath.LastIndexOfAny("\/".ToCharArray())
             strDotPosition = FilePath.LastIndexOf(".")
             GetFileName = FilePath.Substring(strLastSlashPosition + 1, strDotPosition - strLastSlashPosition - 1)
         End If

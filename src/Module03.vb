@@ -645,6 +645,7 @@ Module Module03
             ' and the shorter Text and Txt columns.
             Q$ = "CREATE TABLE [CardO] (" & _
                 "[Number] bigint Primary Key NOT NULL IDENTITY (1, 1) NOT FOR REPLICATION, " & _
+                "[NumRec] int NOT NULL DEFAULT 0, [UserName] nvarchar (50) NULL, " & _
                 "[Date] date NULL, " & _
                 "[Customer] nvarchar (255) NULL, " & _
                 "[City] nvarchar (50) NULL, " & _

@@ -118,7 +118,7 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         ''' <summary>T-SQL text to SQLite text, string literals left as they are but for True/False and dates.</summary>
-        Friend Function Translate_TSql(ByVal Sql As String) As String
+        Private Function Translate_TSql(ByVal Sql As String) As String
             Sql = Regex.Replace(Sql, "\bDB_ID\s*\(\s*N?(" & Lit & ")\s*\)", "(SELECT database_id FROM sys.databases WHERE name = $1)", RegexOptions.IgnoreCase)
             Sql = Regex.Replace(Sql, "\b\w+\s+Primary\s+Key\s+NOT\s+NULL\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+FOR\s+REPLICATION)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
             Dim Parts As String() = Regex.Split(Sql, "(" & Lit & ")")

@@ -28,7 +28,7 @@ Public Class FilesTests
     Private Shared Function Choose(ByVal FileName As String, Optional ByVal Kind As Integer = 0) As Action(Of Form)
         Return Sub(D)
                    Dim Boxes = All_Controls(D).OfType(Of ComboBox)()
-                   If Kind > 0 Then Boxes.First(Function(C) C.Items.Count = 2 AndAlso C.Items(1).ToString.Contains("ZIP")).SelectedIndex = Kind - 1
+                   If Kind > 0 Then Boxes.First(Function(C) C.Items.Count = 2 AndAlso C.Items(1).ToString.Contains("Zip")).SelectedIndex = Kind - 1
                    Boxes.First(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
                    Click_OK(D)
                End Sub

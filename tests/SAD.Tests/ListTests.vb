@@ -1,7 +1,9 @@
 Imports System.IO
 ''' <summary>
-''' The list screens' dialogs: FrmFilter's SFilter, FrmFixed's [List] save, and a list job on
-''' FrmAA03 (search, filter, columns, delete), each on a fresh copy of the empty company database.
+''' The list screens' dialogs: FrmFilter's SFilter, FrmFixed's [List] save, a list job on
+''' FrmAA03 (search, filter, columns, delete), and the deletes of FrmAA01 and FrmQA02, whose grids
+''' must lose the chosen row and the database its linked rows, each on a fresh copy of the empty
+''' company database.
 ''' </summary>
 Public Class ListTests
     ''' <summary>Replaces the layout set Table by the given fields: name, caption, type, width.</summary>
@@ -130,6 +132,66 @@ Public Class ListTests
         Dim DS As New DataSet
         Read_To_DataSet("SELECT [UUID] FROM CardL Order By [UUID]", "CardL", DS)
         Assert.Equal({"L2", "L3"}, DS.Tables("CardL").Rows.Cast(Of DataRow).Select(Function(R) R("UUID").ToString).ToArray)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Declaration_list_deletes_the_chosen_row_with_its_linked_rows()
+        Open_Company()
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
+        For Each D In {"A1 1 10/01/2024 Alpha ExpA", "B2 2 15/02/2024 Beta ExpB", "A3 3 05/03/2024 Alpha ExpC"}
+            Dim V() As String = D.Split(" "c)
+            InsertData("CardA", "[UUID], [Number], [Date], [Customer], [F0202], [F0802], [F0102], [F0105], [F1402], [F0104], [F1601], [F1701]", "'" & V(0) & "', " & V(1) & ", '" & V(2) & "', '" & V(3) & "', '" & V(4) & "', '', '', '', '', '', '', ''")
+            InsertData("CardB", "[B_UUID], [Code], [F3201], [F3107]", "'" & V(0) & "', 0, 1, ''")
+            InsertData("Card_A", "[A_UUID]", "'" & V(0) & "'")
+            InsertData("CardH", "[H_UUID]", "'" & V(0) & "'")
+        Next
+        Dim F As New FrmAA01
+        F.Show()
+        Assert.Equal({"A3", "B2", "A1"}, F.DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString).ToArray)
+        ' Search by exporter, then a filter on the customer and a date range.
+        F.F0202.Text = "ExpB"
+        F.P07.PerformClick()
+        Assert.Equal(1, F.DG.RowCount)
+        F.F0202.Text = ""
+        With_Dialog(Of FrmFilter)(Sub(D)
+                                      D.Panel1.Controls("Customer").Text = "Alpha"
+                                      Dim D1 As DateTimePicker = D.Panel1.Controls("Date_1"), D2 As DateTimePicker = D.Panel1.Controls("Date_2")
+                                      D1.Value = #1/1/2024# : D1.Checked = True
+                                      D2.Value = #2/20/2024# : D2.Checked = True
+                                      D.CmdOk.PerformClick()
+                                  End Sub, Sub() F.P02.PerformClick())
+        Assert.Equal("A1", F.DG.Item(0, 0).Value.ToString)
+        Assert.Equal(1, F.DG.RowCount)
+        With_Dialog(Of FrmFilter)(Sub(D) D.CmdOk.PerformClick(), Sub() F.P02.PerformClick())
+        ' Delete the middle row: it goes from the grid and from every table keyed by its UUID.
+        F.DG.ClearSelection()
+        F.DG.Rows(1).Selected = True
+        F.P03.PerformClick()
+        Assert.Equal({"A3", "A1"}, F.DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString).ToArray)
+        Assert.Equal(0, Rows("SELECT [UUID] FROM CardA Where [UUID] = 'B2'", "A").Count + Rows("SELECT [B_UUID] FROM CardB Where [B_UUID] = 'B2'", "B").Count +
+                     Rows("SELECT [A_UUID] FROM Card_A Where [A_UUID] = 'B2'", "C").Count + Rows("SELECT [H_UUID] FROM CardH Where [H_UUID] = 'B2'", "D").Count)
+        Assert.Equal(2, Rows("SELECT [UUID] FROM CardA", "A").Count)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Consignment_list_deletes_the_chosen_row_with_its_lines_and_totals()
+        Open_Company()
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
+        For Each O In {"O1 10/01/2024 100", "O2 15/02/2024 250", "O3 05/03/2024 75"}
+            Dim V() As String = O.Split(" "c)
+            InsertData("CardO", "[UUID], [Date], [SolAll], [SolM], [Customer], [FNameA], [FNameE], [TNameA], [TNameE], [NumErs], [City], [Note1], [Note2], [Note3], [Note4]", "'" & V(0) & "', '" & V(1) & "', " & V(2) & ", 1, '', '', '', '', '', '', '', '', '', '', ''")
+            InsertData("CardP", "[P_UUID], [Code]", "'" & V(0) & "', 1")
+        Next
+        Dim F As New FrmQA02
+        F.Show()
+        F.DG.ClearSelection()
+        F.DG.Rows(1).Selected = True
+        F.P03.PerformClick()
+        Assert.Equal({"O3", "O1"}, F.DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString).ToArray)
+        Assert.Equal(0, Rows("SELECT [P_UUID] FROM CardP Where [P_UUID] = 'O2'", "P").Count + Rows("SELECT [UUID] FROM CardO Where [UUID] = 'O2'", "O").Count)
+        Assert.Contains("175", F.TotalUSD.Text)
         F.Close()
     End Sub
 End Class

@@ -111,6 +111,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub New_user_gets_a_password_and_rights_and_logs_in_with_them()
         Open_As_Owner()
+        Dim Owner As Long = Users_Number
         Dim F As New FrmCA2
         F.Show()
         F.CmdNew.PerformClick()
@@ -136,6 +137,8 @@ Public Class SettingsTests
         Assert.False(Users_CheckL(0) Or Users_CheckL(4) Or Users_CheckL(11) Or Users_CheckL(131) Or Users_CheckL(167))
         Assert.True(Main.MenuA1.Enabled)
         Assert.False(Main.MenuA2.Enabled Or Main.MenuB1.Enabled Or Main.MenuC1.Enabled Or Main.MenuC3.Enabled)
+        ' The tests that follow find the owner logged in again.
+        Assert.True(Main.Log_In(Owner, ""))
     End Sub
 
     <Fact>

@@ -19,18 +19,24 @@ Public Class ShippingTests
     End Sub
 
     ''' <summary>
-    ''' A new consignment (form 1, Arabic) with three lines: the first picked from the catalogue,
+    ''' With a user and one catalogue item in the database, a new consignment (form 1, Arabic) with three lines: the first picked from the catalogue,
     ''' the second a new description with its tariff code, the third a new description without one;
     ''' its line amounts come from InvoiceOptions mode 1. Returns the saved card, still open.
     ''' </summary>
     Private Shared Function New_Consignment() As FrmQN02
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
+        InsertData("Items1", "[UUID], [Lines], [Code], [SDesc], [DescE], [Soler]", "'I1', '0901', '0901.11.00', 'بن أخضر', 'Green coffee', 0")
+        InsertData("Items2", "[I_UUID], [Lines], [Code], [Item], [ItemE], [Soler]", "'I1', '0901', '0901.11.00', 'بن أخضر برازيلي', 'Brazilian green coffee', 0")
         T_UUID = "" : New_Edit(1) = True : Is_Save(1) = False : Type_Code = 1 : GSearch(1) = ""
         Dim F As New FrmQN02 With {.Tag = "Ar"}
         F.Show()
         F.Customer.Text = "O'Neil Trading"
         F.FNameA.Text = "المرسل"
         F.DG.CurrentCell = F.DG(1, 0)
-        Through_Dialogs(Sub() Raise(F.DG, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0)), Sub(D) CType(D, FrmOL3).P02.PerformClick())
+        Through_Dialogs(Sub() Raise(F.DG, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0)), Sub(D)
+                                                                                                      CType(D, FrmOL3).P02.PerformClick()
+                                                                                                      If D.Visible Then D.Close()
+                                                                                                  End Sub)
         F.DG(5, 0).Value = "قطعة"
         For Each V In {"4,0,24", "8,0,1.5", "6,0,120", "1,1,Olive oil", "11,1,1509.10.00", "4,1,9", "8,1,4", "6,1,60", "9,1,3", "1,2,Dried dates", "4,2,20", "8,2,1.5", "6,2,200", "9,2,5"}
             Dim P() As String = V.Split(","c)

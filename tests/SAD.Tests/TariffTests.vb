@@ -8,16 +8,19 @@ Public Class TariffTests
     Implements IDisposable
 
     Private ReadOnly DocString As String = DocCon.ConnectionString
+    Private ReadOnly Doc As String = Path.Combine(Path.GetTempPath(), "TariffTests_" & Guid.NewGuid.ToString("N") & ".dat")
 
     Public Sub New()
-        Dim F As String = Path.Combine(Path.GetTempPath(), "TariffTests_" & Guid.NewGuid.ToString("N") & ".dat")
-        File.Copy(Path.Combine(Application.StartupPath, "Document.dat"), F)
-        DocCon.Close() : DocCon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & F
+        File.Copy(Path.Combine(Application.StartupPath, "Document.dat"), Doc)
+        DocCon.Close() : DocCon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Doc
         Open_Company()
+        ' Saving takes the [Users] lock (Open_Net), so the company needs its user.
+        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         DocCon.Close() : DocCon.ConnectionString = DocString
+        File.Delete(Doc)
     End Sub
 
     <Fact>

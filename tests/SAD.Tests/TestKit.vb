@@ -5,9 +5,11 @@ Imports System.IO
 Friend Module TestKit
     ''' <summary>
     ''' Opens a fresh copy of the empty company database (Data.dat) as the Access back end, with
-    ''' every right of the current user on and every constant off.
+    ''' every right of the current user on and every constant off, and no window open.
     ''' </summary>
     Friend Function Open_Company() As String
+        ' Windows an earlier test left open go first, so none answers for this test's.
+        For Each W As Form In Application.OpenForms.Cast(Of Form).ToList() : W.Dispose() : Next
         Dim F As String = Path.Combine(Path.GetTempPath(), "SADTests_" & Guid.NewGuid.ToString("N") & ".dat")
         File.Copy(Path.Combine(Application.StartupPath, "Data.dat"), F)
         DatabaseType = 1 : S_Date = "dd/MM/yyyy"
@@ -20,22 +22,25 @@ Friend Module TestKit
 
     ''' <summary>
     ''' Runs Act, and hands each modal window it opens (file dialogs and message boxes included) to
-    ''' the next of Steps, which works it as a person would.
+    ''' the next of Steps, which works it as a person would. A modal window beyond Steps is closed
+    ''' and fails the test, so none is left waiting for a person.
     ''' </summary>
     Friend Sub Through_Dialogs(ByVal Act As Action, ByVal ParamArray Steps() As Action(Of Form))
-        Dim n As Integer = 0, Done As New List(Of Form)
+        Dim n As Integer = 0, Done As New List(Of Form), Extra As String = Nothing
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
-                                If n >= Steps.Length Then Tm.Stop() : Exit Sub
                                 Dim D As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(X) X.Visible AndAlso X.Modal AndAlso Not Done.Contains(X))
                                 If D Is Nothing Then Exit Sub
-                                Done.Add(D) : n += 1
+                                Done.Add(D)
+                                If n >= Steps.Length Then Extra = D.Text & " " & String.Join(" ", All_Controls(D).Select(Function(C) C.Text)) : D.Close() : Exit Sub
+                                n += 1
                                 D.BeginInvoke(Steps(n - 1), D)
                             End Sub
         Tm.Start()
         Act()
         Tm.Stop()
         Assert.Equal(Steps.Length, n)
+        Assert.True(Extra Is Nothing, "Unexpected window: " & Extra)
     End Sub
 
     ''' <summary>
