@@ -6,6 +6,7 @@
 set -e
 here="$(cd "$(dirname "$0")" && pwd)"
 out="${1:?usage: make_data.sh <output folder>}"
+mkdir -p "$out" && out="$(cd "$out" && pwd)"
 command -v sqlite3 >/dev/null || { echo "make_data.sh: sqlite3 is missing (apt-get install sqlite3)" >&2; exit 1; }
 mkdir -p "$out/Data" "$out/BackUp" "$out/TEMP" "$out/Temp" "$out/Report"
 mk() { # make <file> <sql>...
