@@ -419,8 +419,9 @@ Public Class FrmQM01
                         End If
                         Call Activation_Item(1)
                         ACombo1.Text = ""
-                        ' The typed key goes straight into the overlay (SendKeys delivers nothing
-                        ' under Mono), so the first character is not lost.
+                        ' The typed key goes straight into the overlay (SendKeys reaches only an
+                        ' active window, which a display without a window manager lacks), so the
+                        ' first character is not lost.
                         ACombo1.SelectedText = KeyCode
                     ElseIf Col = 8 Then
                         Call Read_Text(ACombo1, "CardR", "Lines")

@@ -328,7 +328,8 @@ Partial Public Class FrmQN02
                     End If
                     Call Activation_Item(1)
                     ACombo1.Text = ""
-                    ' The key goes straight into the editor: SendKeys delivers nothing under Mono.
+                    ' The key goes straight into the editor: SendKeys reaches only an active window,
+                    ' which an X display without a window manager does not have.
                     ACombo1.SelectedText = KeyCode
                 ElseIf Col = 10 Then
                     Read_Text(ACombo1, "CardP", "Lines")
