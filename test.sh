@@ -17,9 +17,14 @@ if [ -z "$DISPLAY" ]; then
     sleep 2
 fi
 rm -f test-results.xml
+# The tests' files go to a temporary folder of this run, and Mono's file dialogs forget the folder
+# an earlier run left them in (a folder of images makes their thumbnail thread hang).
+export TMPDIR="$(mktemp -d)"
+rm -f "$HOME/.mono/mwf_config"
 (cd "$OUT" && MONO_IOMAP=all LANG=C.UTF-8 timeout 1800 mono xunit.console.exe SAD.Tests.dll -noshadow -noappdomain -parallel none -xml ../../../test-results.xml)
 RC=$?
 kill $GPID 2>/dev/null
+rm -rf "$TMPDIR"
 [ -n "$XPID" ] && kill $XPID 2>/dev/null
 PASSED=$(grep -o 'passed="[0-9]*"' test-results.xml 2>/dev/null | head -1 | tr -dc 0-9)
 FAILED=$(grep -o 'failed="[0-9]*"' test-results.xml 2>/dev/null | head -1 | tr -dc 0-9)

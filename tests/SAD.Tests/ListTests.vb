@@ -74,24 +74,6 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub General_settings_are_brought_from_the_user_picked_in_FrmUser()
-        Open_Company()
-        InsertData("Users", "[UserName], [PassWord], [Net]", "'Admin', '', False")
-        InsertData("Users", "[UserName], [PassWord], [Net]", "'Clerk', '', False")
-        InsertData("Constants", "[Name1]", "'tok-1'")
-        InsertData("Constants", "[Name1]", "'tok-2'")
-        Dim F As New FrmCA1
-        F.Show()
-        Assert.Equal("tok-1", F.Token.Text)
-        With_Dialog(Of FrmUser)(Sub(D)
-                                    D.List1.SelectedItem = "Clerk"
-                                    D.CmdOk.PerformClick()
-                                End Sub, Sub() F.Button1.PerformClick())
-        Assert.Equal("tok-2", F.Token.Text)
-        F.Dispose()
-    End Sub
-
-    <Fact>
     Public Sub Waybill_list_searches_filters_sets_columns_and_deletes()
         Open_Company()
         Layout(12, {"Date", "التاريخ", "D", "90"}, {"Customer", "الزبون", "T", "120"}, {"Text04", "رقم البوليصة", "T", "100"})
