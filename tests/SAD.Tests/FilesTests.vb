@@ -4,14 +4,6 @@ Imports System.IO
 ''' Access file and the daily backup (Module05).
 ''' </summary>
 Public Class FilesTests
-    Private Shared Sub Files_Execute(ByVal SQL As String, ByVal ParamArray Values() As Object)
-        Open_DatabaseAccess(Cn, Application.StartupPath & "\DataBase.Mdb")
-        Cmd.Connection = Cn : Cmd.CommandText = SQL : Cmd.Parameters.Clear()
-        For I As Integer = 0 To Values.Length - 1 : Cmd.Parameters.AddWithValue("@P" & I, Values(I)) : Next
-        Cmd.ExecuteNonQuery() : Cmd.Parameters.Clear()
-        Cn.Close()
-    End Sub
-
     ''' <summary>A company database with one declaration whose box F0101 holds Value; DataName is its file.</summary>
     Private Shared Function Company_With(ByVal Value As String) As String
         DataName = Open_Company()

@@ -4,14 +4,6 @@ Imports System.IO
 ''' .MDF attached to SQL Express), through the program's own code on the SQL Server stand-in.
 ''' </summary>
 Public Class SqlServerTests
-    Private Shared Sub Files_Execute(ByVal SQL As String, ByVal ParamArray Values() As Object)
-        Open_DatabaseAccess(Cn, Application.StartupPath & "\DataBase.Mdb")
-        Cmd.Connection = Cn : Cmd.CommandText = SQL : Cmd.Parameters.Clear()
-        For I As Integer = 0 To Values.Length - 1 : Cmd.Parameters.AddWithValue("@P" & I, Values(I)) : Next
-        Cmd.ExecuteNonQuery() : Cmd.Parameters.Clear()
-        Close_DataBaseAccess(Cn)
-    End Sub
-
     <Theory>
     <InlineData(0)>
     <InlineData(2)>

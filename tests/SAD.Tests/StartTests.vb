@@ -13,14 +13,6 @@ Public Class StartTests
         DatabaseType = 1
     End Sub
 
-    Private Shared Sub Files_Execute(ByVal SQL As String, ByVal ParamArray Values() As Object)
-        Open_DatabaseAccess(Cn, Application.StartupPath & "\DataBase.Mdb")
-        Cmd.Connection = Cn : Cmd.CommandText = SQL : Cmd.Parameters.Clear()
-        For I As Integer = 0 To Values.Length - 1 : Cmd.Parameters.AddWithValue("@P" & I, Values(I)) : Next
-        Cmd.ExecuteNonQuery() : Cmd.Parameters.Clear()
-        Close_DataBaseAccess(Cn)
-    End Sub
-
     <Fact>
     Public Sub Main_window_opens_a_listed_database_logs_in_and_enables_the_menu_by_rights()
         ' A company database with its first user, as FrmNew makes one, listed in [Files].

@@ -74,6 +74,15 @@ Friend Module TestKit
         Return C.Controls.Cast(Of Control).SelectMany(Function(X) {X}.Concat(All_Controls(X)))
     End Function
 
+    ''' <summary>Runs SQL with ? parameters on DataBase.Mdb, the settings file beside the program.</summary>
+    Friend Sub Files_Execute(ByVal SQL As String, ByVal ParamArray Values() As Object)
+        Open_DatabaseAccess(Cn, Application.StartupPath & "\DataBase.Mdb")
+        Cmd.Connection = Cn : Cmd.CommandText = SQL : Cmd.Parameters.Clear()
+        For I As Integer = 0 To Values.Length - 1 : Cmd.Parameters.AddWithValue("@P" & I, Values(I)) : Next
+        Cmd.ExecuteNonQuery() : Cmd.Parameters.Clear()
+        Close_DataBaseAccess(Cn)
+    End Sub
+
     Friend Function Rows(ByVal SQL As String, ByVal Table As String) As DataRowCollection
         Dim DS As New DataSet
         Read_To_DataSet(SQL, Table, DS)
