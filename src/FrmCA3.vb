@@ -320,6 +320,7 @@ Public Class FrmCA3
                     SomethingChanged()
                 ElseIf e.KeyCode = Keys.F8 Then '8 remove
                     .Rows.RemoveAt(.CurrentRow.Index)
+                    SomethingChanged()
                 ElseIf e.KeyCode = Keys.Enter Then
                     ' Suppressed so the grid does not also move on Enter; the same move as
                     ' Text1_KeyDown's Enter follows.

@@ -250,6 +250,7 @@ Public Class FrmCA4
                     SomethingChanged()
                 ElseIf e.KeyCode = Keys.F8 Then
                     .Rows.RemoveAt(.CurrentRow.Index)
+                    SomethingChanged()
                 ElseIf e.KeyCode = Keys.Enter Then
                     ' Suppressing the key means no KeyPress follows this Enter, so pEditGrid is
                     ' not reached.

@@ -300,6 +300,7 @@ Public Class FrmCA5
                     SomethingChanged()
                 ElseIf e.KeyCode = Keys.F8 Then
                     .Rows.RemoveAt(.CurrentRow.Index)
+                    SomethingChanged()
                 ElseIf e.KeyCode = Keys.Enter Then
                     ' Suppressing the key stops the grid's default move down, so the CCell
                     ' navigation decides the next cell.

@@ -282,6 +282,7 @@ Public Class FrmCA6
                     SomethingChanged()
                 ElseIf e.KeyCode = Keys.F8 Then
                     .Rows.RemoveAt(.CurrentRow.Index)
+                    SomethingChanged()
                 ElseIf e.KeyCode = Keys.Enter Then
                     ' Enter is suppressed so the grid's own Enter handling does not move the cell
                     ' as well.

@@ -300,6 +300,7 @@ Public Class FrmCA7
                 SomethingChanged()
             ElseIf e.KeyCode = Keys.F8 Then
                 DG1.Rows.RemoveAt(DG1.CurrentRow.Index)
+                SomethingChanged()
             ElseIf e.KeyCode = Keys.Enter Then
                 ' Suppressing the key stops the grid's own move-down, so only the CCell navigation
                 ' below takes effect.

@@ -302,6 +302,7 @@ Public Class FrmCA8
                     SomethingChanged()
                 ElseIf e.KeyCode = 119 Then 'F8  KEY
                     .Rows.RemoveAt(.CurrentRow.Index)
+                    SomethingChanged()
                 ElseIf e.KeyCode = Keys.Return Then
                     ' The grid's own Enter handling is suppressed so that only the CCell-based
                     ' move below happens.

@@ -168,7 +168,7 @@ Public Class FrmOA2
         ' without a requery. Val turns a non-numeric key into 0.
         For Each SelectedRows As DataGridViewRow In DG.SelectedRows
             Data_Doc_Delete("Customs", " Where [Number] = " & Val(DG(0, SelectedRows.Index).Value))
-            DG.Rows.RemoveAt(SelectedRows.Index)
+            SelectedRows.DataBoundItem.Row.Delete()
             Application.DoEvents()
         Next
         Me.Cursor = Cursors.Default

@@ -137,7 +137,7 @@ Public Class FrmOA3
                 ' I_UUID are deleted from Items2, before the row leaves the grid.
                 DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, R1.Index).Value & "'")
                 DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, R1.Index).Value & "'")
-                DG.Rows.RemoveAt(R1.Index)
+                R1.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
             Me.Cursor = Cursors.Default

@@ -132,7 +132,7 @@ Public Class FrmOL2
             ' is removed from the grid.
             For Each DGrid As DataGridViewRow In DG.SelectedRows
                 Call Data_Doc_Delete("Customs", " Where [Number] = " & Val(DG.Item(0, DGrid.Index).Value))
-                DG.Rows.RemoveAt(DGrid.Index)
+                DGrid.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
             Cursor = Cursors.Default

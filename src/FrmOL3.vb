@@ -147,7 +147,7 @@ Public Class FrmOL3
                 DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, DGRow.Index).Value & "'")
                 DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, DGRow.Index).Value & "'")
 
-                DG.Rows.RemoveAt(DGRow.Index)
+                DGRow.DataBoundItem.Row.Delete()
                 Application.DoEvents()
             Next
             Cursor = Cursors.Default

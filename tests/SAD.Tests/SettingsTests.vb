@@ -44,6 +44,14 @@ Public Class SettingsTests
         Raise(T, "OnKeyDown", New KeyEventArgs(Keys.Enter))
     End Sub
 
+    ''' <summary>Deletes a grid row as a person does: F8 on the row, then F10 to save.</summary>
+    Private Shared Sub Delete_Row(ByVal F As Form, ByVal Row As Integer)
+        Dim DG As DataGridView = F.Controls.Find("DG1", True)(0)
+        DG.CurrentCell = DG(0, Row)
+        Raise(DG, "OnKeyDown", New KeyEventArgs(Keys.F8))
+        Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F10))
+    End Sub
+
     Private Shared Function Cells(ByVal F As Form, ByVal Cols As Integer) As String()
         Dim DG As DataGridView = F.Controls.Find("DG1", True)(0)
         Return DG.Rows.Cast(Of DataGridViewRow).Where(Function(R) R.Cells(1).Value & "" <> "").Select(Function(R) String.Join("|", Enumerable.Range(0, Cols).Select(Function(C) R.Cells(C).Value & ""))).ToArray
@@ -166,7 +174,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub Code_tables_keep_added_and_changed_rows()
+    Public Sub Code_tables_keep_added_changed_and_deleted_rows()
         Open_As_Owner()
         InsertData("Card4", "[T], [RT], [RT1]", "'صناديق', 'BX', 'BX'")
         Dim F As Form = New FrmCA3
@@ -178,6 +186,12 @@ Public Class SettingsTests
         F = New FrmCA3
         F.Show()
         Assert.Equal({"BX|Boxes|BX", "DR|براميل|DR"}, Cells(F, 3))
+        ' A row deleted with F8 alone is saved by F10.
+        Delete_Row(F, 0)
+        F.Close()
+        F = New FrmCA3
+        F.Show()
+        Assert.Equal({"DR|براميل|DR"}, Cells(F, 3))
         F.Close()
         F = New FrmCA5
         F.Show()
@@ -187,6 +201,11 @@ Public Class SettingsTests
         F = New FrmCA5
         F.Show()
         Assert.Equal({"الأردن|JO|دينار|JOD|1.41"}, Cells(F, 5))
+        Delete_Row(F, 0)
+        F.Close()
+        F = New FrmCA5
+        F.Show()
+        Assert.Empty(Cells(F, 5))
         F.Close()
     End Sub
 

@@ -86,4 +86,54 @@ Public Class TariffTests
         Assert.Equal("حواسيب محمولة", F.Goods_1.Text)
         F.Close()
     End Sub
+
+    ''' <summary>Selects the first row of the list and deletes it with حذف (P03).</summary>
+    Private Shared Sub Delete_First(ByVal L As Form)
+        Dim DG As DataGridView = L.Controls.Find("DG", True)(0)
+        DG.CurrentCell = DG(1, 0)
+        Click(L, "P03")
+    End Sub
+
+    Private Shared Sub Click(ByVal L As Form, ByVal Name As String)
+        All_Controls(L).OfType(Of ToolStrip).Select(Function(T) T.Items(Name)).First(Function(B) B IsNot Nothing).PerformClick()
+    End Sub
+
+    Private Shared Function Column(ByVal DG As DataGridView, ByVal Col As Integer) As String()
+        Return DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(Col).Value.ToString).ToArray
+    End Function
+
+    <Fact>
+    Public Sub Deleting_the_first_of_two_rows_leaves_the_other_on_screen_and_in_the_database()
+        ' Tariff, in the list and in the picker: each filter finds two codes of the seed rows.
+        For Each L As Form In {New FrmOA2, New FrmOL2}
+            Dim Filter As String = If(TypeOf L Is FrmOA2, "01", "30")
+            L.Show()
+            L.Controls.Find("Code1", True)(0).Text = Filter
+            Click(L, "P06")
+            Dim DG As DataGridView = L.Controls.Find("DG", True)(0), Codes As String() = Column(DG, 1)
+            Assert.Equal(2, Codes.Length)
+            Delete_First(L)
+            Assert.Equal({Codes(1)}, Column(DG, 1))
+            Dim DT As New DataTable
+            Read_From_Doc_To_DataTable("SELECT [Code] FROM [Customs] Where [Code] Like '%" & Filter & "%'", DT)
+            Assert.Equal({Codes(1)}, DT.Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
+            L.Close()
+        Next
+        ' Commercial items: two items of one line each.
+        For Each Name As String In {"بن", "أرز"}
+            Dim UUID As String = Guid.NewGuid.ToString
+            InsertData("Items1", "[UUID], [Code], [SDesc]", "'" & UUID & "', '09', 'حبوب " & Name & "'")
+            InsertData("Items2", "[I_UUID], [Code], [Item]", "'" & UUID & "', '09.1', '" & Name & "'")
+        Next
+        Dim A As New FrmOA3
+        A.Show()
+        A.SDesc.Text = "حبوب"
+        A.P06.PerformClick()
+        Dim Items As String() = Column(A.DG, 6)
+        Assert.Equal(2, Items.Length)
+        Delete_First(A)
+        Assert.Equal({Items(1)}, Column(A.DG, 6))
+        Assert.Equal({Items(1)}, Rows("SELECT [Item] FROM [Items]", "Items").Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
+        A.Close()
+    End Sub
 End Class
