@@ -25,7 +25,8 @@ Public Class FrmMain
 
     ''' <summary>
     ''' Lists the rows of [Files] under the file menu: column DataName is the name shown
-    ''' (NameData), column FileName the path or database name (DataName).
+    ''' (NameData); the tag holds column FileName, the path or database name (DataName), and
+    ''' column SType, the kind of database.
     ''' </summary>
     Friend Sub Read_Files()
         MenuOpen.DropDownItems.Clear()
@@ -36,14 +37,14 @@ Public Class FrmMain
         Close_DataBaseAccess(Cn)
         For Each R As DataRow In DataSet1.Tables("Files").Rows
             Dim Item As New ToolStripMenuItem(R.Item("DataName").ToString)
-            Item.Tag = R.Item("FileName").ToString
+            Item.Tag = {R.Item("FileName").ToString, R.Item("SType")}
             AddHandler Item.Click, AddressOf MenuOpen_Click
             MenuOpen.DropDownItems.Add(Item)
         Next
     End Sub
 
     Private Sub MenuOpen_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If Open_Database(sender.Text, sender.Tag) = False Then Exit Sub
+        If Open_Database(sender.Text, sender.Tag(0), sender.Tag(1)) = False Then Exit Sub
         Dim Dlg As New FrmUser
         If Dlg.ShowDialog(Me) = DialogResult.OK And Dlg.List1.SelectedIndex >= 0 Then
             Dlg.List_Id.SelectedIndex = Dlg.List1.SelectedIndex
@@ -53,12 +54,13 @@ Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Opens the company database; GeneralConnection refuses one whose Constants.UserName is
-    ''' not STitle.
+    ''' Opens the company database as its own kind SType; GeneralConnection refuses one whose
+    ''' Constants.UserName is not STitle.
     ''' </summary>
-    Friend Function Open_Database(ByVal SName As String, ByVal SFile As String) As Boolean
+    Friend Function Open_Database(ByVal SName As String, ByVal SFile As String, ByVal SType As Integer) As Boolean
         Close_Database()
-        GeneralConnection(SFile, True)
+        GeneralConnection(SFile, True, SType)
+        If DatabaseType = 1 Then S_Date = "dd/MM/yyyy" Else S_Date = "MM/dd/yyyy"
         If PassGo = False Then Return False
         NameData = SName : DataName = SFile
         Return True
@@ -161,7 +163,8 @@ Public Class FrmMain
             Case "MenuB7" : Show_Form(New FrmCA9, True)
             Case "MenuC1" : Show_Form(New FrmCA1, True)
             Case "MenuC2" : Show_Form(New FrmTFixed, True) : Apply_Tools()
-            Case "MenuF2" : Show_Form(New FrmNew, True) : Close_Database()
+            ' A new database is of the kind the settings name, whatever the kind of the open one.
+            Case "MenuF2" : GetConnection() : Show_Form(New FrmNew, True) : Close_Database()
             Case "MenuF3" : Show_Form(New FrmImp1, True)
         End Select
     End Sub

@@ -212,10 +212,12 @@ Module MdlConnection
     ''' Closes both shared connections and opens one according to DatabaseType, reporting
     ''' success in PassGo. GStr is a database name for type 0 and a file path for types 1 and 2.
     ''' With Oky True the settings are reread first, and the database is accepted only if
-    ''' [Constants].UserName equals STitle.
+    ''' [Constants].UserName equals STitle. SType, when given, is the kind of this database
+    ''' ([Files].SType) and stands for DatabaseType.
     ''' </summary>
-    Public Sub GeneralConnection(ByVal GStr As String, ByVal Oky As Boolean)
+    Public Sub GeneralConnection(ByVal GStr As String, ByVal Oky As Boolean, Optional ByVal SType As Integer = -1)
         If Oky = True Then GetConnection()
+        If SType >= 0 Then DatabaseType = SType
         Try
             GSQLConnection.Close() : AccessConnection.Close()
             If DatabaseType = 0 Then ''SQL SERVER

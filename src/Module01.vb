@@ -239,11 +239,19 @@ Public Module Module01
     ''' <summary>
     ''' After a connection is lost: every form but FrmMain is disposed (not closed, so no card's
     ''' save prompt runs over the dead connection) and FrmMain goes back to "no database open".
+    ''' A form whose Load is running (its handler called by Form.OnLoad on the stack) is closed
+    ''' instead: its Show or ShowDialog has not started and fails on a form disposed before, and
+    ''' nothing in it is changed yet, so no save prompt comes.
     ''' </summary>
     Public Sub Close_All_Forms_And_Return()
+        Dim Frames As StackFrame() = New StackTrace().GetFrames()
+        Dim Loading = Enumerable.Range(1, Frames.Length - 1).Where(Function(I) Frames(I).GetMethod().Name = "OnLoad").Select(Function(I) Frames(I - 1).GetMethod().DeclaringType).ToList()
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not TypeOf F Is FrmMain Then F.Dispose()
+            If TypeOf F Is FrmMain Then Continue For
+            If Loading.Contains(F.GetType()) Then F.Close() Else F.Dispose()
         Next
+        ' Mono leaves the owner of a modal form disposed while shown disabled.
+        FrmMain.Enabled = True
         FrmMain.Close_Database()
     End Sub
 

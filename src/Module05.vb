@@ -124,7 +124,7 @@ Module Module05
                 DataRc.Fields("NumP").Value = tDS.Tables(S).Rows(X).Item("NumP").ToString
                 DataRc.Fields("Desc").Value = tDS.Tables(S).Rows(X).Item("Desc").ToString
                 DataRc.Fields("Fee").Value = tDS.Tables(S).Rows(X).Item("Fee").ToString
-                DataRc.Fields("View").Value = tDS.Tables(S).Rows(X).Item("View").ToString
+                DataRc.Fields("SView").Value = tDS.Tables(S).Rows(X).Item("SView").ToString
             ' CardA is the widest table and uses the Number override rule. Because the columns are
             ' named one by one, a column added to the table is not backed up until a line for it
             ' is added here.

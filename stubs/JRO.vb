@@ -1,5 +1,6 @@
 ' Stand-in for JRO.JetEngine (Microsoft Jet and Replication Objects, COM; ProgId "JRO.JetEngine"):
-' CompactDatabase makes the destination database a copy of the source database file.
+' CompactDatabase makes the destination database a copy of the source database file (an SQLite file,
+' the engine of the Jet stand-in).
 Namespace Global.JRO
     <Runtime.InteropServices.ProgId("JRO.JetEngine")>
     Public Class JetEngine
@@ -7,6 +8,10 @@ Namespace Global.JRO
             Dim Src As String = DataSourceOf(SourceConnection), Dst As String = DataSourceOf(DestConnection)
             ' Like Jet, an existing destination is an error.
             If IO.File.Exists(Dst) Then Throw New IO.IOException("Database already exists: " & Dst)
+            ' Like Jet, a source that is not a database of its engine is refused.
+            Dim Head(15) As Byte
+            Using S As IO.FileStream = IO.File.OpenRead(Src) : S.Read(Head, 0, 16) : End Using
+            If Text.Encoding.ASCII.GetString(Head) <> "SQLite format 3" & ChrW(0) Then Throw New Runtime.InteropServices.COMException("Unrecognized database format '" & Src & "'.")
             IO.File.Copy(Src, Dst)
         End Sub
 

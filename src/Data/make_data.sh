@@ -22,6 +22,6 @@ keep=1 mk DataBase.Mdb database.sql
 mk Data.dat schema.sql list.sql
 mk POS.dat schema.sql pos.sql
 keep=1 mk Document.dat document.sql
-mk Backup.dat schema.sql backup.sql
+mk Backup.dat schema.sql
 mk Report/Report.mdb report.sql
 [ -e "$out/Temp/Temp.mdb" ] || sqlite3 "$out/Temp/Temp.mdb" "PRAGMA user_version = 1;"

@@ -76,15 +76,22 @@ Public Class FilesTests
             Through_Dialogs(Sub() Frm.CmdRestore.PerformClick(), Choose(Bk & Kind.Item2, Kind.Item1), AddressOf Click_OK)
             Assert.Equal("FIRST", F0101())
         Next
+        ' A file that is no database is refused: the failure is told and the window stays open.
+        File.WriteAllText(Bk & ".BAK", "not a database backup")
+        Frm = New FrmImp1 : Frm.Show()
+        Through_Dialogs(Sub() Frm.CmdRestore.PerformClick(), Choose(Bk & ".BAK", 1), AddressOf Click_OK)
+        Assert.True(Frm.Visible)
     End Sub
 
     <Fact>
     Public Sub Database_is_copied_table_by_table_to_an_Access_file()
         Company_With("FIRST")
+        InsertData("Card7", "[NumP], [Desc], [Fee], [SView]", "1, 'الرسم الجمركي', '5', 'نعم'")
         Dim Mdb As String = Path.Combine(Path.GetTempPath(), "FilesTests_" & Guid.NewGuid.ToString("N") & ".MDB")
         Through_Dialogs(AddressOf BackUp_Database_Access, Choose(Mdb), AddressOf Click_OK)
         GeneralConnection(Mdb, False)
         Assert.Equal("FIRST", F0101())
+        Assert.Equal("نعم", Rows("SELECT * FROM [Card7]", "Card7")(0)("SView"))
         Dim User As DataRow = Rows("SELECT * FROM [Users]", "Users")(0)
         Assert.Equal("Admin", User("UserName"))
         Assert.Equal(True, User("U1"))

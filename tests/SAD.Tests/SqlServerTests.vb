@@ -11,6 +11,7 @@ Public Class SqlServerTests
         Dim Name As String = "SQLT" & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper()
         Files_Execute("UPDATE [ConnectionToServer] SET [SType] = ?", SType)
         Dim Bak As String = Path.Combine(Path.GetTempPath(), Name & ".BAK")
+        Dim Main As FrmMain = SAD.My.MyProject.Forms.FrmMain
         Try
             GetConnection()
             Assert.Equal(SType, DatabaseType)
@@ -31,8 +32,16 @@ Public Class SqlServerTests
                 Assert.Equal(Name, F2.SFile.Text)
                 F2.Close()
             End If
-            DataName = Data : GeneralConnection(DataName, True)
-            Assert.True(PassGo)
+            ' The settings name Access now; the listed database still opens as its own kind, and
+            ' its first user logs in.
+            Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 1")
+            Main.Close_Database()
+            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag(0) = Data)
+            ' A database opened as another kind tells it in a message, which fails the test.
+            Through_Dialogs(Sub() Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1))))
+            Assert.Equal(SType, DatabaseType)
+            Assert.Equal("MM/dd/yyyy", S_Date)
+            Assert.True(Main.Log_In(Rows("SELECT * FROM [Users]", "Users")(0)("Number"), ""))
             Assert.True(Rows("SELECT * FROM [Card1]", "Card1").Count > 0)
             Assert.True(Rows("SELECT * FROM [List] Where [Table_Number] = 1", "List").Count > 0)
             ' A declaration, its date written month first as S_Date says for SQL Server.
@@ -50,7 +59,7 @@ Public Class SqlServerTests
             GSQLConnection.Close()
             Assert.True(DropDatabase(Data))
         Finally
-            GSQLConnection.Close() : DataName = ""
+            Main.Close_Database()
             File.Delete(Bak)
             Files_Execute("DELETE FROM [Files] WHERE [FileName] LIKE ?", "%" & Name & "%")
             Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 1")

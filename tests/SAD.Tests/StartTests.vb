@@ -30,8 +30,14 @@ Public Class StartTests
             Assert.Equal(CByte(1), DatabaseType)
             Assert.Equal("dd/MM/yyyy", S_Date)
             Assert.False(Main.MenuA1.Enabled)
-            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag = F)
-            Assert.True(Main.Open_Database(Item.Text, Item.Tag))
+            ' The settings name SQL Server now; the listed Access database still opens as Access.
+            Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 0")
+            Main.Close_Database()
+            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag(0) = F)
+            ' A database opened as another kind tells it in a message, which fails the test.
+            Through_Dialogs(Sub() Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1))))
+            Assert.Equal(CByte(1), DatabaseType)
+            Assert.Equal("dd/MM/yyyy", S_Date)
             ' The first user of a new database is its owner, with every right and no password.
             Assert.True(Main.Log_In(N, ""))
             Assert.Equal("شركة الاختبار", Main.SP7.Text)
@@ -42,13 +48,27 @@ Public Class StartTests
             Assert.True(Main.Log_In(N, "سر"))
             Assert.False(Main.MenuA1.Enabled Or Main.T1.Enabled Or Main.MenuC3.Enabled)
             Assert.True(Main.MenuA2.Enabled)
-            ' Losing the connection returns the window to choosing a database.
-            Close_All_Forms_And_Return()
+            ' Losing the connection while a code table is open returns the window to choosing a
+            ' database.
+            Through_Dialogs(Sub() Main.MenuB2.PerformClick(), Sub(D) Close_All_Forms_And_Return())
             Assert.Equal("", DataName)
             Assert.False(Main.MenuA2.Enabled)
+            Assert.True(Main.Enabled)
+            ' Also when the file is no database any more and a code table is chosen: its read fails
+            ' while it loads.
+            Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1)))
+            Assert.True(Main.Log_In(N, "سر"))
+            AccessConnection.Close()
+            File.WriteAllText(F, "not a database")
+            Through_Dialogs(Sub() Main.MenuB2.PerformClick(), AddressOf Click_OK, AddressOf Click_OK)
+            Assert.Equal("", DataName)
+            Assert.False(Main.MenuA2.Enabled)
+            Assert.True(Main.Enabled)
         Finally
             Files_Execute("DELETE FROM [Files] WHERE [FileName] = ?", F)
+            Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 1")
             Main.Close_Database()
+            GetConnection()
         End Try
     End Sub
 End Class
