@@ -22,7 +22,10 @@ Public Class ClassReport
 
         Try
             Dim FrmR As New FrmRep(SType)
-            If FrmR.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Each dialog is disposed once done with: under Mono one left to the finalizer can end
+            ' the program. FrmR's choices are plain fields, read after it is disposed.
+            FrmR.ShowDialog() : FrmR.Dispose()
+            If FrmR.DialogResult = Windows.Forms.DialogResult.OK Then
                 If Ok = True Then
                     ' Only Check39 (header choice) and Check38 (forced False) change on the
                     ' current user's row. The re-read then places that row in DataSet1 under the
@@ -119,7 +122,7 @@ Public Class ClassReport
                     FrmOut.sFilename = DiskOpts.DiskFileName
                     FrmOut.Label1.Text = "هل أنت متأكد من إرسال التقرير بالإيميل ؟"
                     FrmOut.sBody = ""
-                    FrmOut.ShowDialog()
+                    FrmOut.ShowDialog() : FrmOut.Dispose()
                 ElseIf FrmR.Send_WhatsApp = True Then
                     ' save report as PDF
                     Dim DiskOpts As New DiskFileDestinationOptions()
@@ -136,7 +139,7 @@ Public Class ClassReport
                     SF.Numbers.Text = ToNumbers(NumbersTo)
                     SF.FileName.Text = DiskOpts.DiskFileName
                     SF.Body.Text = FrmR.Report_Name
-                    SF.ShowDialog()
+                    SF.ShowDialog() : SF.Dispose()
 
                 Else
                     ' Show is non-modal, so the method returns while the preview stays open.
@@ -147,6 +150,9 @@ Public Class ClassReport
             ' Any exception from any step above, including the database calls, shows this same
             ' message.
             MsgBox("ملف التقرير غير موجود", MsgBoxStyle.Exclamation, STitle)
+        Finally
+            ' A preview stays open; the viewer form of any other output is done with.
+            If NewReport IsNot Nothing AndAlso Not NewReport.Visible Then NewReport.Dispose()
         End Try
     End Sub
 End Class

@@ -293,11 +293,14 @@ Public Class FrmAN01
         Else
             F = New FrmAM04
         End If
+        ' Slot 0 is also this card's own "saved" flag (on slot 0): a save made before is kept.
+        Dim Saved As Boolean = Is_Save(0)
         T_UUID = UUID : New_Edit(0) = NewEdit : Is_Save(0) = False
         Pub_F0102 = Box("F0102").Text : Pub_F2301 = V("F2301") : Pub_F22A1 = V("F22A1") : Pub_F22A3 = V("F22A3") : Pub_F22A8 = V("F22A8")
         Pub_F2212 = V("F2212") : Pub_F2216 = V("F2216") : Pub_F2220 = V("F2220") : Pub_F2224 = V("F2224")
         F.ShowDialog(Me)
         If Is_Save(0) Then Is_Save(Slot) = True
+        If Saved Then Is_Save(0) = True
     End Sub
 #End Region
 

@@ -97,6 +97,8 @@ Public Class CardTests
                         End Sub)
         F.Close()
         Assert.Equal(1, Listed)
+        ' The save made before the documents still counts: the list shows the declaration.
+        Assert.True(Is_Save(0))
         Dim UUID As String = Rows("SELECT [UUID] FROM CardA", "CardA")(0)("UUID").ToString
         Assert.Equal("invoice", File.ReadAllText(Path.Combine(Users_DocFolder, UUID, "فاتورة.txt")))
     End Sub

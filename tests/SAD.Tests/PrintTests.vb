@@ -14,8 +14,30 @@ Public Class PrintTests
         Return T
     End Function
 
+    ''' <summary>
+    ''' Prints a list's grid with its print button and checks that the file the PDF printer writes
+    ''' in $HOME/PDF holds the text of every cell whole.
+    ''' </summary>
+    Private Shared Sub Print_Grid(ByVal DG As DataGridView, ByVal Print As ToolStripItem)
+        Dim Out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(Out)
+        Dim Old As New HashSet(Of String)(Directory.GetFiles(Out))
+        Dim Cells As List(Of String) = DG.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell)).Where(Function(C) C.Visible AndAlso C.FormattedValue & "" <> "").Select(Function(C) C.FormattedValue.ToString).ToList()
+        Print.PerformClick()
+        Dim Text As String = ""
+        For i As Integer = 1 To 100
+            Threading.Thread.Sleep(300)
+            Dim Printed As String = Directory.GetFiles(Out).FirstOrDefault(Function(P) Not Old.Contains(P))
+            If Printed IsNot Nothing Then Text = Pdf_Text(Printed)
+            If Text <> "" AndAlso Cells.All(Function(C) Text.Contains(C)) Then Exit For
+        Next
+        For Each C As String In Cells
+            Assert.Contains(C, Text)
+        Next
+    End Sub
+
     <Fact>
-    Public Sub Declaration_list_report_previews_mails_goes_by_WhatsApp_and_its_grid_prints()
+    Public Sub Declaration_list_report_previews_mails_goes_by_WhatsApp_and_list_grids_print_whole()
         Open_Company()
         InsertData("List", "[Table_Number], [Serial_Number], [Field_Name], [Field_Caption1], [Field_Caption2], [Field_Width], [Def_Field_Caption2], [Def_Field_Width], [Field_Type], [Def_Serial_Number]",
                    "1, 1, 'Customer', 'الزبون', 'الزبون', 150, 'الزبون', 150, 'S', 1")
@@ -62,18 +84,16 @@ Public Class PrintTests
         Dim Msg As String = Directory.GetDirectories(Messages).Single(Function(M) Not Before.Contains(M))
         Assert.Contains("to: 963900000001", File.ReadAllText(Path.Combine(Msg, "message.txt")))
         Assert.Contains("Acme", Pdf_Text(Path.Combine(Msg, "File.PDF")))
-        ' Grid: printed on the PDF printer, whose file appears in $HOME/PDF.
-        Dim Out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Directory.CreateDirectory(Out)
-        Dim Old As New HashSet(Of String)(Directory.GetFiles(Out))
-        L.P06.PerformClick()
-        Dim Printed As String = Nothing
-        For i As Integer = 1 To 100
-            Threading.Thread.Sleep(300)
-            Printed = Directory.GetFiles(Out).FirstOrDefault(Function(P) Not Old.Contains(P))
-            If Printed IsNot Nothing AndAlso Pdf_Text(Printed).Contains("Acme") Then Exit For
-        Next
-        Assert.Contains("Acme", Pdf_Text(Printed))
+        ' Grid: printed on the PDF printer, every cell whole.
+        Print_Grid(L.DG, L.P06)
         L.Close()
+        ' The import-licence list's grid too, with codes that differ only at their ends.
+        InsertData("CardF", "[UUID], [Date], [Text00], [Text01], [Text02], [Text03], [Text04], [Text05], [Text06], [Text08], [Text09]", "'F1', '18/12/2026', 'LIC-7781', 'Acme', '', '', '', '', '', 'ORIGINSY', ''")
+        InsertData("CardF", "[UUID], [Date], [Text00], [Text01], [Text02], [Text03], [Text04], [Text05], [Text06], [Text08], [Text09]", "'F2', '18/12/2026', 'LIC-9902', 'Acme', '', '', '', '', '', 'ORIGINSY', ''")
+        Dim Licences As New FrmAA02
+        Licences.Show()
+        Assert.Equal(2, Licences.DG.RowCount)
+        Print_Grid(Licences.DG, Licences.P06)
+        Licences.Close()
     End Sub
 End Class
