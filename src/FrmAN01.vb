@@ -293,7 +293,7 @@ Public Class FrmAN01
         Else
             F = New FrmAM04
         End If
-        ' Slot 0 is also this card's own "saved" flag (on slot 0): a save made before is kept.
+        ' Is_Save(0) is also the declaration card's own "saved" flag: a save made before is kept.
         Dim Saved As Boolean = Is_Save(0)
         T_UUID = UUID : New_Edit(0) = NewEdit : Is_Save(0) = False
         Pub_F0102 = Box("F0102").Text : Pub_F2301 = V("F2301") : Pub_F22A1 = V("F22A1") : Pub_F22A3 = V("F22A3") : Pub_F22A8 = V("F22A8")
