@@ -35,10 +35,7 @@ Public Class SqlServerTests
             ' The settings name Access now; the listed database still opens as its own kind, and
             ' its first user logs in.
             Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 1")
-            Main.Close_Database()
-            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag(0) = Data)
-            ' A database opened as another kind tells it in a message, which fails the test.
-            Through_Dialogs(Sub() Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1))))
+            Open_Listed(Data)
             Assert.Equal(SType, DatabaseType)
             Assert.Equal("MM/dd/yyyy", S_Date)
             Assert.True(Main.Log_In(Rows("SELECT * FROM [Users]", "Users")(0)("Number"), ""))

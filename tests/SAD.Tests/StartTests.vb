@@ -32,10 +32,7 @@ Public Class StartTests
             Assert.False(Main.MenuA1.Enabled)
             ' The settings name SQL Server now; the listed Access database still opens as Access.
             Files_Execute("UPDATE [ConnectionToServer] SET [SType] = 0")
-            Main.Close_Database()
-            Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag(0) = F)
-            ' A database opened as another kind tells it in a message, which fails the test.
-            Through_Dialogs(Sub() Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1))))
+            Open_Listed(F)
             Assert.Equal(CByte(1), DatabaseType)
             Assert.Equal("dd/MM/yyyy", S_Date)
             ' The first user of a new database is its owner, with every right and no password.
@@ -56,7 +53,7 @@ Public Class StartTests
             Assert.True(Main.Enabled)
             ' Also when the file is no database any more and a code table is chosen: its read fails
             ' while it loads.
-            Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1)))
+            Open_Listed(F)
             Assert.True(Main.Log_In(N, "سر"))
             AccessConnection.Close()
             File.WriteAllText(F, "not a database")

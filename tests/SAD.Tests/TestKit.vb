@@ -83,6 +83,17 @@ Friend Module TestKit
         Close_DataBaseAccess(Cn)
     End Sub
 
+    ''' <summary>
+    ''' Opens the database that [Files] lists with FileName File, as ملف → فتح قاعدة بيانات does. A
+    ''' message it shows (a database opened as another kind tells it in one) fails the test.
+    ''' </summary>
+    Friend Sub Open_Listed(ByVal File As String)
+        Dim Main As FrmMain = SAD.My.MyProject.Forms.FrmMain
+        Main.Close_Database()
+        Dim Item = Main.MenuOpen.DropDownItems.Cast(Of ToolStripItem).First(Function(I) I.Tag(0) = File)
+        Through_Dialogs(Sub() Assert.True(Main.Open_Database(Item.Text, Item.Tag(0), Item.Tag(1))))
+    End Sub
+
     Friend Function Rows(ByVal SQL As String, ByVal Table As String) As DataRowCollection
         Dim DS As New DataSet
         Read_To_DataSet(SQL, Table, DS)
