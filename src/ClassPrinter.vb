@@ -4,7 +4,9 @@ Imports System.Drawing.Printing
 ''' Prints a list screen's grid on the default printer: the global Header as title, the visible
 ''' columns in display order (right to left when the grid is), each cell's whole text, and the
 ''' global Footer after the last row. The columns share the page width by the width their widest
-''' text needs, the font made smaller until they all fit.
+''' text needs, the font made smaller until they all fit; where they don't fit even at 3 points,
+''' each column keeps its widest word, and a text wider than its column goes on over more lines
+''' of its row.
 ''' </summary>
 Public Class ClassPrinter
     Public Shared Sub Print_DataGridView(ByVal DG As DataGridView)
@@ -28,45 +30,70 @@ Public Class ClassPrinter
                 Dim B As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
                 Dim RTL As Boolean = DG.RightToLeft = RightToLeft.Yes
                 ' Each column's share is its widest text (measured bold) at the largest size, from 8
-                ' points down, at which all columns fit the width.
+                ' points down, at which all columns fit the width. Past that, each column has its
+                ' widest word, and the room left goes by how much more its widest text needs.
                 If Widths Is Nothing Then
                     Size = 8.5
+                    Dim Words As Single() = Nothing
                     Do
                         Size -= 0.5
                         Using FM As New Font(DG.Font.FontFamily, Size, FontStyle.Bold)
                             Widths = Cols.Select(Function(C) New DataGridViewRow() {Nothing}.Concat(Rows).Max(Function(R) G.MeasureString(Text(R, C), FM).Width) + 4).ToArray()
+                            Words = Cols.Select(Function(C) New DataGridViewRow() {Nothing}.Concat(Rows).SelectMany(Function(R) Text(R, C).Split(" "c)).Max(Function(T) G.MeasureString(T, FM).Width) + 4).ToArray()
                         End Using
                     Loop Until Widths.Sum() <= B.Width OrElse Size <= 3
+                    If Widths.Sum() > B.Width AndAlso Words.Sum() < B.Width Then
+                        Dim Room As Single = (B.Width - Words.Sum()) / (Widths.Sum() - Words.Sum())
+                        Widths = Widths.Select(Function(W, I) Words(I) + (W - Words(I)) * Room).ToArray()
+                    End If
                     Dim Total As Single = Widths.Sum()
                     Widths = Widths.Select(Function(W) W * B.Width / Total).ToArray()
                 End If
                 Using F As New Font(DG.Font.FontFamily, Size), FB As New Font(DG.Font.FontFamily, Size, FontStyle.Bold), FH As New Font(DG.Font.FontFamily, 12, FontStyle.Bold)
                     Dim H As Single = F.GetHeight(G) + 6
                     Dim Y As Single = B.Top
-                    ' Draws T in the span X..X+W: centred, or at the reading side.
-                    Dim Put = Sub(T As String, Fn As Font, X As Single, W As Single, Centre As Boolean)
-                                  While T <> "" AndAlso G.MeasureString(T, Fn).Width > W
-                                      T = T.Substring(0, T.Length - 1)
-                                  End While
-                                  Dim TW As Single = G.MeasureString(T, Fn).Width
-                                  G.DrawString(T, Fn, Brushes.Black, If(Centre, X + (W - TW) / 2, If(RTL, X + W - TW, X)), Y + 3)
-                              End Sub
-                    Put(Header, FH, B.Left, B.Width, True)
-                    Y += FH.GetHeight(G) + 8
+                    ' The lines that T takes in the width W: each as much as fits, broken after its
+                    ' last space where it has one.
+                    Dim Wrap = Function(T As String, Fn As Font, W As Single) As List(Of String)
+                                   Dim Lines As New List(Of String)
+                                   Do
+                                       Dim K As Integer = T.Length
+                                       While K > 1 AndAlso G.MeasureString(T.Substring(0, K), Fn).Width > W
+                                           K -= 1
+                                       End While
+                                       If K < T.Length AndAlso T.LastIndexOf(" "c, K) > 0 Then K = T.LastIndexOf(" "c, K)
+                                       Lines.Add(T.Substring(0, K))
+                                       T = T.Substring(K).TrimStart()
+                                   Loop While T <> ""
+                                   Return Lines
+                               End Function
+                    ' Draws T in the span X..X+W over its lines: centred, or at the reading side.
+                    ' Gives the height of its lines.
+                    Dim Put = Function(T As String, Fn As Font, X As Single, W As Single, Centre As Boolean) As Single
+                                  Dim Lines As List(Of String) = Wrap(T, Fn, W)
+                                  For I As Integer = 0 To Lines.Count - 1
+                                      Dim TW As Single = G.MeasureString(Lines(I), Fn).Width
+                                      G.DrawString(Lines(I), Fn, Brushes.Black, If(Centre, X + (W - TW) / 2, If(RTL, X + W - TW, X)), Y + 3 + I * Fn.GetHeight(G))
+                                  Next
+                                  Return Lines.Count * Fn.GetHeight(G)
+                              End Function
+                    Y += Put(Header, FH, B.Left, B.Width, True) + 8
+                    ' The height of a line of cells: its cell of the most lines.
+                    Dim Height = Function(R As DataGridViewRow) Cols.Select(Function(C, I) Wrap(Text(R, C), If(R Is Nothing, FB, F), Widths(I) - 4).Count).Max() * F.GetHeight(G) + 6
                     ' One line of cells: the column headers (Row = Nothing) or a grid row.
                     Dim Line = Sub(R As DataGridViewRow)
-                                   Dim X As Single = B.Left
+                                   Dim X As Single = B.Left, RH As Single = Height(R)
                                    For I As Integer = 0 To Cols.Count - 1
                                        Dim W As Single = Widths(I)
-                                       G.DrawRectangle(Pens.Black, X, Y, W, H)
+                                       G.DrawRectangle(Pens.Black, X, Y, W, RH)
                                        Put(Text(R, Cols(I)), If(R Is Nothing, FB, F), X + 2, W - 4, False)
                                        X += W
                                    Next
-                                   Y += H
+                                   Y += RH
                                End Sub
                     Line(Nothing)
                     While N < Rows.Count
-                        If Y + H > B.Bottom Then e.HasMorePages = True : Return
+                        If Y + Height(Rows(N)) > B.Bottom Then e.HasMorePages = True : Return
                         Line(Rows(N))
                         N += 1
                     End While

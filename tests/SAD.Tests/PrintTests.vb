@@ -16,19 +16,20 @@ Public Class PrintTests
 
     ''' <summary>
     ''' Prints a list's grid with its print button and checks that the file the PDF printer writes
-    ''' in $HOME/PDF holds the text of every cell whole.
+    ''' in $HOME/PDF holds the text of every cell whole, spaces and line breaks aside (a text wider
+    ''' than its column goes on over more lines, and pdftotext spaces small letters apart).
     ''' </summary>
     Private Shared Sub Print_Grid(ByVal DG As DataGridView, ByVal Print As ToolStripItem)
         Dim Out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(Out)
         Dim Old As New HashSet(Of String)(Directory.GetFiles(Out))
-        Dim Cells As List(Of String) = DG.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell)).Where(Function(C) C.Visible AndAlso C.FormattedValue & "" <> "").Select(Function(C) C.FormattedValue.ToString).ToList()
+        Dim Cells As List(Of String) = DG.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell)).Where(Function(C) C.Visible AndAlso C.FormattedValue & "" <> "").Select(Function(C) C.FormattedValue.ToString.Replace(" ", "")).ToList()
         Print.PerformClick()
         Dim Text As String = ""
         For i As Integer = 1 To 100
             Threading.Thread.Sleep(300)
             Dim Printed As String = Directory.GetFiles(Out).FirstOrDefault(Function(P) Not Old.Contains(P))
-            If Printed IsNot Nothing Then Text = Pdf_Text(Printed)
+            If Printed IsNot Nothing Then Text = String.Concat(Pdf_Text(Printed).Split())
             If Text <> "" AndAlso Cells.All(Function(C) Text.Contains(C)) Then Exit For
         Next
         For Each C As String In Cells
@@ -87,9 +88,12 @@ Public Class PrintTests
         ' Grid: printed on the PDF printer, every cell whole.
         Print_Grid(L.DG, L.P06)
         L.Close()
-        ' The import-licence list's grid too, with codes that differ only at their ends.
-        InsertData("CardF", "[UUID], [Date], [Text00], [Text01], [Text02], [Text03], [Text04], [Text05], [Text06], [Text08], [Text09]", "'F1', '18/12/2026', 'LIC-7781', 'Acme', '', '', '', '', '', 'ORIGINSY', ''")
-        InsertData("CardF", "[UUID], [Date], [Text00], [Text01], [Text02], [Text03], [Text04], [Text05], [Text06], [Text08], [Text09]", "'F2', '18/12/2026', 'LIC-9902', 'Acme', '', '', '', '', '', 'ORIGINSY', ''")
+        ' The import-licence list's grid too, with codes that differ only at their ends, and texts
+        ' too long for their columns even at the smallest size.
+        For Each Licence As String In {"F1', '18/12/2026', 'LIC7781LONGNUMBER99", "F2', '18/12/2026', 'LIC9902LONGNUMBER17"}
+            InsertData("CardF", "[UUID], [Date], [Text00], [Text01], [Text02], [Text03], [Text04], [Text05], [Text06], [Text08], [Text09]",
+                       "'" & Licence & "', 'Acme Trading Company Limited', 'Industrial Zone Street Aleppo', 'Wholesale Import of Textiles', 'Raw Materials for Factories', 'Quote Number Seven Hundred', 'Istanbul Export House Company', 'TURKEY', 'Mersin Port Free Zone Area'")
+        Next
         Dim Licences As New FrmAA02
         Licences.Show()
         Assert.Equal(2, Licences.DG.RowCount)
