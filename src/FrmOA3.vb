@@ -133,11 +133,16 @@ Public Class FrmOA3
             ' One open and close wraps all the deletes for the selected rows.
             Open_Net()
             For Each R1 As DataGridViewRow In DG.SelectedRows
+                ' A line that left the grid with an earlier selected line of its item is passed over.
+                If R1.DataGridView Is Nothing Then Continue For
                 ' Each selected row's UUID is deleted from Items1, and rows referencing it through
-                ' I_UUID are deleted from Items2, before the row leaves the grid.
+                ' I_UUID are deleted from Items2, before every line of that item leaves the grid.
                 DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, R1.Index).Value & "'")
                 DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, R1.Index).Value & "'")
-                R1.DataBoundItem.Row.Delete()
+                Dim UUID As Object = DG.Item(0, R1.Index).Value
+                For Each Row As DataRow In DT.Select()
+                    If Row("UUID").Equals(UUID) Then Row.Delete()
+                Next
                 Application.DoEvents()
             Next
             Me.Cursor = Cursors.Default

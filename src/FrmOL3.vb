@@ -144,10 +144,15 @@ Public Class FrmOL3
             Open_Net()
             Dim DGRow As DataGridViewRow
             For Each DGRow In DG.SelectedRows
+                ' A line that left the grid with an earlier selected line of its item is passed over.
+                If DGRow.DataGridView Is Nothing Then Continue For
                 DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, DGRow.Index).Value & "'")
                 DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, DGRow.Index).Value & "'")
 
-                DGRow.DataBoundItem.Row.Delete()
+                Dim UUID As Object = DG.Item(0, DGRow.Index).Value
+                For Each Row As DataRow In DT.Select()
+                    If Row("UUID").Equals(UUID) Then Row.Delete()
+                Next
                 Application.DoEvents()
             Next
             Cursor = Cursors.Default

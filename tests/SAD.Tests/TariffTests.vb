@@ -95,8 +95,13 @@ Public Class TariffTests
     End Sub
 
     Private Shared Sub Click(ByVal L As Form, ByVal Name As String)
-        All_Controls(L).OfType(Of ToolStrip).Select(Function(T) T.Items(Name)).First(Function(B) B IsNot Nothing).PerformClick()
+        Strip_Item(L, Name).PerformClick()
     End Sub
+
+    ''' <summary>The item Name of the form's tool and status strips.</summary>
+    Private Shared Function Strip_Item(ByVal L As Form, ByVal Name As String) As ToolStripItem
+        Return All_Controls(L).OfType(Of ToolStrip).Select(Function(T) T.Items(Name)).First(Function(B) B IsNot Nothing)
+    End Function
 
     Private Shared Function Column(ByVal DG As DataGridView, ByVal Col As Integer) As String()
         Return DG.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(Col).Value.ToString).ToArray
@@ -119,21 +124,31 @@ Public Class TariffTests
             Assert.Equal({Codes(1)}, DT.Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
             L.Close()
         Next
-        ' Commercial items: two items of one line each.
-        For Each Name As String In {"بن", "أرز"}
-            Dim UUID As String = Guid.NewGuid.ToString
-            InsertData("Items1", "[UUID], [Code], [SDesc]", "'" & UUID & "', '09', 'حبوب " & Name & "'")
-            InsertData("Items2", "[I_UUID], [Code], [Item]", "'" & UUID & "', '09.1', '" & Name & "'")
+        ' Commercial items, in the list and in the picker: deleting the first line of a two-line item,
+        ' then both lines of another, takes their lines off the screen, and nothing else; the
+        ' one-line item stays, and the count says so.
+        For Each L As Form In {New FrmOA3, New FrmOL3}
+            Dim Desc As String = "حبوب " & L.Name
+            For Each Item As String() In {({"07", "بن عربي", "بن تركي"}), ({"08", "شاي أخضر", "شاي أسود"}), ({"10", "أرز"})}
+                Dim UUID As String = Guid.NewGuid.ToString
+                InsertData("Items1", "[UUID], [Code], [SDesc]", "'" & UUID & "', '" & Item(0) & "', '" & Desc & "'")
+                For Each Name As String In Item.Skip(1)
+                    InsertData("Items2", "[I_UUID], [Code], [Item]", "'" & UUID & "', '1', '" & Name & "'")
+                Next
+            Next
+            L.Show()
+            L.Controls.Find("SDesc", True)(0).Text = Desc
+            Click(L, "P06")
+            Dim DG As DataGridView = L.Controls.Find("DG", True)(0)
+            Assert.Equal(5, DG.RowCount)
+            Delete_First(L)
+            DG.ClearSelection()
+            DG.Rows(0).Selected = True : DG.Rows(1).Selected = True
+            Click(L, "P03")
+            Assert.Equal({"أرز"}, Column(DG, 6))
+            Assert.Equal("عدد الأصناف 1", Strip_Item(L, "TQty").Text)
+            Assert.Equal({"أرز"}, Rows("SELECT [Item] FROM [Items] Where [SDesc] = '" & Desc & "'", "Items").Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
+            L.Close()
         Next
-        Dim A As New FrmOA3
-        A.Show()
-        A.SDesc.Text = "حبوب"
-        A.P06.PerformClick()
-        Dim Items As String() = Column(A.DG, 6)
-        Assert.Equal(2, Items.Length)
-        Delete_First(A)
-        Assert.Equal({Items(1)}, Column(A.DG, 6))
-        Assert.Equal({Items(1)}, Rows("SELECT [Item] FROM [Items]", "Items").Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
-        A.Close()
     End Sub
 End Class
