@@ -67,39 +67,40 @@ Public Class ClassPrinter
                                    Loop While T <> ""
                                    Return Lines
                                End Function
-                    ' Draws T in the span X..X+W over its lines: centred, or at the reading side.
-                    ' Gives the height of its lines.
-                    Dim Put = Function(T As String, Fn As Font, X As Single, W As Single, Centre As Boolean) As Single
-                                  Dim Lines As List(Of String) = Wrap(T, Fn, W)
+                    ' Draws the lines of a text in the span X..X+W: centred, or at the reading side.
+                    ' Gives their height.
+                    Dim Put = Function(Lines As List(Of String), Fn As Font, X As Single, W As Single, Centre As Boolean) As Single
                                   For I As Integer = 0 To Lines.Count - 1
                                       Dim TW As Single = G.MeasureString(Lines(I), Fn).Width
                                       G.DrawString(Lines(I), Fn, Brushes.Black, If(Centre, X + (W - TW) / 2, If(RTL, X + W - TW, X)), Y + 3 + I * Fn.GetHeight(G))
                                   Next
                                   Return Lines.Count * Fn.GetHeight(G)
                               End Function
-                    Y += Put(Header, FH, B.Left, B.Width, True) + 8
-                    ' The height of a line of cells: its cell of the most lines.
-                    Dim Height = Function(R As DataGridViewRow) Cols.Select(Function(C, I) Wrap(Text(R, C), If(R Is Nothing, FB, F), Widths(I) - 4).Count).Max() * F.GetHeight(G) + 6
-                    ' One line of cells: the column headers (Row = Nothing) or a grid row.
-                    Dim Line = Sub(R As DataGridViewRow)
-                                   Dim X As Single = B.Left, RH As Single = Height(R)
+                    Y += Put(Wrap(Header, FH, B.Width), FH, B.Left, B.Width, True) + 8
+                    ' One line of cells, the column headers (Row = Nothing) or a grid row, as high as its
+                    ' cell of the most lines; False, with nothing drawn, where it would pass the bottom.
+                    Dim Line = Function(R As DataGridViewRow) As Boolean
+                                   Dim Fn As Font = If(R Is Nothing, FB, F)
+                                   Dim Cells As List(Of String)() = Cols.Select(Function(C, J) Wrap(Text(R, C), Fn, Widths(J) - 4)).ToArray()
+                                   Dim X As Single = B.Left, RH As Single = Cells.Max(Function(L) L.Count) * F.GetHeight(G) + 6
+                                   If Y + RH > B.Bottom Then Return False
                                    For I As Integer = 0 To Cols.Count - 1
                                        Dim W As Single = Widths(I)
                                        G.DrawRectangle(Pens.Black, X, Y, W, RH)
-                                       Put(Text(R, Cols(I)), If(R Is Nothing, FB, F), X + 2, W - 4, False)
+                                       Put(Cells(I), Fn, X + 2, W - 4, False)
                                        X += W
                                    Next
                                    Y += RH
-                               End Sub
+                                   Return True
+                               End Function
                     Line(Nothing)
                     While N < Rows.Count
-                        If Y + Height(Rows(N)) > B.Bottom Then e.HasMorePages = True : Return
-                        Line(Rows(N))
+                        If Not Line(Rows(N)) Then e.HasMorePages = True : Return
                         N += 1
                     End While
                     If Y + H + 6 > B.Bottom Then e.HasMorePages = True : Return
                     Y += 6
-                    Put(Footer, FB, B.Left, B.Width, True)
+                    Put(Wrap(Footer, FB, B.Width), FB, B.Left, B.Width, True)
                 End Using
             End Sub
         Doc.Print()
