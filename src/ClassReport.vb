@@ -145,10 +145,15 @@ Public Class ClassReport
                     ' Show is non-modal, so the method returns while the preview stays open.
                     NewReport.Show()
                 End If
+                If Not NewReport.Visible Then
+                    Rpt.Close()
+                    Rpt.Dispose()
+                End If
             End If
         Catch ex As Exception
             ' Any exception from any step above, including the database calls, shows this same
             ' message.
+            ReportCon.Close()
             MsgBox("ملف التقرير غير موجود", MsgBoxStyle.Exclamation, STitle)
         Finally
             ' A preview stays open; the viewer form of any other output is done with.

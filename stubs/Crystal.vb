@@ -46,6 +46,15 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             Data = CType(DataSet, DataSet)
         End Sub
 
+        ''' <summary>Lets go of the report's data; Dispose does the same.</summary>
+        Public Sub Close()
+            Data = Nothing
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
+
         ' The report as paragraphs: its name, then per table its name and one line per row
         ' (the row's non-empty values, separated by " | ").
         Friend Function Paragraphs() As List(Of String)
