@@ -75,10 +75,9 @@ Public Class ExpExcel
                             ' via the Like wildcard patterns. Empty strings are left as plain
                             ' text.
                             If DG.Item(c, rows).Value.ToString <> "" And (DG.Columns(c).HeaderText Like "*Date*" Or DG.Columns(c).HeaderText Like "*تاريخ*") Then
-                                ' The value is parsed, formatted as dd/MM/yyyy, and parsed again.
-                                ' GetDateTimeFormats then turns it into an array of strings for
-                                ' the current culture.
-                                S.Cells(i, j) = Convert.ToDateTime(Format(CDate(DG.Item(c, rows).Value.ToString), "dd/MM/yyyy")).GetDateTimeFormats(System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat)
+                                ' The value is parsed with the current culture and written to
+                                ' the cell as a date.
+                                S.Cells(i, j) = CDate(DG.Item(c, rows).Value.ToString)
                             Else
                                 S.Cells(i, j) = DG.Item(c, rows).Value.ToString
                             End If
@@ -95,7 +94,7 @@ Public Class ExpExcel
             If i Mod 65500 = 0 Then
                 i = 0
                 NSheet += 1
-                S = App.Worksheets(NSheet)
+                S = CType(W.Worksheets.Add(After:=S), Excel.Worksheet)
             End If
 
             'Return column to (1) [A]. So that it start writing at next row
@@ -109,7 +108,6 @@ Public Class ExpExcel
 
         Me.Cursor = Cursors.Default
         App.Visible = True
-        App.Quit()
         App = Nothing
         S = Nothing
         Me.Close()
@@ -253,14 +251,17 @@ Public Class ExpExcel
 
         Refresh()
 
-        ' FilterIndex 1 saves in Excel's default format. Any other choice passes xlExcel5.
+        Err.Clear()
+        ' FilterIndex 1 saves in Excel's default format. Any other choice passes xlExcel8.
         If FrmMain.SaveFileDialog1.FilterIndex = 1 Then
             oSheet.SaveAs(FrmMain.SaveFileDialog1.FileName, , , , , , , , , , , )
 
         Else
             'old file style with choice
-            oSheet.SaveAs(FrmMain.SaveFileDialog1.FileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel5)
+            oSheet.SaveAs(FrmMain.SaveFileDialog1.FileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
         End If
+        Dim saveFailed As Boolean = Err.Number <> 0
+        Dim saveError As String = Err.Description
 
         ' Passing True saves changes on close.
         oSheet.Close(True, , )
@@ -269,7 +270,11 @@ Public Class ExpExcel
 
         oApp.Quit()
 
-        MsgBox("تمت عملية التصدير بنجاح", MsgBoxStyle.OkOnly, STitle)
+        If saveFailed Then
+            MsgBox(saveError, MsgBoxStyle.Critical, STitle)
+        Else
+            MsgBox("تمت عملية التصدير بنجاح", MsgBoxStyle.OkOnly, STitle)
+        End If
 
         oApp = Nothing
         GC.Collect()

@@ -1,9 +1,10 @@
 ' Stand-in for Microsoft Excel (the host program the code drives through the interop types of
 ' Microsoft.Office.Interop.Excel and, late-bound, through CreateObject("Excel.Application")):
 ' the members ExpExcel and FrmExcel call. Workbooks are kept in memory (cell values and the bold /
-' colour of a cell's font); SaveAs writes a real .xlsx, or .xls with xlExcel5, and Workbooks.Open
-' reads either, both through NPOI. A string put into a cell that reads as a number is stored as
-' a number, as Excel does with what it is given.
+' colour of a cell's font); SaveAs writes a real .xlsx, or .xls with xlExcel5 or xlExcel8, and
+' Workbooks.Open reads either, both through NPOI. A string put into a cell that reads as a number
+' is stored as a number, as Excel does with what it is given. Making Excel visible stands for
+' showing its workbooks to the user: it offers to save each changed one.
 Imports System.Globalization
 Imports System.Runtime.InteropServices
 Imports NPOI.SS.UserModel
@@ -12,11 +13,12 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
     Public Enum XlFileFormat
         xlExcel5 = 39
+        xlExcel8 = 56
     End Enum
 
     <ProgId("Excel.Application")>
     Public Class Application
-        Public Property Visible As Boolean
+        Private Shown As Boolean
         Public ReadOnly Property Workbooks As New Workbooks
 
         ''' <summary>The sheets of the active (last added or opened) workbook.</summary>
@@ -26,14 +28,27 @@ Namespace Global.Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>Closes every workbook; a visible Excel first asks whether to save each changed one.</summary>
+        ''' <summary>A visible Excel shows its workbooks to the user: here it asks whether to save each changed one.</summary>
+        Public Property Visible As Boolean
+            Get
+                Return Shown
+            End Get
+            Set(V As Boolean)
+                Shown = V
+                If Not V Then Return
+                For Each W In Workbooks.List.Where(Function(B) Not B.Saved).ToArray
+                    If MsgBox("هل تريد حفظ التغييرات في " & W.Name & "؟", MsgBoxStyle.YesNo, "Excel") = MsgBoxResult.Yes Then
+                        Using D As New Global.System.Windows.Forms.SaveFileDialog With {.Filter = "Excel Workbook (*.xlsx)|*.xlsx|Excel 97-2003 Workbook (*.xls)|*.xls", .FileName = W.Name}
+                            If D.ShowDialog() = Global.System.Windows.Forms.DialogResult.OK Then W.SaveAs(D.FileName, If(D.FilterIndex = 2, CObj(XlFileFormat.xlExcel8), Nothing))
+                        End Using
+                    End If
+                Next
+            End Set
+        End Property
+
+        ''' <summary>Closes every workbook.</summary>
         Public Sub Quit()
             For Each W In Workbooks.List.ToArray
-                If Visible AndAlso Not W.Saved AndAlso MsgBox("هل تريد حفظ التغييرات في " & W.Name & "؟", MsgBoxStyle.YesNo, "Excel") = MsgBoxResult.Yes Then
-                    Using D As New Global.System.Windows.Forms.SaveFileDialog With {.Filter = "Excel Workbook (*.xlsx)|*.xlsx|Excel 97-2003 Workbook (*.xls)|*.xls", .FileName = W.Name}
-                        If D.ShowDialog() = Global.System.Windows.Forms.DialogResult.OK Then W.SaveAs(D.FileName, If(D.FilterIndex = 2, CObj(XlFileFormat.xlExcel5), Nothing))
-                    End Using
-                End If
                 W.Close(False)
             Next
         End Sub
@@ -84,9 +99,9 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Friend Saved, Xls As Boolean
         Public ReadOnly Property Worksheets As New Sheets
 
-        ''' <summary>Writes the workbook: .xls (BIFF) when the first option (FileFormat) is xlExcel5, otherwise .xlsx.</summary>
+        ''' <summary>Writes the workbook: .xls (BIFF) when the first option (FileFormat) is xlExcel5 or xlExcel8, otherwise .xlsx.</summary>
         Public Sub SaveAs(Filename As Object, ParamArray Options() As Object)
-            Xls = Options.Length > 0 AndAlso (TypeOf Options(0) Is XlFileFormat OrElse TypeOf Options(0) Is Integer) AndAlso CInt(Options(0)) = XlFileFormat.xlExcel5
+            Xls = Options.Length > 0 AndAlso (TypeOf Options(0) Is XlFileFormat OrElse TypeOf Options(0) Is Integer) AndAlso (CInt(Options(0)) = XlFileFormat.xlExcel5 OrElse CInt(Options(0)) = XlFileFormat.xlExcel8)
             Dim Book As IWorkbook = If(Xls, New NPOI.HSSF.UserModel.HSSFWorkbook, CType(New NPOI.XSSF.UserModel.XSSFWorkbook, IWorkbook))
             Dim Styles As New Dictionary(Of String, ICellStyle)
             For Each S In Worksheets.List
@@ -99,6 +114,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
                         C.SetCellValue(CDbl(V))
                     ElseIf TypeOf V Is Boolean Then
                         C.SetCellValue(CBool(V))
+                    ElseIf TypeOf V Is Date Then
+                        C.SetCellValue(CDate(V))
+                        If Not Styles.ContainsKey("Date") Then Styles("Date") = Book.CreateCellStyle() : Styles("Date").DataFormat = Book.CreateDataFormat().GetFormat("dd/mm/yyyy")
+                        C.CellStyle = Styles("Date")
                     ElseIf V IsNot Nothing Then
                         C.SetCellValue(V.ToString)
                     End If
@@ -122,7 +141,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
         ''' <summary>The first option (SaveChanges) True saves a changed workbook that has a file, in its format.</summary>
         Public Sub Close(ParamArray Options() As Object)
-            If Options.Length > 0 AndAlso TypeOf Options(0) Is Boolean AndAlso CBool(Options(0)) AndAlso Not Saved AndAlso Path <> "" Then SaveAs(Path, If(Xls, CObj(XlFileFormat.xlExcel5), Nothing))
+            If Options.Length > 0 AndAlso TypeOf Options(0) Is Boolean AndAlso CBool(Options(0)) AndAlso Not Saved AndAlso Path <> "" Then SaveAs(Path, If(Xls, CObj(XlFileFormat.xlExcel8), Nothing))
             Parent.List.Remove(Me)
         End Sub
     End Class
@@ -135,6 +154,13 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 Return List(Index - 1)
             End Get
         End Property
+
+        ''' <summary>A new sheet placed after the one given.</summary>
+        Public Function Add(Optional After As Object = Nothing) As Object
+            Dim S As New Worksheet With {.Book = List(0).Book, .Name = "Sheet" & (List.Count + 1)}
+            List.Insert(List.IndexOf(CType(After, Worksheet)) + 1, S)
+            Return S
+        End Function
     End Class
 
     Friend Class CellData
@@ -233,7 +259,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
                             End If
                         End If
                         If TypeOf X Is String AndAlso Double.TryParse(X, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, D) Then X = D
-                        If X IsNot Nothing AndAlso Not TypeOf X Is Double AndAlso Not TypeOf X Is Boolean Then X = X.ToString
+                        If X IsNot Nothing AndAlso Not TypeOf X Is Double AndAlso Not TypeOf X Is Boolean AndAlso Not TypeOf X Is Date Then X = X.ToString
                         Sheet.Cell(r, c).Value = If("".Equals(X), Nothing, X)
                     Next
                 Next
