@@ -100,11 +100,10 @@ Partial Public Class FrmAM01
             Read_To_DataSet("SELECT * FROM Card_B Where B_UUID = '" & UUID.Replace("'", "''") & "' And [F3201] > 1 Order By [F3201]", "Card_B", DS)
 
         End If
-        ' Pages is the CardB row count divided by three, plus one, rounded by CInt. For example, 3
-        ' rows give 1 + 1 = 2, 4 rows give 2.333 which rounds to 2, and 5 rows give 2.667 which
-        ' rounds to 3. Because Count / 3 only has the fractional parts .0, .333 or .667, no value
-        ' falls exactly on a half.
-        Pages = CInt((DS.Tables("CardB").Rows.Count / 3) + 1)
+        ' Pages is the CardB row count divided by three, rounded up, plus one. For example, 3
+        ' rows give 1 + 1 = 2, 4 rows give 2 + 1 = 3, and 7 rows give 3 + 1 = 4, so every
+        ' detail row falls on a reachable page.
+        Pages = CInt(Math.Ceiling(DS.Tables("CardB").Rows.Count / 3) + 1)
         ' Must come before DS.Clear, since it reads rows 0 to 2 of CardB and Card_B from DS.
         Read_From_CardB()
 
@@ -122,10 +121,15 @@ Partial Public Class FrmAM01
     ''' into T0301 and T0302. It reads only DS, so it relies on the caller having filled DS first.
     ''' </summary>
     Private Sub Read_From_CardB()
-        ' Each row index that a table lacks makes its lines fail, and they are skipped one by one.
-        ' A table with two rows therefore fills the _1 and _2 boxes and leaves every _3 box
-        ' holding its previous text.
         On Error Resume Next
+        ' Blank in-memory rows bring each detail table up to three rows, so unused slots show
+        ' empty boxes. The callers' DS.Clear removes them again.
+        For i As Integer = DS.Tables("CardB").Rows.Count To 2
+            DS.Tables("CardB").Rows.Add(DS.Tables("CardB").NewRow())
+        Next
+        For i As Integer = DS.Tables("Card_B").Rows.Count To 2
+            DS.Tables("Card_B").Rows.Add(DS.Tables("Card_B").NewRow())
+        Next
         T0301.Text = Pages
         T0302.Text = Page
         ' Row index 0 feeds the _1 boxes. Boxes whose name starts with F_ read the same column
