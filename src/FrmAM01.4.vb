@@ -12,7 +12,7 @@ Partial Public Class FrmAM01
     ''' back through ReportCon for the report.
     ''' </summary>
     Private Sub CmdPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdPrint1.Click, CmdPrint2.Click
-        On Error Resume Next
+        On Error GoTo PrintError
         Dim RS As New ADODB.Recordset
         ' An open dbTemp connection is closed first, so Open below does not fail on a connection
         ' left open by an earlier run.
@@ -25,6 +25,8 @@ Partial Public Class FrmAM01
         dbTemp.Execute("Delete * From [Card_A]")
         dbTemp.Execute("Delete * From [Card_B]")
         dbTemp.Execute("Delete * From [Constants]")
+        ' From here a missing row or group member is skipped, as the copies below expect.
+        On Error Resume Next
         Read_To_DataSet("SELECT * FROM [CardA] Where [UUID] = '" & Replace(UUID, "'", "''") & "'", "CardA", DS)
         Read_To_DataSet("SELECT * FROM [Card_A] Where A_UUID = '" & Replace(UUID, "'", "''") & "'", "Card_A", DS)
         ' The header is written only when the declaration has a CardA row. The Card_A reads below
@@ -200,6 +202,7 @@ Partial Public Class FrmAM01
         DS.Clear()
         ' Only CardA and CardB are loaded for the report. Card_A and Card_B were used solely as
         ' sources for the copied "A" columns.
+        On Error GoTo PrintError
         ReportCon.Open()
         DataReportAdapter = New OleDbDataAdapter("SELECT * FROM [CardA]", ReportCon)
         DataReportAdapter.Fill(DataReportSet, "CardA")
@@ -210,6 +213,13 @@ Partial Public Class FrmAM01
         ' second time.
         ClassReport.Print_Crystal(DataReportSet, 2, False)
         DataReportSet.Clear()
+        Exit Sub
+PrintError:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+        If RS.State = 1 Then RS.Close()
+        If dbTemp.State = 1 Then dbTemp.Close()
+        If ReportCon.State = 1 Then ReportCon.Close()
+        DS.Clear()
     End Sub
 
     ''' <summary>
