@@ -25,11 +25,11 @@ Partial Public Class FrmAM01
         ' Nothing is removed unless the user answers Yes to the confirmation prompt.
         If MsgBox("هل أنت متأكد من الحذف ؟", MsgBoxStyle.Critical + vbYesNo, STitle) = MsgBoxResult.Yes Then
             'بدأ تحديث التعديلات إلى السجل الذي يليه   'قيمة الفقرة 
-            DeleteData("CardB", " Where B_UUID = '" & UUID & "' And [Code] = 1" & " And [F3201] >= " & Val(F3201_1.Text) & " And [F3201] <= " & Val(F3201_3.Text))
+            DeleteData("CardB", " Where B_UUID = '" & UUID & "' And [Code] = 1" & " And [F3201] >= " & Val(F3201_1.Text) & " And [F3201] <= " & Max(Val(F3201_1.Text), Max(Val(F3201_2.Text), Val(F3201_3.Text))))
             ' The three deletes remove every item numbered from the first to the last item on the
             ' page; only the CardB delete also requires Code = 1.
-            DeleteData("Card_B", " Where B_UUID = '" & UUID & "' And  [F3201] >= " & Val(F3201_1.Text) & " And [F3201] <= " & Val(F3201_3.Text))
-            DeleteData("Card_C", " Where C_UUID = '" & UUID & "' And F3201 >= " & Val(F3201_1.Text) & " And F3201 <= " & Val(F3201_3.Text))
+            DeleteData("Card_B", " Where B_UUID = '" & UUID & "' And  [F3201] >= " & Val(F3201_1.Text) & " And [F3201] <= " & Max(Val(F3201_1.Text), Max(Val(F3201_2.Text), Val(F3201_3.Text))))
+            DeleteData("Card_C", " Where C_UUID = '" & UUID & "' And F3201 >= " & Val(F3201_1.Text) & " And F3201 <= " & Max(Val(F3201_1.Text), Max(Val(F3201_2.Text), Val(F3201_3.Text))))
 
             ' Only items numbered above 1 are read back, so item 1 is never deleted or renumbered
             ' here.
@@ -43,9 +43,10 @@ Partial Public Class FrmAM01
                     Dim I_R As Integer = DS.Tables("CardB").Rows(i).Item("F3201").ToString
                     ' Example: if items 2 to 7 existed and 2, 3 and 4 were deleted, then 5, 6 and
                     ' 7 become 2, 3 and 4. In ascending order the new number is never above the
-                    ' old one, so no unprocessed row already holds it. Card_C is not renumbered.
+                    ' old one, so no unprocessed row already holds it. Card_C follows the same numbers.
                     UpDateData("CardB", "[F3201] = " & i + 2, " Where [B_UUID] = '" & UUID & "' And [F3201] = " & I_R)
                     UpDateData("Card_B", "[F3201] = " & i + 2, " Where [B_UUID] = '" & UUID & "' And [F3201] = " & I_R)
+                    UpDateData("Card_C", "[F3201] = " & i + 2, " Where [C_UUID] = '" & UUID & "' And [F3201] = " & I_R)
                 Next
 
                 ' DS is refilled with the renumbered rows from both tables before the page is
@@ -54,7 +55,7 @@ Partial Public Class FrmAM01
                 Read_To_DataSet("SELECT * FROM Card_B Where B_UUID = '" & UUID & "' And [F3201] > 1 Order By [F3201]", "Card_B", DS)
                 'نهاية تحديث التعديلات إلى السجل الذي يليه                'قيمة الفقرة 
 
-                Pages = DS.Tables("CardB").Rows.Count / 3 + 1
+                Pages = Ceiling(DS.Tables("CardB").Rows.Count / 3) + 1
                 ' Reloading starts again at page 2, whatever page was showing.
                 Page = 2
                 Read_From_CardB()
@@ -260,9 +261,9 @@ Partial Public Class FrmAM01
         ' agree.
         RATE_F0108 = (Pub_F22A8 + Pub_F2212 + Pub_F2216 + Pub_F2220 - Pub_F2224) / Pub_F22A1 + Pub_F22A3
         F4601_1.Text = RATE_F0108
-        ' The rate is first written to the field, then read back with Val and multiplied by the
+        ' The rate is first written to the field, then multiplied directly by the
         ' invoice amount.
-        F4601_1.Text = Int_Rod(Val(F4601_1.Text) * Val(F4201_1.Text))
+        F4601_1.Text = Int_Rod(RATE_F0108 * Val(F4201_1.Text))
         ' When Pub_F0102 is "EX", F4702 keeps whatever was entered instead of taking the local
         ' value.
         If Pub_F0102 <> "EX" Then
@@ -315,7 +316,7 @@ Partial Public Class FrmAM01
         Dim RATE_F0108 As Double
         RATE_F0108 = (Pub_F22A8 + Pub_F2212 + Pub_F2216 + Pub_F2220 - Pub_F2224) / Pub_F22A1 + Pub_F22A3
         F4601_2.Text = RATE_F0108
-        F4601_2.Text = Int_Rod(Val(F4601_2.Text) * Val(F4201_2.Text))
+        F4601_2.Text = Int_Rod(RATE_F0108 * Val(F4201_2.Text))
         If Pub_F0102 <> "EX" Then
             F4702_2.Text = F4601_2.Text
         End If
@@ -359,7 +360,7 @@ Partial Public Class FrmAM01
         Dim RATE_F0108 As Double
         RATE_F0108 = (Pub_F22A8 + Pub_F2212 + Pub_F2216 + Pub_F2220 - Pub_F2224) / Pub_F22A1 + Pub_F22A3
         F4601_3.Text = RATE_F0108
-        F4601_3.Text = Int_Rod(Val(F4601_3.Text) * Val(F4201_3.Text))
+        F4601_3.Text = Int_Rod(RATE_F0108 * Val(F4201_3.Text))
         If Pub_F0102 <> "EX" Then
             F4702_3.Text = F4601_3.Text
         End If
