@@ -101,6 +101,7 @@ Partial Public Class FrmAM01
                         ' this pick's row at Rows(0).
                         DS.Clear()
                     End If
+                    frm.Dispose()
                 End If
             End If
         End If
@@ -265,6 +266,7 @@ Partial Public Class FrmAM01
                         ' 2's row from showing up in another set's next lookup.
                         DS.Clear()
                     End If
+                    frm.Dispose()
                 End If
             End If
         End If
@@ -425,6 +427,7 @@ Partial Public Class FrmAM01
                         ' CardB row matched.
                         DS.Clear()
                     End If
+                    frm.Dispose()
                 End If
             End If
         End If
