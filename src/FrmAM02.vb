@@ -94,16 +94,16 @@ Public Class FrmAM02
         On Error Resume Next
         ' Enter (13) and Escape (27) never open the editor.
         If Not (Asc(KeyCode) = 13) And Not (Asc(KeyCode) = 27) Then
-            ' F2 arrives as Chr(113), so it opens the editor with the cell's existing text; any
+            ' F2 arrives as Chr(0), so it opens the editor with the cell's existing text; any
             ' other key opens it empty and replays that key into it.
-            If Asc(KeyCode) = 113 Then
+            If Asc(KeyCode) = 0 Then
                 Call Activation_Item()
                 Text1.Text = DG.Item(Col, Row).Value
                 SendKeys.Send("{End}")
             Else
                 Call Activation_Item()
                 Text1.Text = ""
-                SendKeys.Send(KeyCode)
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -145,6 +145,7 @@ Public Class FrmAM02
     End Sub
 
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         Open_Net()
 
         Call SS_Save()
@@ -291,7 +292,7 @@ Public Class FrmAM02
         On Error Resume Next
         If DG.RowCount > 0 Then
             If e.KeyCode = Keys.F2 Then
-                Call pEditGrid(Chr(e.KeyCode), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
+                Call pEditGrid(Chr(0), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
 
             ElseIf e.KeyCode = Keys.F3 And DG.CurrentCell.RowIndex > 0 Then
                 ' F3 copies the value from the cell above, and F8 deletes the current row; both
