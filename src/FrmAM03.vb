@@ -32,6 +32,8 @@ Public Class FrmAM03
     ''' the user clicks away.
     ''' </summary>
     Private bDoNotEdit As Boolean = False
+    ' True only while DG_KeyDown passes the F2 key to pEditGrid.
+    Private bKeyF2 As Boolean = False
     Private Ok As Boolean
     ''' <summary>
     ''' Edit permission from New_Edit(0); even with changes, Save stays disabled when this is False.
@@ -272,16 +274,19 @@ Public Class FrmAM03
         On Error Resume Next
         With DG
             If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-                If Asc(KeyCode) = 113 Then
+                Dim bWasChanged As Boolean = IsChanged
+                If Asc(KeyCode) = 113 And bKeyF2 Then
                     Call Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
+                    IsChanged = bWasChanged : Call Majed()
                     SendKeys.Send("{End}")
                 Else
-                    ' Any other character opens an empty editor and is replayed with SendKeys, so
-                    ' it lands in Text1, which now has focus, as the first typed character.
+                    ' Any other character opens an empty editor and is put into Text1 as the first
+                    ' typed character.
                     Call Activation_Item(2)
                     Text1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    IsChanged = bWasChanged : Call Majed()
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If
@@ -301,10 +306,12 @@ Public Class FrmAM03
     ''' Replaces the declaration's lines wholesale: all CardG rows for UUID are deleted, then each
     ''' grid row with a non-empty description is inserted with NumP renumbered from 1. Example:
     ''' descriptions in rows 0, 2 and 5 save as NumP 1, 2 and 3, and the blank rows are dropped. A
-    ''' failing statement is skipped and the loop goes on.
+    ''' failing statement is skipped and the loop goes on; the first failing insert is shown and
+    ''' clears Ok.
     ''' </summary>
     Private Sub SS_Save()
         On Error Resume Next
+        Ok = True
         Me.Cursor = Cursors.WaitCursor
         DeleteData("CardG", " Where [G_UUID] = '" & Replace(UUID, "'", "''") & "'")
         With DG
@@ -332,6 +339,10 @@ Public Class FrmAM03
                                Val(.Item(4, iRow).Value) & ", '" & _
                                Replace(.Item(5, iRow).Value & "", "'", "''") & "', '" & _
                                Replace(.Item(3, iRow).Value & "", "'", "''") & "'")
+                    If Err.Number <> 0 Then
+                        If Ok Then MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
+                        Ok = False : Err.Clear()
+                    End If
                     NumP += 1
                 End If
             Next
@@ -339,16 +350,18 @@ Public Class FrmAM03
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
-    ''' Opens the connection, saves and marks Is_Save(0). It then reloads so the grid shows exactly
+    ''' Opens the connection, saves and, when every line was written, marks Is_Save(0). It then reloads so the grid shows exactly
     ''' what was stored (blank rows gone, 50 fresh ones below) before IsChanged is cleared.
     ''' </summary>
     Private Sub S_Save()
         Open_Net()
         Call SS_Save()
-        Is_Save(0) = True
-        Call Ref()
-        IsChanged = False
-        Call Majed()
+        If Ok Then
+            Is_Save(0) = True
+            Call Ref()
+            IsChanged = False
+            Call Majed()
+        End If
         Close_Net()
     End Sub
     ''' <summary>
@@ -482,7 +495,7 @@ Public Class FrmAM03
                 Else
                     i = .CurrentRow.Index
                 End If
-                For n As Integer = 0 To fExcel.DG.RowCount
+                For n As Integer = 0 To fExcel.DG.RowCount - 1
                     If .RowCount = 0 Then
                         .Rows.Insert(0)
                     Else
@@ -590,7 +603,7 @@ Public Class FrmAM03
                     For iC = iC To .ColumnCount - 1
                         If Not .Columns(iC).Visible Then Continue For
                         Ok = InStr(.Rows(iR).Cells(iC).FormattedValue, SFind) <> 0
-                        If Ok Then .Rows(iR).Cells(iC).Selected = True : .Focus() : Exit Sub
+                        If Ok Then .CurrentCell = .Rows(iR).Cells(iC) : .Focus() : Exit Sub
                     Next
                     iC = 0
                 Next
@@ -672,7 +685,9 @@ Public Class FrmAM03
         If DG.RowCount > 0 Then
             With DG
                 If e.KeyCode = Keys.F2 Then
+                    bKeyF2 = True
                     Call pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    bKeyF2 = False
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value = .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index - 1).Value
                     Call SomethingChanged()
