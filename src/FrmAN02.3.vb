@@ -213,7 +213,7 @@ Partial Public Class FrmAN02
             ' never saved prints with an empty CardF table.
             Add_To_Other_File("CardF", 0, DS, rs, 0)
         End If
-        rs.Close()
+        If rs.State = 1 Then rs.Close()
         dbTemp.Close()
         DS.Clear()
         ReportCon.Open()
@@ -548,6 +548,7 @@ Partial Public Class FrmAN02
         ' Ok stays false when Previous or Next is pressed at the end of the list, so the card is
         ' not reloaded.
         Ok = False
+        Dim OldIndex As Integer = Id_Number.SelectedIndex
         If sender.Name = "MoveFirst" Then
             Id_Number.SelectedIndex = 0
             Ok = True
@@ -564,6 +565,12 @@ Partial Public Class FrmAN02
         ElseIf sender.Name = "MoveLast" Then
             Id_Number.SelectedIndex = Id_Number.Items.Count - 1
             Ok = True
+        End If
+
+        If Ok And CmdSave.Enabled And Users_Check(0) Then
+            T_NumRec = MsgBox("هل تريد الحفظ قبل الانتقال إلى بطاقة أخرى ؟", vbQuestion + vbYesNoCancel, STitle)
+            If T_NumRec = 6 Then S_Save()
+            If T_NumRec = 2 Or Not Ok Then Id_Number.SelectedIndex = OldIndex : Exit Sub
         End If
 
         If Ok Then
