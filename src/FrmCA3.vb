@@ -123,22 +123,22 @@ Public Class FrmCA3
     End Sub
 
     ''' <summary>
-    ''' Enter (13) and Escape (27) open nothing. Code 113, the value of Keys.F2 passed from
+    ''' Enter (13) and Escape (27) open nothing. Code 0, passed for F2 from
     ''' DG1_KeyDown, opens Text1 with the cell's value. Any other character opens it empty and
-    ''' replays the key through SendKeys so it lands in Text1, then moves the caret to the end.
+    ''' puts the key into Text1, then moves the caret to the end.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         On Error Resume Next
 
         If Not Asc(KeyCode) = 13 And Not Asc(KeyCode) = 27 Then
-            If Asc(KeyCode) = 113 Then
+            If Asc(KeyCode) = 0 Then
                 Activation_Item(2)
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
             Else
                 Activation_Item(2)
                 Text1.Text = ""
-                SendKeys.Send(KeyCode)
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -171,6 +171,7 @@ Public Class FrmCA3
     Private Sub S_Save()
         On Error Resume Next
         Dim I As Integer
+        Dim Failed As Boolean = False
         Open_Net()
 
         DeleteData("Card4", "")
@@ -178,10 +179,11 @@ Public Class FrmCA3
             For I = 0 To .RowCount - 1
                 If .Item(1, I).Value <> "" Then
                     InsertData("Card4", "[T], [RT], [RT1]", "'" & Replace(CStr(.Item(1, I).Value), "'", "''") & "', '" & Replace(CStr(.Item(0, I).Value), "'", "''") & "', '" & Replace(CStr(.Item(2, I).Value), "'", "''") & "'")
+                    If Err.Number <> 0 Then Failed = True
                 End If
             Next
         End With
-        IsChanged = False
+        If Not Failed Then IsChanged = False
         Majed()
         Close_Net()
     End Sub
@@ -312,7 +314,7 @@ Public Class FrmCA3
         With DG1
             If .RowCount > 0 Then
                 If e.KeyCode = Keys.F2 Then
-                    pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     ' F3 copies the value from the same column one row up, so it is skipped on row
                     ' 0.
