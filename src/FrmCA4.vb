@@ -102,20 +102,20 @@ Public Class FrmCA4
     End Sub
     ''' <summary>
     ''' Enter and Escape open nothing; F2 opens Text1 with the cell's value, any other key opens it
-    ''' empty and replays the key, and {End} puts the caret after the text.
+    ''' empty and puts the key in, and {End} puts the caret after the text.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         On Error Resume Next
         With DG1
             If Asc(KeyCode) <> Keys.Enter And Asc(KeyCode) <> Keys.Escape Then
-                If Asc(KeyCode) = Keys.F2 Then
+                If Asc(KeyCode) = 0 Then
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
                 Else
                     Activation_Item(2)
                     Text1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If
@@ -139,7 +139,7 @@ Public Class FrmCA4
 #End Region
 #Region " Save + Creat New + Exit "
     Private Sub S_Save()
-        On Error Resume Next
+        On Error GoTo SaveFailed
         MdlConnection.Open_Net()
         '-----------------
         Module01.DeleteData("Card2", "")
@@ -153,7 +153,14 @@ Public Class FrmCA4
         '----------------
         IsChanged = False
         Majed()
+SaveDone:
+        On Error Resume Next
         MdlConnection.Close_Net()
+        Exit Sub
+SaveFailed:
+        Ok = False
+        MsgBox(Err.Description, VB.vbCritical, MdlConnection.STitle)
+        Resume SaveDone
     End Sub
 #End Region
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
@@ -242,7 +249,7 @@ Public Class FrmCA4
         With DG1
             If .RowCount > 0 Then
                 If e.KeyCode = Keys.F2 Then
-                    pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     ' F3 copies the value from the row above into the current cell; it does not
                     ' apply on row 0.
