@@ -33,6 +33,7 @@ Public Class FrmCA5
     ''' True while the overlay is open, so a click elsewhere first commits the pending text.
     ''' </summary>
     Dim bDoNotEdit As Boolean = False
+    Dim bF2Edit As Boolean = False
     Private Sub DG_Size()
         On Error Resume Next
 
@@ -121,10 +122,10 @@ Public Class FrmCA5
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         On Error Resume Next
         With DG1
-            ' Chr 13 and 27 (Enter and Escape) never open the editor; Chr 113 is the F2 key code
-            ' passed by DG1_KeyDown.
+            ' Chr 13 and 27 (Enter and Escape) never open the editor; bF2Edit is true only while
+            ' DG1_KeyDown passes the F2 key.
             If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-                If Asc(KeyCode) = 113 Then 'F2
+                If bF2Edit Then 'F2
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
@@ -133,7 +134,7 @@ Public Class FrmCA5
                     Text1.Text = ""
                     ' The overlay is cleared, and the typed character is sent to it so the key
                     ' that started the edit is not lost.
-                    SendKeys.Send(KeyCode)
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If
@@ -173,7 +174,12 @@ Public Class FrmCA5
                 End If
             Next
         End With
-        IsChanged = False
+        If Err.Number = 0 Then
+            IsChanged = False
+        Else
+            Ok = False
+            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
+        End If
         Majed()
         Close_Net()
     End Sub
@@ -292,7 +298,9 @@ Public Class FrmCA5
         With DG1
             If .RowCount > 0 Then
                 If e.KeyCode = Keys.F2 Then
+                    bF2Edit = True
                     Call pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    bF2Edit = False
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     ' F3 copies the value of the cell directly above; row 0 is excluded because it
                     ' has no row above it.
