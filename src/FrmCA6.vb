@@ -103,18 +103,21 @@ Public Class FrmCA6
         On Error Resume Next
         ' Enter (13) and Escape (27) never start an edit.
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-            ' 113 is the value Keys.F2 has when DG1_KeyDown passes it as Chr(e.KeyCode); it opens
-            ' the editor holding the cell's current text.
-            If Asc(KeyCode) = 113 Then
+            ' DG1_KeyDown passes Chr(0) for F2; it opens the editor holding the cell's current
+            ' text.
+            If Asc(KeyCode) = 0 Then
                 Activation_Item(2)
+                Dim WasChanged As Boolean = IsChanged
                 Text1.Text = DG1.Item(Col, Row).Value
+                IsChanged = WasChanged
+                Majed()
                 SendKeys.Send("{End}")
             Else
                 Activation_Item(2)
                 Text1.Text = ""
                 ' Any other character starts an empty editor and is sent on as a keystroke,
                 ' landing in the now focused box, so it becomes the first character typed.
-                SendKeys.Send(KeyCode)
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -274,7 +277,7 @@ Public Class FrmCA6
         With DG1
             If .RowCount > 0 Then
                 If e.KeyCode = Keys.F2 Then
-                    pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     ' F3 copies the value from the row above into the current cell; the first row
                     ' has nothing above it.
