@@ -127,18 +127,17 @@ Public Class FrmCA7
         On Error Resume Next
         'Text1
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-            ' 113 is the value DG1_KeyDown passes for F2, which opens the editor with the cell's
+            ' 0 is the value DG1_KeyDown passes for F2, which opens the editor with the cell's
             ' current text.
-            If Asc(KeyCode) = 113 Then 'F2
+            If Asc(KeyCode) = 0 Then 'F2
                 Activation_Item(2)
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
             Else
                 Activation_Item(2)
                 Text1.Text = ""
-                ' Sends the keystroke that started the edit again, so it becomes the first
-                ' character typed in Text1.
-                SendKeys.Send(KeyCode)
+                ' The keystroke that started the edit becomes the first character typed in Text1.
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -294,7 +293,7 @@ Public Class FrmCA7
 
         If (DG1.RowCount > 0) Then
             If e.KeyCode = Keys.F2 Then
-                pEditGrid(Chr(e.KeyCode), DG1.CurrentCell.ColumnIndex, DG1.CurrentCell.RowIndex)
+                pEditGrid(Chr(0), DG1.CurrentCell.ColumnIndex, DG1.CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And DG1.CurrentCell.RowIndex > 0 Then
                 DG1.Item(DG1.CurrentCell.ColumnIndex, DG1.CurrentRow.Index).Value = DG1.Item(DG1.CurrentCell.ColumnIndex, DG1.CurrentRow.Index - 1).Value
                 SomethingChanged()
