@@ -123,18 +123,21 @@ Public Class FrmCA8
         On Error Resume Next
         ' Enter (13) and Escape (27) never open the overlay.
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-            If Asc(KeyCode) = 113 Then
+            If Asc(KeyCode) = 0 Then
                 Call Activation_Item(2)
                 ' F2 opens the overlay with the cell's current value and puts the caret at the
                 ' end.
+                Dim WasChanged As Boolean = IsChanged
                 Me.Text1.Text = DG1.Item(Col, Row).Value
+                IsChanged = WasChanged
+                Call Majed()
                 SendKeys.Send("{End}")
             Else
                 Call Activation_Item(2)
                 Me.Text1.Text = ""
-                ' Any other character opens an empty overlay and replays the key into it, so the
+                ' Any other character opens an empty overlay and puts the key into it, so the
                 ' typed character becomes the first one of the new value.
-                SendKeys.Send(KeyCode)
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -161,7 +164,9 @@ Public Class FrmCA8
         On Error Resume Next
         Call Open_Net()
         '=====================================
+        Dim SaveFailed As Boolean = False
         Call DeleteData("Card3", "")
+        If Err.Number <> 0 Then SaveFailed = True
         With DG1
             For i As Integer = 0 To .RowCount - 1
                 ' Rows with an empty description are not written, even when they have a code; this
@@ -170,10 +175,12 @@ Public Class FrmCA8
                     ' Single quotes are doubled so they stay inside the SQL literals; for example
                     ' O'Neil is sent as O''Neil.
                     Call InsertData("Card3", "[T], [RT]", ("'" & Replace(CStr(.Item(1, i).Value), "'", "''") & "', '" & Replace(CStr(.Item(0, i).Value), "'", "''") & "'"))
+                    If Err.Number <> 0 Then SaveFailed = True
                 End If
             Next i
         End With
-        IsChanged = False
+        IsChanged = SaveFailed
+        If SaveFailed Then Ok = False
         Call Majed()
         Call Close_Net()
     End Sub
@@ -294,7 +301,7 @@ Public Class FrmCA8
         With Me.DG1
             If .RowCount > 0 Then
                 If e.KeyCode = 113 Then 'F2 KEY
-                    pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
                 ElseIf e.KeyCode = 114 And .CurrentCell.RowIndex > 0 Then 'F3  KEY
                     ' F3 copies the value of the cell above into the current cell; it needs a row
                     ' index above 0.
