@@ -128,22 +128,22 @@ Public Class FrmCA9
     End Sub
 
     ''' <summary>
-    ''' Codes 13 and 27 never open the box. Code 113, which is Chr(Keys.F2) from DG1_KeyDown, opens
-    ''' the box holding the cell's value. Any other key opens an empty box and replays that key into
-    ''' it, since Text1 already has focus. {End} puts the caret after the text.
+    ''' Codes 13 and 27 never open the box. NullChar, which DG1_KeyDown passes for F2, opens
+    ''' the box holding the cell's value. Any other key opens an empty box and puts that key into
+    ''' it. {End} puts the caret after the text.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         On Error Resume Next
         With DG1
             If Not Asc(KeyCode) = 13 And Not Asc(KeyCode) = 27 Then
-                If Asc(KeyCode) = 113 Then
+                If KeyCode = ControlChars.NullChar Then
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
                 Else
                     Activation_Item(2)
                     Text1.Text = ""
-                    SendKeys.Send(KeyCode)
+                    Text1.SelectedText = KeyCode
                     SendKeys.Send("{End}")
                 End If
             End If
@@ -164,18 +164,26 @@ Public Class FrmCA9
     ''' <summary>
     ''' Runs one UPDATE per grid row, matched on the hidden Number column. Quotes in text columns
     ''' are doubled, and NumP and Number go through Val, so text that is not a number becomes 0.
-    ''' With Resume Next, a failing row does not stop the rows after it, and IsChanged is still
-    ''' reset. Rows removed with F8 are not in the loop, so their records are left as they are.
+    ''' With Resume Next, a failing row does not stop the rows after it; if any row fails, the user
+    ''' is told and IsChanged stays set. Rows removed with F8 are not in the loop, so their records are left as they are.
     ''' </summary>
     Private Sub S_Save()
         On Error Resume Next
+        Dim Failed As Boolean = False
         Open_Net()
         With DG1
             For i = 0 To .RowCount - 1
+                Err.Clear()
                 UpDateData("Card7", "[NumP] = " & Val(.Item(0, i).Value) & ", [Desc] = '" & Replace(CStr(.Item(1, i).Value), "'", "''") & "', " & "[Fee] = '" & Replace(CStr(.Item(2, i).Value), "'", "''") & "', " & "[SView] = '" & Replace(CStr(.Item(3, i).Value), "'", "''") & "'" & " Where [Number] = " & Val(.Item(4, i).Value))
+                If Err.Number <> 0 Then Failed = True
             Next i
         End With
-        IsChanged = False
+        If Failed Then
+            Ok = False
+            MsgBox("تعذر حفظ بعض السجلات", MsgBoxStyle.Critical, STitle)
+        Else
+            IsChanged = False
+        End If
         Majed()
         Close_Net()
     End Sub
@@ -293,7 +301,7 @@ Public Class FrmCA9
                 ' F2 edits the existing value. F3 copies the value from the row above and is
                 ' skipped on the first row. F8 removes the row from the grid only.
                 If e.KeyCode = Keys.F2 Then
-                    pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                    pEditGrid(ControlChars.NullChar, .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value = .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index - 1).Value
                     SomethingChanged()
