@@ -98,6 +98,7 @@ Public Class FrmCN0
         Is_Older()
         If Ok = True Then
             ' A new card first gets an empty row; Add_Empty_Rec returns its number.
+            Err.Clear()
             If NumRec = 0 Then NumRec = Add_Empty_Rec(16, "ACC_Y", 0, Money.Text, "", UUID)
             ' Val of empty or non-numeric text is 0, so the rates fall back to 1.
             If Val(SolM.Text) = 0 Then SolM.Text = 1
@@ -106,6 +107,11 @@ Public Class FrmCN0
                        "[PMoney] = '" & Replace(PMoney.Text, "'", "''") & "', [SolM] = '" & Val(SolM.Text) & "', " & _
                        "[SolN] = '" & Val(SolN.Text) & "', [SolO] = '" & Val(SolO.Text) & "'", _
                         " Where [UUID] = '" & UUID & "'")
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Exclamation, STitle)
+                Ok = False
+                Close_Net() : Exit Sub
+            End If
             NewEdit = True
             ' The lock is released and then taken again for the same record, and NewEdit is
             ' refreshed from the second call.
