@@ -54,7 +54,10 @@ Public Class FrmImp1
                     If Not IO.Directory.Exists(Application.StartupPath + "\BackUp\" + FileName) Then
                         IO.Directory.CreateDirectory(Application.StartupPath + "\BackUp\" + FileName)
                     End If
-                    Database_BackUp(Application.StartupPath + "\BackUp\" + FileName + "\" + FileName + ".BAK")
+                    Rslt = Database_BackUp(Application.StartupPath + "\BackUp\" + FileName + "\" + FileName + ".BAK")
+                    If Rslt Then
+                        Throw New Exception("Database backup did not complete.")
+                    End If
                     ' Passing False for includeBaseDirectory puts N.BAK at the archive root. The
                     ' restore handler relies on this when it reads only the top-level files of the
                     ' extracted folder. This call also throws if BackUp\N.ZIP is already present.
@@ -65,6 +68,15 @@ Public Class FrmImp1
                     IO.Directory.Delete(Application.StartupPath + "\BackUp\" + FileName)
                     IO.File.Move(Application.StartupPath + "\BackUp\" + FileName + ".ZIP", FrmMain.SaveFileDialog1.FileName)
                 Catch iee As Exception
+                    ' FileName is declared inside the Try block, so the staging path has to be
+                    ' worked out again here before cleanup.
+                    Dim FldName As String = Application.StartupPath + "\BackUp\" + GetFileName(FrmMain.SaveFileDialog1.FileName)
+                    If IO.File.Exists(FldName + ".ZIP") Then
+                        IO.File.Delete(FldName + ".ZIP")
+                    End If
+                    If IO.Directory.Exists(FldName) Then
+                        IO.Directory.Delete(FldName, True)
+                    End If
                     MessageBox.Show("فشلت عملية إنشاء النسخة الإحتياطية لقاعدة البيانات" + vbCrLf + "Exception message :" + vbCrLf + vbTab + iee.Message, STitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ' Setting True suppresses the success message and leaves the dialog open so
                     ' the user can try again.
