@@ -160,12 +160,12 @@ Public Class FrmNew
                     End If
 
                     ' After a successful create or attach, the loop calls GeneralConnection again
-                    ' and again until it sets PassGo. The loop therefore ends only once the new
-                    ' database accepts a connection.
+                    ' and again until it sets PassGo, or until the user cancels the retry.
                     If PassGo Then
                         PassGo = False
                         While Not PassGo
                             GeneralConnection(SFile.Text, False)
+                            If Not PassGo AndAlso MsgBox("تعذر الاتصال بقاعدة البيانات، هل تريد إعادة المحاولة ؟", vbRetryCancel + vbExclamation, STitle) = vbCancel Then Exit While
                         End While
 
                         ' عند إنشاء ملف جديد
@@ -203,6 +203,10 @@ Public Class FrmNew
                     '// New Data Base 
                     jrow = CreateObject("JRO.JetEngine")
                     jrow.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.dat", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Folder.Text & SFile.Text & ".DAT")
+                    If Not File.Exists(Folder.Text & SFile.Text & ".DAT") Then
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
 
                     PassGo = False
                     While Not PassGo
@@ -245,6 +249,7 @@ Public Class FrmNew
                         PassGo = False
                         While Not PassGo
                             GeneralConnection(Folder.Text & SFile.Text & ".MDF", False)
+                            If Not PassGo AndAlso MsgBox("تعذر الاتصال بقاعدة البيانات، هل تريد إعادة المحاولة ؟", vbRetryCancel + vbExclamation, STitle) = vbCancel Then Exit While
                         End While
 
                         '// عند إنشاء ملف جديد
@@ -400,7 +405,7 @@ Public Class FrmNew
                     For i = 0 To .Rows.Count - 1
                         ' Val turns Soler text into a number and gives 0 for empty text: Val("")
                         ' is 0 and Val("12x") is 12. The value is written unquoted.
-                        Call InsertData("Items1", "[Lines], [Code], [SDesc], [Fee], [DescE], [Soler], [UUID]", "'" & .Rows.Item(i).Item("Lines").ToString & "', " & "'" & .Rows.Item(i).Item("Code").ToString & "', " & "'" & .Rows.Item(i).Item("SDesc").ToString & "', " & "'" & .Rows.Item(i).Item("Fee").ToString & "', " & "'" & .Rows.Item(i).Item("DescE").ToString & "', " & Val(.Rows.Item(i).Item("Soler").ToString) & ", " & "'" & New_UUID("items1") & "'")
+                        Call InsertData("Items1", "[Lines], [Code], [SDesc], [Fee], [DescE], [Soler], [UUID]", "'" & .Rows.Item(i).Item("Lines").ToString.Replace("'", "''") & "', " & "'" & .Rows.Item(i).Item("Code").ToString.Replace("'", "''") & "', " & "'" & .Rows.Item(i).Item("SDesc").ToString.Replace("'", "''") & "', " & "'" & .Rows.Item(i).Item("Fee").ToString.Replace("'", "''") & "', " & "'" & .Rows.Item(i).Item("DescE").ToString.Replace("'", "''") & "', " & Val(.Rows.Item(i).Item("Soler").ToString) & ", " & "'" & New_UUID("items1") & "'")
 
 
                         '//==========================================================================================================================================
