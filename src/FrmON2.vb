@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class FrmON2
     ''' <summary>
-    ''' Callers set this to True before saving; S_Save sets it to False when validation fails, which
+    ''' Callers set this to True before saving; S_Save sets it to False when validation or the write fails, which
     ''' stops the new card or the close that was waiting on the save.
     ''' </summary>
     Private Ok As Boolean
@@ -62,6 +62,7 @@ Public Class FrmON2
     Private Sub SS_Save()
         On Error Resume Next
         Cursor = Cursors.WaitCursor
+        Err.Clear()
         Open_Net()
         If NumRec = 0 Then
             ' Inserts a placeholder row of empty values and keeps the returned number, so the
@@ -71,7 +72,12 @@ Public Class FrmON2
         ' Single quotes are doubled to stay inside the SQL literals. Code, descriptions and note
         ' are trimmed; Type and the fees are sent as typed.
         Data_Doc_UpDate("Customs", "[Code] = '" & SCode.Text.Trim.Replace("'", "''") & "', [DescA] = '" & DescA.Text.Trim.Replace("'", "''") & "', [DescE] = '" & DescE.Text.Trim.Replace("'", "''") & "', [NoteA] = '" & NoteA.Text.Trim.Replace("'", "''") & "', [Type] = '" & SType.Text.Replace("'", "''") & "', [Fee1] = '" & Fee1.Text.Replace("'", "''") & "', [Fee2] = '" & Fee2.Text.Replace("'", "''") & "', [Fee3] = '" & Fee3.Text.Replace("'", "''") & "', [Fee4] = '" & Fee4.Text.Replace("'", "''") & "', [Fee5] = '" & Fee5.Text.Replace("'", "''") & "', [Fee6] = '" & Fee6.Text.Replace("'", "''") & "'", " Where [Number] = " & NumRec)
-        Text = "بطاقة البند الجمركي ..."
+        If Err.Number <> 0 Then
+            Ok = False
+            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
+        Else
+            Text = "بطاقة البند الجمركي ..."
+        End If
         Close_Net()
         Cursor = Cursors.Default
     End Sub
@@ -84,7 +90,9 @@ Public Class FrmON2
             Ok = False
             Exit Sub
         End If
+        Ok = True
         SS_Save()
+        If Not Ok Then Exit Sub
         Is_Save(11) = True
         SCode.Focus()
         IsChanged = False
