@@ -128,7 +128,7 @@ Public Class FrmQA02
 
             TQty.Text = "عدد الإرساليات : " & DG.Rows.Count
             Read_To_DataSet("Select Sum([SolAll]) AS TotalUSD, Sum([SolAll] * [SolM]) AS TotalSYP " &
-                            "From (Select" & Limit & " * From [CardO]" & SWhere & TSFilter & ") AS STable", "CardO", DS)
+                            "From (Select" & Limit & " * From [CardO]" & SWhere & TSFilter & " Order By [Date] DESC) AS STable", "CardO", DS)
 
             If DS.Tables("CardO").Rows.Count > 0 Then
                 TotalUSD.Text = "الإجمالي بالأجنبي : " & Format(Math.Round(Val(DS.Tables("CardO").Rows(0).Item("TotalUSD").ToString), Users_Digits), Users_Format)
@@ -229,7 +229,7 @@ Public Class FrmQA02
 
                 TQty.Text = "عدد الإرساليات : " & DG.Rows.Count
                 Read_To_DataSet("Select Sum([SolAll]) AS TotalUSD, Sum([SolAll] * [SolM]) AS TotalSYP " &
-                                "From (Select" & Limit & " * From [CardO]" & SWhere & TSFilter & ") AS STable", "CardO", DS)
+                                "From (Select" & Limit & " * From [CardO]" & SWhere & TSFilter & " Order By [Date] DESC) AS STable", "CardO", DS)
 
                 If DS.Tables("CardO").Rows.Count > 0 Then
                     TotalUSD.Text = "الإجمالي بالأجنبي : " & Format(Math.Round(Val(DS.Tables("CardO").Rows(0).Item("TotalUSD").ToString), Users_Digits), Users_Format)
@@ -278,6 +278,7 @@ Public Class FrmQA02
             FrmQN02.Show(Me)
         Else
             FrmQN02.ShowDialog(Me)
+            FrmQN02.Dispose()
         End If
 
         If Is_Save(1) = True Then
@@ -312,6 +313,7 @@ Public Class FrmQA02
             FrmQN02.Show(Me)
         Else
             FrmQN02.ShowDialog(Me)
+            FrmQN02.Dispose()
         End If
 
         If Is_Save(1) = True Then
@@ -425,6 +427,7 @@ Public Class FrmQA02
                 FrmQN02.Show(Me)
             Else
                 FrmQN02.ShowDialog(Me)
+                FrmQN02.Dispose()
             End If
 
             If Is_Save(1) = True Then
