@@ -386,9 +386,9 @@ Public Class FrmQM01
             ' 13 and 27 are the character codes of Enter and Escape, which DG_KeyDown and the
             ' overlays handle for moving and cancelling.
             If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-                ' DG_KeyDown passes Chr(Keys.F2), whose code is 113, so this branch is the F2
-                ' edit.
-                If Asc(KeyCode) = 113 Then
+                ' DG_KeyDown passes Chr(0) for F2, a code typed characters do not use, so this
+                ' branch is the F2 edit.
+                If Asc(KeyCode) = 0 Then
                     If Col = 3 Then
                         If Tag = "Ar" Then
                             Call Read_Type(ACombo1, 0)
@@ -663,6 +663,7 @@ Public Class FrmQM01
                 If DG.Columns(J).Visible = False Then Continue For
                 Ok = (InStr(DG.Rows(I).Cells(J).FormattedValue, SFind) <> 0)
                 If Ok Then
+                    DG.CurrentCell = DG.Rows(I).Cells(J)
                     DG.Rows(I).Cells(J).Selected = True
                     DG.Focus()
                     Exit Sub
@@ -1139,6 +1140,7 @@ Public Class FrmQM01
                     If DG.Columns(J).Visible = False Then Continue For
                     Ok = (InStr(DG.Rows(I).Cells(J).FormattedValue, SFind) <> 0)
                     If Ok Then
+                        DG.CurrentCell = DG.Rows(I).Cells(J)
                         DG.Rows(I).Cells(J).Selected = True
                         DG.Focus()
                         Exit Sub
@@ -1282,7 +1284,7 @@ Public Class FrmQM01
         With DG
             If .RowCount <= 0 Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Call pEditGrid(Chr(e.KeyCode), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
+                Call pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                 .Item((.CurrentCell.ColumnIndex), .CurrentRow.Index).Value = .Item((.CurrentCell.ColumnIndex), (.CurrentRow.Index - 1)).Value
                 Call SomethingChanged()
