@@ -6,7 +6,7 @@ Partial Public Class FrmQN02
     ''' rows that were removed or reordered leave no stale lines behind.
     ''' </summary>
     Private Sub SS_Save()
-        On Error Resume Next
+        On Error GoTo SaveFailed
         Cursor = Cursors.WaitCursor
         ' The first save of a new invoice creates its header with Add_Empty_Rec under UUID; later
         ' saves reuse that record.
@@ -39,6 +39,10 @@ Partial Public Class FrmQN02
         ' in the total boxes. Val turns an empty or non-numeric box into 0.
         Call UpDateData("CardO", "[Date] = '" & Format$(SDate.Value, S_Date) & "', [City] = '" & SqlText(City.Text.Trim) & "', [Customer] = '" & SqlText(Customer.Text.Trim) & "', [NumErs] = '" & SqlText(NumErs.Text.Trim) & "', [FNameA] = '" & SqlText(FNameA.Text.Trim) & "', [FAddrA] = '" & SqlText(FAddrA.Text.Trim) & "', [TNameA] = '" & SqlText(TNameA.Text.Trim) & "', [TAddrA] = '" & SqlText(TAddrA.Text.Trim) & "', [FNameE] = '" & SqlText(FNameE.Text.Trim) & "', [FAddrE] = '" & SqlText(FAddrE.Text.Trim) & "', [TNameE] = '" & SqlText(TNameE.Text.Trim) & "', [TAddrE] = '" & SqlText(TAddrE.Text.Trim) & "', [Money] = '" & SqlText(SMoney.Text.Trim) & "', [RMoney] = '" & SqlText(RMoney.Text.Trim) & "', [SolM] = " & Val(SolM.Text) & ", [NumTard] = " & Val(NumTard.Text) & ", [KgAll] = " & Val(KgAll.Text) & ", [KgNet] = " & Val(KgNet.Text) & ", [SolAll] = " & Val(SolAll.Text) & ", [Note1] = '" & SqlText(Note1.Text.Trim) & "', [Note2] = '" & SqlText(Note2.Text.Trim) & "', [Note3] = '" & SqlText(Note3.Text.Trim) & "', [Note4] = '" & SqlText(Note4.Text.Trim) & "'", " Where [UUID] = '" & SqlText(UUID) & "'")
         Cursor = Cursors.Default
+        Exit Sub
+SaveFailed:
+        Cursor = Cursors.Default
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     ''' <summary>
@@ -64,7 +68,9 @@ Partial Public Class FrmQN02
             Ok = False
             DG.Focus()
         Else
+            Err.Clear()
             SS_Save()
+            If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Critical, STitle) : Ok = False : Close_Net() : Exit Sub
             Is_Save(1) = True
             Call Ref()
             ' The edit right is recomputed after every save, because whether the saved record may
@@ -203,7 +209,7 @@ Partial Public Class FrmQN02
                     For J = J To .ColumnCount - 1
                         If .Columns(J).Visible Then
                             Ok = (InStr(.Rows(I).Cells(J).FormattedValue, SFind) <> 0)
-                            If Ok Then .Rows(I).Cells(J).Selected = True : .Focus() : Exit Sub
+                            If Ok Then .CurrentCell = .Rows(I).Cells(J) : .Rows(I).Cells(J).Selected = True : .Focus() : Exit Sub
                         End If
                     Next : J = 0
                     Application.DoEvents()
