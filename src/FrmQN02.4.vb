@@ -17,7 +17,7 @@ Partial Public Class FrmQN02
             Else
                 i = DG.CurrentRow.Index
             End If
-            For r = 0 To ofrm.DG.RowCount
+            For r = 0 To ofrm.DG.RowCount - 1
                 If DG.RowCount = 0 Then
                     DG.Rows.Insert(0)
                 Else
