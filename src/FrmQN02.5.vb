@@ -12,10 +12,9 @@ Partial Public Class FrmQN02
     ''' Print_Crystal.
     ''' </summary>
     Private Sub CmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPrint.Click
-        ' Any failing statement is skipped and execution continues with the next one. For example,
-        ' if ACC_Y returns no row, every Rows(0) expression fails and the text it would have built
-        ' keeps its earlier value.
-        On Error Resume Next
+        ' A failure to open, empty or read back the report database stops the print and is shown
+        ' to the user.
+        On Error GoTo PrintFailed
         ' Tex1–Tex10 hold the printed phrases. Odd numbers up to 5 are Arabic and Tex2 and
         ' Tex6–Tex8 are English, with the pairs Tex1/Tex2 for gross weight, Tex3/Tex6 for net
         ' weight, Tex4/Tex7 for boxes, Tex5/Tex8 for the amount and Tex9/Tex10 for the SYP value.
@@ -45,6 +44,10 @@ Partial Public Class FrmQN02
         dbTemp.Execute("Delete * From [CardP]")
         dbTemp.Execute("Delete * From [CardP1]")
         dbTemp.Execute("Delete * From [Constants]")
+        ' From here any failing statement is skipped and execution continues with the next one.
+        ' For example, if ACC_Y returns no row, every Rows(0) expression fails and the text it
+        ' would have built stays empty.
+        On Error Resume Next
         ' The header is looked up by UUID. If nothing matches, CardO stays empty, but the later
         ' steps still run.
         Read_To_DataSet("SELECT * FROM [CardO] Where [UUID] = '" & UUID & "'", "CardO", DS)
@@ -170,7 +173,9 @@ Partial Public Class FrmQN02
             ' NumRap is declared inside the loop, so item numbering restarts at 1 for every maker.
             Dim NumRap As Integer = 0
             Dim RC_Temp2 As New ADODB.Recordset
-            Dim MakerText As String = RC_Temp.Fields("Maker").Value
+            Dim MakerText As String = RC_Temp.Fields("Maker").Value.ToString
+            Dim MakerFilter As String = "[Maker] = '" & Replace(MakerText, "'", "''") & "'"
+            If IsDBNull(RC_Temp.Fields("Maker").Value) Then MakerFilter = "[Maker] Is Null"
             ' The sums are kept as strings because the wording below tests them for a decimal
             ' point and cuts them at it.
             Dim SKgS As String = RC_Temp.Fields("SKgS").Value
@@ -190,7 +195,7 @@ Partial Public Class FrmQN02
             RC_Temp1_1.Fields("UUID").Value = SumNumber
             RC_Temp1_1.Update()
             'CardP1
-            Open_Rec(dbTemp, RC_Temp2, "SELECT * From CardP Where [Maker] = '" & Replace(MakerText, "'", "''") & "' Order By NumP")
+            Open_Rec(dbTemp, RC_Temp2, "SELECT * From CardP Where " & MakerFilter & " Order By NumP")
             ' Every item of the current maker is copied into CardP1 in NumP order. Each copy is
             ' linked to the group by SumNumber and renumbered 1, 2, 3 within the group.
             Do While Not RC_Temp2.EOF
@@ -329,6 +334,7 @@ Partial Public Class FrmQN02
         ' The in-memory shipment tables are cleared once their data has been copied to the local
         ' database.
         DS.Clear()
+        On Error GoTo PrintFailed
         ReportCon.Open()
         ' Each table is read through ReportCon into DataReportSet under the same name it has in
         ' the report.
@@ -349,5 +355,12 @@ Partial Public Class FrmQN02
         ' Fill adds rows to existing tables, so clearing the set keeps the next print from
         ' carrying over these rows.
         DataReportSet.Clear()
+        Exit Sub
+PrintFailed:
+        If dbTemp.State = 1 Then dbTemp.Close()
+        If ReportCon.State = System.Data.ConnectionState.Open Then ReportCon.Close()
+        DS.Clear()
+        DataReportSet.Clear()
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 End Class
