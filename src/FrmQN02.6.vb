@@ -107,7 +107,7 @@ Partial Public Class FrmQN02
                     DG(1, J).Value = ""
                     DG(4, i).Value = Val(DG(4, i).Value) + Val(DG(4, J).Value) : DG(6, i).Value = Val(DG(6, i).Value) + Val(DG(6, J).Value)
                     DG(7, i).Value = Val(DG(7, i).Value) + Val(DG(7, J).Value) : DG(9, i).Value = Val(DG(9, i).Value) + Val(DG(9, J).Value)
-                    DG(0, i).Value = Int_Rod(Val(DG(8, i).Value) * Val(DG(6, i).Value))
+                    DG(0, i).Value = Int_Rod(Val(DG(8, i).Value) * Val(DG(7, i).Value))
                 End If
             Next
         Next
