@@ -636,9 +636,9 @@ Partial Class FrmQN02
         '
         Me.CmdImp.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CmdImp.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.CmdImp.Location = New System.Drawing.Point(305, 602)
+        Me.CmdImp.Location = New System.Drawing.Point(385, 602)
         Me.CmdImp.Name = "CmdImp"
-        Me.CmdImp.Size = New System.Drawing.Size(100, 28)
+        Me.CmdImp.Size = New System.Drawing.Size(84, 28)
         Me.CmdImp.TabIndex = 24
         Me.CmdImp.Text = "تجميع المفردات"
         Me.CmdImp.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1054,9 +1054,9 @@ Partial Class FrmQN02
         '
         Me.Cmd1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Cmd1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Cmd1.Location = New System.Drawing.Point(199, 602)
+        Me.Cmd1.Location = New System.Drawing.Point(295, 602)
         Me.Cmd1.Name = "Cmd1"
-        Me.Cmd1.Size = New System.Drawing.Size(100, 28)
+        Me.Cmd1.Size = New System.Drawing.Size(84, 28)
         Me.Cmd1.TabIndex = 25
         Me.Cmd1.Text = "شهادة المنشأ"
         Me.Cmd1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1066,9 +1066,9 @@ Partial Class FrmQN02
         '
         Me.Cmd2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Cmd2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Cmd2.Location = New System.Drawing.Point(93, 602)
+        Me.Cmd2.Location = New System.Drawing.Point(205, 602)
         Me.Cmd2.Name = "Cmd2"
-        Me.Cmd2.Size = New System.Drawing.Size(100, 28)
+        Me.Cmd2.Size = New System.Drawing.Size(84, 28)
         Me.Cmd2.TabIndex = 26
         Me.Cmd2.Text = "البيان الجمركي"
         Me.Cmd2.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1080,9 +1080,9 @@ Partial Class FrmQN02
         Me.CmdNew.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CmdNew.Image = CType(resources.GetObject("CmdNew.Image"), System.Drawing.Image)
         Me.CmdNew.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CmdNew.Location = New System.Drawing.Point(623, 602)
+        Me.CmdNew.Location = New System.Drawing.Point(655, 602)
         Me.CmdNew.Name = "CmdNew"
-        Me.CmdNew.Size = New System.Drawing.Size(100, 28)
+        Me.CmdNew.Size = New System.Drawing.Size(84, 28)
         Me.CmdNew.TabIndex = 21
         Me.CmdNew.Text = "جديد"
         Me.CmdNew.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1093,9 +1093,9 @@ Partial Class FrmQN02
         Me.CmdQN3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CmdQN3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CmdQN3.Image = CType(resources.GetObject("CmdQN3.Image"), System.Drawing.Image)
-        Me.CmdQN3.Location = New System.Drawing.Point(411, 602)
+        Me.CmdQN3.Location = New System.Drawing.Point(475, 602)
         Me.CmdQN3.Name = "CmdQN3"
-        Me.CmdQN3.Size = New System.Drawing.Size(100, 28)
+        Me.CmdQN3.Size = New System.Drawing.Size(84, 28)
         Me.CmdQN3.TabIndex = 23
         Me.CmdQN3.Text = "المفردات"
         Me.CmdQN3.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1106,9 +1106,9 @@ Partial Class FrmQN02
         Me.CmdPrint.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CmdPrint.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CmdPrint.Image = CType(resources.GetObject("CmdPrint.Image"), System.Drawing.Image)
-        Me.CmdPrint.Location = New System.Drawing.Point(729, 602)
+        Me.CmdPrint.Location = New System.Drawing.Point(745, 602)
         Me.CmdPrint.Name = "CmdPrint"
-        Me.CmdPrint.Size = New System.Drawing.Size(100, 28)
+        Me.CmdPrint.Size = New System.Drawing.Size(84, 28)
         Me.CmdPrint.TabIndex = 20
         Me.CmdPrint.Text = "طباعة"
         Me.CmdPrint.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1119,9 +1119,9 @@ Partial Class FrmQN02
         Me.CmdSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CmdSave.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CmdSave.Image = CType(resources.GetObject("CmdSave.Image"), System.Drawing.Image)
-        Me.CmdSave.Location = New System.Drawing.Point(517, 602)
+        Me.CmdSave.Location = New System.Drawing.Point(565, 602)
         Me.CmdSave.Name = "CmdSave"
-        Me.CmdSave.Size = New System.Drawing.Size(100, 28)
+        Me.CmdSave.Size = New System.Drawing.Size(84, 28)
         Me.CmdSave.TabIndex = 22
         Me.CmdSave.Text = "حفظ"
         Me.CmdSave.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
@@ -1145,9 +1145,9 @@ Partial Class FrmQN02
         Me.CmdAttached.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CmdAttached.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.CmdAttached.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.CmdAttached.Location = New System.Drawing.Point(-13, 602)
+        Me.CmdAttached.Location = New System.Drawing.Point(115, 602)
         Me.CmdAttached.Name = "CmdAttached"
-        Me.CmdAttached.Size = New System.Drawing.Size(100, 28)
+        Me.CmdAttached.Size = New System.Drawing.Size(84, 28)
         Me.CmdAttached.TabIndex = 27
         Me.CmdAttached.Text = "مستندات مرفقة"
         Me.CmdAttached.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
