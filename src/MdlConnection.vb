@@ -191,7 +191,7 @@ Module MdlConnection
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, STitle)
         Finally
-            Cn.Close()
+            If Cn IsNot Nothing Then Cn.Close()
         End Try
     End Sub
 
@@ -364,6 +364,7 @@ Module MdlConnection
                     CreateDatabase = True
                 End If
             Catch ex As Exception
+                Cn.Close()
                 MessageBox.Show(ex.ToString)
                 CreateDatabase = False
             End Try
@@ -410,7 +411,7 @@ Module MdlConnection
                     Cn.Close() : AttachDatabase = True
                 End If
             Catch ex As Exception
-                MessageBox.Show(ex.ToString) : AttachDatabase = False
+                Cn.Close() : MessageBox.Show(ex.ToString) : AttachDatabase = False
             End Try
         Else    ''SQL SERVER Express
             Dim Cn As New SqlConnection("Server=.\SQLExpress;Initial Catalog=Master;Trusted_Connection=Yes;")
@@ -423,7 +424,7 @@ Module MdlConnection
                     Cn.Close() : AttachDatabase = True
                 End If
             Catch ex As Exception
-                MessageBox.Show(ex.ToString) : AttachDatabase = False
+                Cn.Close() : MessageBox.Show(ex.ToString) : AttachDatabase = False
             End Try
         End If
     End Function
