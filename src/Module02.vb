@@ -13,9 +13,11 @@ Module Module02
             Dim nextLetter As Char = " "c
 
             If Not String.IsNullOrEmpty(letterPart) Then
+                Dim baseLetter As Char = If(Char.IsLower(letterPart(0)), "a"c, "A"c)
                 nextLetter = Chr(Asc(letterPart(0)) + 1)
-                If nextLetter > "Z"c Then
-                    nextLetter = "A"c
+                If nextLetter > Chr(Asc(baseLetter) + 25) Then
+                    nextLetter = baseLetter
+                    num += 1
                 End If
             Else
                 num += 1
@@ -292,6 +294,12 @@ Module Module02
         Dim SS As String = ""
 
         Read_To_DataSet("SELECT * FROM [ACC_Y] Where [Money] = '" + Replace(Money, "'", "''") + "'", "ACC_Y", DS)
+        If DS.Tables("ACC_Y") Is Nothing OrElse DS.Tables("ACC_Y").Rows.Count = 0 Then
+            Total1 = "" : Total2 = "" : Total3 = "" : Total4 = ""
+            Total5 = "" : Total6 = "" : Total7 = "" : Total8 = ""
+            DS.Clear()
+            Exit Sub
+        End If
         If SolNet.Contains(".") = True Then
             Total1 = SolNet.Substring(0, SolNet.IndexOf("."))
             SS = Val(SolNet.Substring(SolNet.IndexOf("."))) * Val(DS.Tables("ACC_Y").Rows(0)("SolO").ToString())
