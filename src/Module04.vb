@@ -14,8 +14,8 @@ Module Module04
         Return Replace(Value, "'", "''")
     End Function
     Sub Update_Items(SDesc As String, DescE As String, Lines As String, SCode As String, Fee As String, Soler As Double)
-        ' A failing statement is skipped and the next one still runs.
-        On Error Resume Next
+        ' A failing statement clears the shared DataSet and the error is passed on to the caller.
+        On Error GoTo Failed
         ' Nothing happens when either the description or the code is empty.
         If SDesc <> "" And SCode <> "" Then
             Dim UUID As String = ""
@@ -25,14 +25,18 @@ Module Module04
                 If DS.Tables("Items1").Rows.Count = 0 Then
                     Add_Empty_Rec(5, "Items1", 0, "", "", UUID)
                     ' Soler goes in unquoted as a number, while the other values are quoted text.
-                    UpDateData("Items1", "[Lines] = '" & Q(Lines) & "', [Code] = '" & Q(SCode) & "', [SDesc] = '" & Q(SDesc) & "', [DescE] = '" & Q(DescE) & "', [Soler] = " & Soler & ", [Fee] = '" & Q(Fee) & "'", " Where [UUID] = '" & UUID & "'")
+                    UpDateData("Items1", "[Lines] = '" & Q(Lines) & "', [Code] = '" & Q(SCode) & "', [SDesc] = '" & Q(SDesc) & "', [DescE] = '" & Q(DescE) & "', [Soler] = " & Soler.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", [Fee] = '" & Q(Fee) & "'", " Where [UUID] = '" & UUID & "'")
                 Else
                     ' Reuses the first matching master record's UUID as the link.
                     UUID = DS.Tables("Items1").Rows(0).Item("UUID").ToString
                 End If
-                InsertData("Items2", "[I_UUID], [Lines], [Code], [Item], [ItemE], [Soler]", "'" & UUID & "', '" & Q(Lines) & "', '" & Q(SCode) & "', '" & Q(SDesc) & "', '" & Q(DescE) & "', " & Soler)
+                InsertData("Items2", "[I_UUID], [Lines], [Code], [Item], [ItemE], [Soler]", "'" & UUID & "', '" & Q(Lines) & "', '" & Q(SCode) & "', '" & Q(SDesc) & "', '" & Q(DescE) & "', " & Soler.ToString(System.Globalization.CultureInfo.InvariantCulture))
             End If
             DS.Clear()
         End If
+        Exit Sub
+Failed:
+        DS.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 End Module
