@@ -794,9 +794,8 @@ Module Module05
     ''' DataSet and appended row by row through Add_To_Other_File, with progress shown in Bar1.
     ''' </summary>
     Public Sub BackUp_Database_Access()
-        ' Errors in any step are passed over. A failure in one table block does not stop the ones
-        ' after it.
-        On Error Resume Next
+        ' An error in any step stops the copy and is reported by the handler at the end.
+        On Error GoTo BackUp_Error
 
         ' Co is reused for every table. After each block its rows are cleared before the next
         ' table is read into it.
@@ -1271,9 +1270,17 @@ Module Module05
         FrmMain.Bar1.Visible = False
         ' NameData is put back into the status label that showed the copying message.
         FrmMain.SP7.Text = NameData
-        ' This message is shown whenever execution reaches this point, because On Error Resume
-        ' Next carries on past failures in the table blocks.
+        ' This message is shown only when every step above completed without error.
         MessageBox.Show("تمت عملية نسخ قاعدة البيانات بنجاح", STitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Exit Sub
+BackUp_Error:
+        If BackUpRc.State = 1 Then BackUpRc.Close()
+        If dbTemp.State = 1 Then dbTemp.Close()
+        FrmMain.Cursor = Cursors.Default
+        FrmMain.Bar1.Visible = False
+        FrmMain.SP7.Text = NameData
+        MessageBox.Show("فشلت عملية إنشاء النسخة الإحتياطية لقاعدة البيانات" & vbCrLf & _
+                        "Exception message :" & vbCrLf & vbTab & Err.Description, STitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
     ''' <summary>
     ''' Writes a backup to path SS and returns True only when the attempt raised an error; False
@@ -1342,17 +1349,20 @@ Module Module05
     ''' </summary>
     Public Function Database_Restore(SS As String) As Boolean
         Database_Restore = False
+        Dim GSQLConn As New SqlConnection
         Try
             If DatabaseType = 1 Then
                 ' For Access, restoring means compacting the chosen file over DataName.
                 Dim JetEngine As Object = CreateObject("JRO.JetEngine")
                 AccessConnection.Close()
-                ' DataName is deleted first because CompactDatabase needs a destination that does
-                ' not exist. If the compact then fails, the old file is already gone.
+                ' CompactDatabase needs a destination that does not exist, so the chosen file is
+                ' compacted to a temporary file first. DataName is replaced only after that succeeds.
+                Dim TempData As String = DataName & ".tmp"
+                If System.IO.File.Exists(TempData) Then System.IO.File.Delete(TempData)
+                JetEngine.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & SS, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TempData)
                 If System.IO.File.Exists(DataName) Then System.IO.File.Delete(DataName)
-                JetEngine.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & SS, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataName)
+                System.IO.File.Move(TempData, DataName)
             Else
-                Dim GSQLConn As New SqlConnection
                 ' FCName is the database name as returned by Safe_Datafile. It is joined directly
                 ' into the SQL below, both as an identifier and as a LIKE pattern.
                 Dim FCName As String = Safe_Datafile(DataName)
@@ -1540,6 +1550,8 @@ Module Module05
             ' Errors from the Access branch or from the restore itself land here. The routine then
             ' falls through to label 1 and reconnects.
             Database_Restore = True
+            If GDR IsNot Nothing AndAlso GSQLConn.State <> ConnectionState.Closed Then GDR.Close()
+            GSQLConn.Close()
         End Try
 1:      GeneralConnection(DataName, False)
     End Function
@@ -1579,12 +1591,13 @@ Module Module05
                 ' Creating the dated folder also creates BackUp if it is missing. The folder
                 ' exists only to hold the .BAK file for zipping.
                 System.IO.Directory.CreateDirectory(Application.StartupPath & "\BackUp\" & SName)
-                ' The returned flag is not checked, and the file is named .BAK even when the
-                ' Access branch writes a compacted Access copy.
-                Database_BackUp(Application.StartupPath & "\BackUp\" & SName & "\" & SName & ".BAK")
-                ' With includeBaseDirectory False, the zip holds the .BAK at its root rather than
-                ' inside a folder named after the day.
-                System.IO.Compression.ZipFile.CreateFromDirectory(Application.StartupPath & "\BackUp\" & SName, Application.StartupPath & "\BackUp\" & SName & ".ZIP", IO.Compression.CompressionLevel.Optimal, False)
+                ' The zip is made only when the backup reports success and the .BAK exists here.
+                ' The file is named .BAK even when the Access branch writes a compacted Access copy.
+                If Database_BackUp(Application.StartupPath & "\BackUp\" & SName & "\" & SName & ".BAK") = False AndAlso System.IO.File.Exists(Application.StartupPath & "\BackUp\" & SName & "\" & SName & ".BAK") Then
+                    ' With includeBaseDirectory False, the zip holds the .BAK at its root rather than
+                    ' inside a folder named after the day.
+                    System.IO.Compression.ZipFile.CreateFromDirectory(Application.StartupPath & "\BackUp\" & SName, Application.StartupPath & "\BackUp\" & SName & ".ZIP", IO.Compression.CompressionLevel.Optimal, False)
+                End If
                 ' The .BAK must be deleted first, because Directory.Delete without the recursive
                 ' flag removes only an empty folder.
                 System.IO.File.Delete(Application.StartupPath & "\BackUp\" & SName & "\" & SName & ".BAK")
@@ -1609,9 +1622,9 @@ Module Module05
                 ' Only files directly in the drive's root are examined. Pruning runs whether or
                 ' not the user agreed to the copy.
                 For Each File As String In System.IO.Directory.EnumerateFiles(Flash_Driver & "\")
-                    ' Mid is 1-based, so this checks that the file name begins with the same
-                    ' database name used to build SName.
-                    If Mid(GetFileName(File), 1, Len(SS)) = SS Then
+                    ' Mid is 1-based, so this checks that the file name is the same database name
+                    ' used to build SName, an underscore, eight digits and ".ZIP".
+                    If Mid(GetFileName(File), 1, Len(SS) + 1) = SS & "_" AndAlso Mid(GetFileName(File), Len(SS) + 2) Like "########.ZIP" Then
                         ' The date starts after the name and its underscore. With "DB" (length 2),
                         ' Mid(name, 4, 8) returns the eight yyyymmdd digits of "DB_yyyymmdd.ZIP".
                         SNameZ = Mid(GetFileName(File), Len(SS) + 2, 8)
