@@ -141,22 +141,21 @@ Public Class FrmON3
     End Sub
 
     ''' <summary>
-    ''' Enter and Escape are ignored. F2 arrives from DG1_KeyDown as Chr of its key code, so Asc
-    ''' gives back Keys.F2 and the editor opens with the cell's value. Any other key opens an empty
-    ''' editor and replays the key into it through SendKeys, so the first character typed is not
-    ''' lost.
+    ''' Enter and Escape are ignored. F2 arrives from DG1_KeyDown as Chr(0), a code no typed key
+    ''' has, and the editor opens with the cell's value. Any other key opens an empty editor and
+    ''' puts the key into it, so the first character typed is not lost.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         On Error Resume Next
         If Asc(KeyCode) <> Windows.Forms.Keys.Enter And Asc(KeyCode) <> Windows.Forms.Keys.Escape Then
-            If Asc(KeyCode) = Windows.Forms.Keys.F2 Then
+            If Asc(KeyCode) = 0 Then
                 Call Activation_Item()
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
             Else ' أي ضغطة على حرف أو رقم يذهب للتعديل
                 Call Activation_Item()
                 Text1.Text = ""
-                SendKeys.Send(KeyCode)
+                Text1.SelectedText = KeyCode
                 SendKeys.Send("{End}")
             End If
         End If
@@ -405,7 +404,7 @@ Public Class FrmON3
         On Error Resume Next
         If DG1.RowCount > 0 Then
             If e.KeyCode = Keys.F2 Then
-                Call pEditGrid(Chr(e.KeyCode), DG1.CurrentCell.ColumnIndex, DG1.CurrentCell.RowIndex)
+                Call pEditGrid(Chr(0), DG1.CurrentCell.ColumnIndex, DG1.CurrentCell.RowIndex)
                 Exit Sub
             ElseIf e.KeyCode = Keys.F3 And DG1.CurrentCell.RowIndex > 0 Then
                 DG1.Item(DG1.CurrentCell.ColumnIndex, DG1.CurrentRow.Index).Value = DG1.Item(DG1.CurrentCell.ColumnIndex, DG1.CurrentRow.Index - 1).Value

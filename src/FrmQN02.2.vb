@@ -290,15 +290,15 @@ Partial Public Class FrmQN02
         End If
     End Sub
     ''' <summary>
-    ''' Starts cell editing from a key press, and Enter (13) and Escape (27) are ignored. A key code
-    ''' equal to Keys.F2 opens the editor with the cell's current value and moves the caret to its
-    ''' end. Any other key opens an empty editor and re-sends the key, so it becomes the first
+    ''' Starts cell editing from a key press, and Enter (13) and Escape (27) are ignored. Chr(0),
+    ''' which DG_KeyDown passes for F2, opens the editor with the cell's current value and moves the
+    ''' caret to its end. Any other key opens an empty editor and puts the key in, so it becomes the first
     ''' character typed. Columns 5 and 10 use the combo; all others use Text1.
     ''' </summary>
     Private Sub pEditGrid(ByVal KeyCode As Char, ByVal Col As Integer, ByVal Row As Integer)
         ' On Error Resume Next
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-            If Asc(KeyCode) = Keys.F2 Then
+            If Asc(KeyCode) = 0 Then
                 If Col = 5 Then
                     If Me.Tag = "Ar" Then
                         ' Read_Type loads list 0 for the Arabic form and list 1 otherwise.

@@ -268,8 +268,8 @@ Partial Public Class FrmQN02
         ' Every grid key action needs a current cell, so an empty grid ignores the keys.
         If DG.RowCount > 0 Then
             If e.KeyCode = Keys.F2 Then
-                ' F2 opens the cell editor, passing the key code as a character.
-                pEditGrid(Chr(e.KeyCode), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
+                ' F2 opens the cell editor, passing Chr(0), which no typed key gives.
+                pEditGrid(Chr(0), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And DG.CurrentCell.RowIndex > 0 Then
                 ' F3 copies the value from the cell directly above, so the first row is excluded.
                 DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index).Value = DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index - 1).Value

@@ -375,8 +375,8 @@ Public Class FrmQN03
     End Sub
 
     ''' <summary>
-    ''' Starts editing from a keystroke. Enter (13) and Escape (27) are ignored. Code 113 equals
-    ''' Keys.F2, which DG_KeyDown passes through Chr: it opens the editor with the existing value
+    ''' Starts editing from a keystroke. Enter (13) and Escape (27) are ignored. Code 0 is what
+    ''' DG_KeyDown passes for F2: it opens the editor with the existing value
     ''' and sends End to put the caret after it. Any other character opens an empty editor and
     ''' puts that character into it, so the first keystroke becomes the first typed letter.
     ''' </summary>
@@ -385,7 +385,7 @@ Public Class FrmQN03
         On Error Resume Next
 
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
-            If Asc(KeyCode) = 113 Then
+            If Asc(KeyCode) = 0 Then
 
                 ' Column 5 is the unit column. Read_Type gets 0 for Arabic and 1 otherwise before
                 ' the combo box opens.
@@ -1130,7 +1130,7 @@ Public Class FrmQN03
         If DG.RowCount > 0 Then
 
             If e.KeyCode = Keys.F2 Then
-                pEditGrid(Chr(e.KeyCode), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
+                pEditGrid(Chr(0), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And DG.CurrentCell.RowIndex > 0 Then
                 DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index).Value = DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index - 1).Value
                 SomethingChanged()
