@@ -680,6 +680,7 @@ Public Class FrmAN03
     Private Sub MoveFirst_Click(sender As Object, e As EventArgs) Handles MoveFirst.Click, MovePrevious.Click, MoveNext.Click, MoveLast.Click
         '--------------------
         Ok = False
+        Dim OldIndex As Integer = Id_Number.SelectedIndex
         '--------------------
         If sender.Name = "MoveFirst" Then
             Id_Number.SelectedIndex = 0
@@ -699,6 +700,11 @@ Public Class FrmAN03
             Ok = True
         End If
         '--------------------
+        If Ok And CmdSave.Enabled And Users_Check(0) Then
+            T_NumRec = MsgBox("هل تريد الحفظ قبل الانتقال إلى بطاقة أخرى ؟", vbQuestion + vbYesNoCancel, STitle)
+            If T_NumRec = 6 Then S_Save()
+            If T_NumRec = 2 Or Not Ok Then Id_Number.SelectedIndex = OldIndex : Exit Sub
+        End If
         If Ok = True Then
             '................
             Check_For_Edit("CardL", NumRec, NewEdit, False, SDate.Value, "", "", True)

@@ -356,6 +356,7 @@ Partial Public Class FrmQN02
     ''' </summary>
     Private Sub MoveFirst_Click(sender As Object, e As EventArgs) Handles MoveLast.Click, MoveNext.Click, MovePrevious.Click, MoveFirst.Click
         Ok = False
+        Dim OldIndex As Integer = Id_Number.SelectedIndex
         If sender.Name = "MoveFirst" Then
             Id_Number.SelectedIndex = 0 : Ok = True
         ElseIf sender.Name = "MovePrevious" Then
@@ -364,6 +365,11 @@ Partial Public Class FrmQN02
             If Id_Number.SelectedIndex < Id_Number.Items.Count - 1 Then Id_Number.SelectedIndex = Id_Number.SelectedIndex + 1 : Ok = True
         ElseIf sender.Name = "MoveLast" Then
             Id_Number.SelectedIndex = Id_Number.Items.Count - 1 : Ok = True
+        End If
+        If Ok And CmdSave.Enabled And Users_Check(0) Then
+            T_NumRec = MsgBox("هل تريد الحفظ قبل الانتقال إلى بطاقة أخرى ؟", vbQuestion + vbYesNoCancel, STitle)
+            If T_NumRec = 6 Then S_Save()
+            If T_NumRec = 2 Or Not Ok Then Id_Number.SelectedIndex = OldIndex : Exit Sub
         End If
         If Ok Then
             ' Check_For_Edit runs for the card being left before UUID is replaced by the newly

@@ -1271,6 +1271,7 @@ Public Class FrmQN03
     Private Sub MoveFirst_Click(sender As Object, e As EventArgs) Handles MoveFirst.Click, MovePrevious.Click, MoveNext.Click, MoveLast.Click
 
         Ok = False
+        Dim OldIndex As Integer = Id_Number.SelectedIndex
 
         If sender.Name = "MoveFirst" Then
 
@@ -1298,6 +1299,11 @@ Public Class FrmQN03
 
         End If
 
+        If Ok And CmdSave.Enabled And Users_Check(0) Then
+            T_NumRec = MsgBox("هل تريد الحفظ قبل الانتقال إلى بطاقة أخرى ؟", vbQuestion + vbYesNoCancel, STitle)
+            If T_NumRec = 6 Then S_Save()
+            If T_NumRec = 2 Or Not Ok Then Id_Number.SelectedIndex = OldIndex : Exit Sub
+        End If
         If Ok Then
             Check_For_Edit("CardQ", NumRec, NewEdit, False, SDate.Value, "", "", True)
             ShowPosition()
