@@ -97,9 +97,11 @@ Public Class FrmAM02
             ' F2 arrives as Chr(0), so it opens the editor with the cell's existing text; any
             ' other key opens it empty and replays that key into it.
             If Asc(KeyCode) = 0 Then
+                Dim WasChanged As Boolean = IsChanged
                 Call Activation_Item()
                 Text1.Text = DG.Item(Col, Row).Value
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else
                 Call Activation_Item()
                 Text1.Text = ""

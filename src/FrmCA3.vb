@@ -132,9 +132,11 @@ Public Class FrmCA3
 
         If Not Asc(KeyCode) = 13 And Not Asc(KeyCode) = 27 Then
             If Asc(KeyCode) = 0 Then
+                Dim WasChanged As Boolean = IsChanged
                 Activation_Item(2)
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else
                 Activation_Item(2)
                 Text1.Text = ""

@@ -109,9 +109,11 @@ Public Class FrmCA4
         With DG1
             If Asc(KeyCode) <> Keys.Enter And Asc(KeyCode) <> Keys.Escape Then
                 If Asc(KeyCode) = 0 Then
+                    Dim WasChanged As Boolean = IsChanged
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
+                    IsChanged = WasChanged : Majed()
                 Else
                     Activation_Item(2)
                     Text1.Text = ""

@@ -126,9 +126,11 @@ Public Class FrmCA5
             ' DG1_KeyDown passes the F2 key.
             If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
                 If bF2Edit Then 'F2
+                    Dim WasChanged As Boolean = IsChanged
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
+                    IsChanged = WasChanged : Majed()
                 Else
                     Activation_Item(2)
                     Text1.Text = ""

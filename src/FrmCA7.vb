@@ -130,9 +130,11 @@ Public Class FrmCA7
             ' 0 is the value DG1_KeyDown passes for F2, which opens the editor with the cell's
             ' current text.
             If Asc(KeyCode) = 0 Then 'F2
+                Dim WasChanged As Boolean = IsChanged
                 Activation_Item(2)
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else
                 Activation_Item(2)
                 Text1.Text = ""

@@ -137,9 +137,11 @@ Public Class FrmCA9
         With DG1
             If Not Asc(KeyCode) = 13 And Not Asc(KeyCode) = 27 Then
                 If KeyCode = ControlChars.NullChar Then
+                    Dim WasChanged As Boolean = IsChanged
                     Activation_Item(2)
                     Text1.Text = .Item(Col, Row).Value
                     SendKeys.Send("{End}")
+                    IsChanged = WasChanged : Majed()
                 Else
                     Activation_Item(2)
                     Text1.Text = ""

@@ -149,9 +149,11 @@ Public Class FrmON3
         On Error Resume Next
         If Asc(KeyCode) <> Windows.Forms.Keys.Enter And Asc(KeyCode) <> Windows.Forms.Keys.Escape Then
             If Asc(KeyCode) = 0 Then
+                Dim WasChanged As Boolean = IsChanged
                 Call Activation_Item()
                 Text1.Text = DG1.Item(Col, Row).Value
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else ' أي ضغطة على حرف أو رقم يذهب للتعديل
                 Call Activation_Item()
                 Text1.Text = ""

@@ -389,6 +389,7 @@ Public Class FrmQM01
                 ' DG_KeyDown passes Chr(0) for F2, a code typed characters do not use, so this
                 ' branch is the F2 edit.
                 If Asc(KeyCode) = 0 Then
+                    Dim WasChanged As Boolean = IsChanged
                     If Col = 3 Then
                         If Tag = "Ar" Then
                             Call Read_Type(ACombo1, 0)
@@ -408,6 +409,7 @@ Public Class FrmQM01
                     ' {End} moves the caret after the existing text so F2 adds to the value
                     ' instead of replacing it.
                     SendKeys.Send("{End}")
+                    IsChanged = WasChanged : Majed()
                 Else
                     ' Columns 3 (unit) and 8 (package type) use the combo filled with known
                     ' values; every other column uses the plain text box.

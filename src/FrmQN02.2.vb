@@ -299,6 +299,7 @@ Partial Public Class FrmQN02
         ' On Error Resume Next
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
             If Asc(KeyCode) = 0 Then
+                Dim WasChanged As Boolean = IsChanged
                 If Col = 5 Then
                     If Me.Tag = "Ar" Then
                         ' Read_Type loads list 0 for the Arabic form and list 1 otherwise.
@@ -319,6 +320,7 @@ Partial Public Class FrmQN02
                     Text1.Text = DG.Item(Col, Row).Value
                 End If
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else
                 If Col = 5 Then
                     If Me.Tag = "Ar" Then

@@ -386,6 +386,7 @@ Public Class FrmQN03
 
         If Asc(KeyCode) <> 13 And Asc(KeyCode) <> 27 Then
             If Asc(KeyCode) = 0 Then
+                Dim WasChanged As Boolean = IsChanged
 
                 ' Column 5 is the unit column. Read_Type gets 0 for Arabic and 1 otherwise before
                 ' the combo box opens.
@@ -406,6 +407,7 @@ Public Class FrmQN03
                 End If
 
                 SendKeys.Send("{End}")
+                IsChanged = WasChanged : Majed()
             Else
 
                 If Col = 5 Then
