@@ -354,6 +354,7 @@ Public Class FrmAM03
     ''' what was stored (blank rows gone, 50 fresh ones below) before IsChanged is cleared.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         Open_Net()
         Call SS_Save()
         If Ok Then

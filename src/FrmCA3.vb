@@ -171,6 +171,7 @@ Public Class FrmCA3
     ''' description is inserted with single quotes doubled, so the blank padding rows are skipped.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Dim I As Integer
         Dim Failed As Boolean = False

@@ -141,6 +141,7 @@ Public Class FrmCA4
 #End Region
 #Region " Save + Creat New + Exit "
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error GoTo SaveFailed
         MdlConnection.Open_Net()
         '-----------------

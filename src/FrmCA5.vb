@@ -161,6 +161,7 @@ Public Class FrmCA5
 
 
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Call Open_Net()
         ' The table is emptied and then rebuilt from every grid row, so rows removed with F8

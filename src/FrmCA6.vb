@@ -141,6 +141,7 @@ Public Class FrmCA6
     End Sub
 
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Open_Net()
         ' Every Card5 row is deleted before the grid is written back, so the table ends up holding

@@ -163,6 +163,7 @@ Public Class FrmCA7
     End Sub
 
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Open_Net()
         ' Card6 is rewritten from the grid, so rows deleted with F8 disappear from the table only

@@ -161,6 +161,7 @@ Public Class FrmCA8
     End Sub
     '===============================================================================
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Call Open_Net()
         '=====================================

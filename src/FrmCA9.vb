@@ -170,6 +170,7 @@ Public Class FrmCA9
     ''' is told and IsChanged stays set. Rows removed with F8 are not in the loop, so their records are left as they are.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Dim Failed As Boolean = False
         Open_Net()

@@ -232,6 +232,7 @@ Public Class FrmON3
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         ' An empty SDesc blocks the save and sets Ok False, which stops CmdNew from clearing the
         ' card and Sub_Exit from closing.

@@ -532,6 +532,7 @@ Public Class FrmQM01
     ''' the database, sets Is_Save(11), and clears the changed state.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then Call PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Call Open_Net()
         ' Val on both boxes compares numbers, not text; for example, gross "9" and net "10" is

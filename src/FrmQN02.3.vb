@@ -58,6 +58,7 @@ SaveFailed:
     ''' is still reached after a failing step.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Open_Net()
         ' Blocks the save when total gross weight is below total net weight, but only when

@@ -563,6 +563,7 @@ Public Class FrmQN03
     ''' NewEdit.
     ''' </summary>
     Private Sub S_Save()
+        If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
 
         Open_Net()
