@@ -475,7 +475,7 @@ Public Class FrmAM03
                         ' Matches any substring of the displayed text, so formatted numbers are
                         ' searched as shown.
                         Ok = InStr(.Rows(iR).Cells(iC).FormattedValue, SFind) <> 0
-                        If Ok Then .Rows(iR).Cells(iC).Selected = True : .Focus() : Exit Sub
+                        If Ok Then .CurrentCell = .Rows(iR).Cells(iC) : .Focus() : Exit Sub
                     Next
                     iC = 0
                     Application.DoEvents()

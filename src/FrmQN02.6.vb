@@ -173,7 +173,7 @@ Partial Public Class FrmQN02
                         ' On a match, the cell is selected and the search stops. With no match,
                         ' nothing is selected and Ok is left False.
                         Ok = InStr(DG.Rows.Item(ByRow).Cells(ByCol).FormattedValue, SFind) <> 0
-                        If Ok Then DG.Rows.Item(ByRow).Cells(ByCol).Selected = True : DG.Focus() : Exit Sub
+                        If Ok Then DG.CurrentCell = DG.Rows.Item(ByRow).Cells(ByCol) : DG.Focus() : Exit Sub
                     End If
                 Next : ByCol = 0
             Next

@@ -720,7 +720,7 @@ Public Class FrmQN03
                 ' storing it in a Boolean turns any hit into True.
                 Ok = InStr(DG.Rows(Row_Index).Cells(Col_Index).FormattedValue, SFind)
                 If Ok Then
-                    DG.Rows(Row_Index).Cells(Col_Index).Selected = True
+                    DG.CurrentCell = DG.Rows(Row_Index).Cells(Col_Index)
                     DG.Focus()
                     Exit Sub
                 End If
@@ -751,7 +751,7 @@ Public Class FrmQN03
                 i = DG.CurrentRow.Index
             End If
 
-            For XX = 0 To FORM.DG.RowCount
+            For XX = 0 To FORM.DG.RowCount - 1
                 If DG.RowCount = 0 Then
                     DG.Rows.Insert(0)
                 Else
@@ -957,7 +957,7 @@ Public Class FrmQN03
 
                     Ok = InStr(DG.Rows(Row_Index).Cells(Col_Index).FormattedValue, SFind)
                     If Ok Then
-                        DG.Rows(Row_Index).Cells(Col_Index).Selected = True
+                        DG.CurrentCell = DG.Rows(Row_Index).Cells(Col_Index)
                         DG.Focus()
                         Exit Sub
                     End If
