@@ -339,6 +339,7 @@ Public Class FrmAA01
             fAdd.Show(Me)
         Else
             fAdd.ShowDialog(Me)
+            fAdd.Dispose()
         End If
 
         If Is_Save(0) Then Flex_Ref()
@@ -357,6 +358,7 @@ Public Class FrmAA01
             fAdd.Show(Me)
         Else
             fAdd.ShowDialog(Me)
+            fAdd.Dispose()
         End If
 
         If Is_Save(0) Then Flex_Ref()
@@ -434,6 +436,7 @@ Public Class FrmAA01
                 fAdd.Show(Me)
             Else
                 fAdd.ShowDialog(Me)
+                fAdd.Dispose()
             End If
 
             If Is_Save(0) Then Flex_Ref()

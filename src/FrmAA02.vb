@@ -286,6 +286,7 @@ Public Class FrmAA02
             T_U.Show(Me)
         Else
             T_U.ShowDialog(Me)
+            T_U.Dispose()
         End If
 
         If Is_Save(4) Then
@@ -308,6 +309,7 @@ Public Class FrmAA02
             T_U.Show(Me)
         Else
             T_U.ShowDialog(Me)
+            T_U.Dispose()
         End If
 
         If Is_Save(4) Then
@@ -378,6 +380,7 @@ Public Class FrmAA02
                 T_U.Show(Me)
             Else
                 T_U.ShowDialog(Me)
+                T_U.Dispose()
             End If
 
             If Is_Save(4) Then

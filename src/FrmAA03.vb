@@ -167,7 +167,7 @@ Public Class FrmAA03
         ' The child opens in edit mode only when the edit button is enabled. It finds the record
         ' through T_UUID.
         New_Edit(5) = P04.Enabled : Is_Save(5) = False : T_UUID = DG.Item(0, DG.CurrentRow.Index).Value
-        If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me)
+        If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me) : SubFrm.Dispose()
         ' A refresh follows only if the child set Is_Save(5). With a modal dialog, this is read
         ' after the child closes.
         If Is_Save(5) = True Then Call Flex_Ref()
@@ -177,7 +177,7 @@ Public Class FrmAA03
         Dim SubFrm As New FrmAN03
         ' An empty T_UUID tells FrmAN03 to create a new waybill.
         T_UUID = "" : Is_Save(5) = False : New_Edit(5) = True
-        If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me)
+        If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me) : SubFrm.Dispose()
         If Is_Save(5) = True Then Call Flex_Ref()
     End Sub
     Private Sub P06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P06.Click
@@ -217,7 +217,7 @@ Public Class FrmAA03
             e.SuppressKeyPress = True
             Dim SubFrm As New FrmAN03
             Is_Save(5) = False : New_Edit(5) = P04.Enabled : T_UUID = DG.Item(0, DG.CurrentRow.Index).Value
-            If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me)
+            If Users_Check(10) = True Then SubFrm.Show(Me) Else SubFrm.ShowDialog(Me) : SubFrm.Dispose()
             If Is_Save(5) = True Then Call Flex_Ref()
         End If
     End Sub

@@ -209,6 +209,7 @@ Public Class FrmOA2
             NewForm.Show(Me)
         Else
             NewForm.ShowDialog(Me)
+            NewForm.Dispose()
         End If
         '---------------------------------
         If Is_Save(11) Then Flex_Ref()
@@ -229,6 +230,7 @@ Public Class FrmOA2
             NewForm.Show(Me)
         Else
             NewForm.ShowDialog(Me)
+            NewForm.Dispose()
         End If
         '---------------------------------
         If Is_Save(11) Then Flex_Ref()
@@ -270,6 +272,7 @@ Public Class FrmOA2
                 NewForm.Show(Me)
             Else
                 NewForm.ShowDialog(Me)
+                NewForm.Dispose()
             End If
             '---------------------------------
             If Is_Save(11) Then Flex_Ref()

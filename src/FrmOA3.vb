@@ -175,6 +175,7 @@ Public Class FrmOA3
             T2.Show(Me)
         Else
             T2.ShowDialog(Me)
+            T2.Dispose()
         End If
         If Is_Save(10) Then
             Call Flex_Ref()
@@ -193,6 +194,7 @@ Public Class FrmOA3
             T2.Show(Me)
         Else
             T2.ShowDialog(Me)
+            T2.Dispose()
         End If
         If Is_Save(10) Then
             Call Flex_Ref()
@@ -228,6 +230,7 @@ Public Class FrmOA3
                 T2.Show(Me)
             Else
                 T2.ShowDialog(Me)
+                T2.Dispose()
             End If
             If Is_Save(10) Then
                 Call Flex_Ref()

@@ -229,7 +229,7 @@ Public Class FrmQA01
         Is_Save(3) = False
         T_UUID = DG(0, DG.CurrentRow.Index).Value
         Type_Code = 1
-        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me)
+        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me) : FrmQN01.Dispose()
         If Is_Save(3) = True Then Call Flex_Ref()
 
     End Sub
@@ -243,7 +243,7 @@ Public Class FrmQA01
         Type_Code = 1
         Is_Save(3) = False
         New_Edit(3) = True
-        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me)
+        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me) : FrmQN01.Dispose()
         If Is_Save(3) = True Then Call Flex_Ref()
 
     End Sub
@@ -299,7 +299,7 @@ Public Class FrmQA01
             New_Edit(3) = P04.Enabled
             T_UUID = DG(0, DG.CurrentRow.Index).Value
 
-            If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me)
+            If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me) : FrmQN01.Dispose()
             If Is_Save(3) = True Then Call Flex_Ref()
         End If
 

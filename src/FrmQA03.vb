@@ -248,7 +248,7 @@ Public Class FrmQA03
         If CmdInterface.Checked = True Then X.Tag = "En" Else X.Tag = "Ar"
         ' With right 10 the editor opens modeless, so the Is_Save check below runs before it
         ' closes.
-        If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me)
+        If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me) : X.Dispose()
         If Is_Save(2) = True Then Flex_Ref()
     End Sub
     Private Sub P05_Click(sender As System.Object, e As System.EventArgs) Handles P05.Click
@@ -257,7 +257,7 @@ Public Class FrmQA03
         ' An empty T_UUID together with New_Edit(2) = True opens the editor on a new record.
         T_UUID = "" : Is_Save(2) = False : New_Edit(2) = True
         If CmdInterface.Checked = True Then X.Tag = "En" Else X.Tag = "Ar"
-        If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me)
+        If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me) : X.Dispose()
         If Is_Save(2) = True Then Flex_Ref()
     End Sub
     Private Sub P06_Click(sender As System.Object, e As System.EventArgs) Handles P06.Click
@@ -313,7 +313,7 @@ Public Class FrmQA03
             Dim X As New FrmQN03
             Is_Save(2) = False : New_Edit(2) = P04.Enabled : T_UUID = DG.Item(0, DG.CurrentRow.Index).Value
             If CmdInterface.Checked = True Then X.Tag = "En" Else X.Tag = "Ar"
-            If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me)
+            If Users_Check(10) = True Then X.Show(Me) Else X.ShowDialog(Me) : X.Dispose()
             If Is_Save(2) = True Then Flex_Ref()
         End If
     End Sub

@@ -33,7 +33,7 @@ Partial Public Class FrmQN02
         ' modal.
         New_Edit(2) = Users_CheckL(52) : T_UUID = UUID : GSearch(2) = ""
         FrmQN03.Tag = Me.Tag
-        If Users_Check(10) Then FrmQN03.Show(Me) Else FrmQN03.ShowDialog(Me)
+        If Users_Check(10) Then FrmQN03.Show(Me) Else FrmQN03.ShowDialog(Me) : FrmQN03.Dispose()
     End Sub
 
     Private Sub CmdImp_Click(sender As Object, e As EventArgs) Handles CmdImp.Click
@@ -124,7 +124,7 @@ Partial Public Class FrmQN02
     Private Sub Cmd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd1.Click
         Dim FrmQM01 As New FrmQM01
         T_UUID = UUID : Type_Code = tTypeCode : FrmQM01.Tag = Me.Tag : FrmQM01.NewEdit = NewEdit
-        If Users_Check(10) Then FrmQM01.Show(Me) Else FrmQM01.ShowDialog(Me)
+        If Users_Check(10) Then FrmQM01.Show(Me) Else FrmQM01.ShowDialog(Me) : FrmQM01.Dispose()
     End Sub
     Private Sub Cmd2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd2.Click
         Dim FrmQN01 As New FrmQN01
@@ -135,7 +135,7 @@ Partial Public Class FrmQN02
         DS.Clear()
         Type_Code = tTypeCode : New_Edit(3) = Users_CheckL(32) : T_UUID = UUID : GSearch(3) = ""
         FrmQN01.Tag = Me.Tag
-        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me)
+        If Users_Check(10) Then FrmQN01.Show(Me) Else FrmQN01.ShowDialog(Me) : FrmQN01.Dispose()
     End Sub
     Private Sub CmdAttached_Click(sender As Object, e As EventArgs) Handles CmdAttached.Click
         Dim FrmAM04 As New FrmAM04
