@@ -179,7 +179,12 @@ Public Class FrmCA7
                 End If
             Next
         End With
-        IsChanged = False
+        If Err.Number = 0 Then
+            IsChanged = False
+        Else
+            Ok = False
+            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
+        End If
         Majed()
         Close_Net()
     End Sub
