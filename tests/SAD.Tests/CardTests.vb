@@ -49,6 +49,21 @@ Public Class CardTests
         Dim Items = Rows("SELECT * FROM CardB Where [B_UUID] = '" & UUID & "' Order By [F3201]", "CardB")
         Assert.Equal({"1 0 شاي", "2 1 بن", "3 1 ", "4 1 "}, Items.Cast(Of DataRow).Select(Function(R) R("F3201") & " " & R("Code") & " " & R("F3107")).ToArray)
         Assert.Equal(7.0, CDbl(Items(1)("F4102")))
+        ' A fourth item on the sheets gets a page of its own, where the unused slots stay empty.
+        UpDateData("CardB", "[F3107] = 'قهوة'", " Where [F3201] = 3")
+        InsertData("CardB", "[B_UUID], [Code], [F3201], [F3107]", "'" & UUID & "', 1, 5, 'أرز'")
+        InsertData("Card_B", "[B_UUID], [F3201]", "'" & UUID & "', 5")
+        T_UUID = UUID : New_Edit(0) = True
+        G = New FrmAN01
+        G.Show()
+        With_Dialog(Of FrmAM01)(Sub(D)
+                                    Assert.Equal("3", D.T0301.Text)
+                                    D.CmdDn1.PerformClick()
+                                    Assert.Equal("أرز", D.F3107_1.Text)
+                                    Assert.Equal("", D.F3107_2.Text)
+                                    D.CmdExit1.PerformClick()
+                                End Sub, Sub() G.CmdAM01.PerformClick())
+        G.Close()
     End Sub
 
     <Fact>

@@ -57,6 +57,13 @@ Public Class LicenceTests
         Assert.Equal(#3/6/2026#, C.SDate.Value)
         C.MoveLast.PerformClick()
         Assert.Equal("IL-001", C.Text00.Text)
+        ' Moving on from unsaved edits asks to save them first.
+        Users_Check(0) = True
+        C.Text12.Text = "بن محمص"
+        Through_Dialogs(Sub() C.MovePrevious.PerformClick(), Sub(Box) Box.DialogResult = DialogResult.Yes)
+        Users_Check(0) = False
+        Assert.Equal("IL-002", C.Text00.Text)
+        Assert.Equal("بن محمص", Rows("SELECT [Text12] FROM CardF Where [Text00] = 'IL-001'", "CardF")(0)(0).ToString)
         C.Close()
         L.Close()
     End Sub

@@ -192,6 +192,22 @@ Public Class SettingsTests
         F = New FrmCA3
         F.Show()
         Assert.Equal({"DR|براميل|DR"}, Cells(F, 3))
+        ' A first key q starts the cell's text (F2's key code is 113 too), and Save takes the edit
+        ' still open in the box.
+        Dim DG As DataGridView = F.Controls.Find("DG1", True)(0)
+        DG.CurrentCell = DG(1, 1)
+        Raise(DG, "OnKeyPress", New KeyPressEventArgs("q"c))
+        CType(F, FrmCA3).CmdSave.PerformClick()
+        F.Close()
+        F = New FrmCA3
+        F.Show()
+        Assert.Equal({"|q|", "DR|براميل|DR"}, Cells(F, 3))
+        ' F2 then Escape changes nothing, so there is nothing to save.
+        DG = F.Controls.Find("DG1", True)(0)
+        DG.CurrentCell = DG(1, 0)
+        Raise(DG, "OnKeyDown", New KeyEventArgs(Keys.F2))
+        Raise(F.Controls.Find("Text1", True)(0), "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.False(CType(F, FrmCA3).CmdSave.Enabled)
         F.Close()
         F = New FrmCA5
         F.Show()
