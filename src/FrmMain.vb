@@ -182,6 +182,6 @@ Public Class FrmMain
     End Sub
 
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If DataName <> "" Then Backup_Dealy()
+        If DataName <> "" Then Backup_Daily()
     End Sub
 End Class

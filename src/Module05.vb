@@ -1290,7 +1290,7 @@ BackUp_Error:
     Public Function Database_BackUp(SS As String) As Boolean
         Database_BackUp = False
         ' The existing-file check keeps the call a no-op when the file is already there.
-        ' Backup_Dealy relies on this, with one name per day.
+        ' Backup_Daily relies on this, with one name per day.
         If System.IO.File.Exists(SS) = False Then
             Try
                 ' DatabaseType 1 takes the Access branch. Any other value is handled as SQL Server
@@ -1567,7 +1567,7 @@ BackUp_Error:
     ''' directory. It then offers to copy that zip to the drive in Flash_Driver and deletes matching
     ''' zips there that are more than fifteen days old.
     ''' </summary>
-    Public Sub Backup_Dealy()
+    Public Sub Backup_Daily()
         ' Errors at any step are passed over. The cursor reset at the end still runs after a
         ' failed backup, zip or copy.
         On Error Resume Next

@@ -103,7 +103,7 @@ Public Class FilesTests
         Users_Check(2) = True
         Dim Zip As String = Application.StartupPath & "/BackUp/" & Path.GetFileNameWithoutExtension(F) & "_" & Format(Now, "yyyyMMdd") & ".ZIP"
         Try
-            Backup_Dealy()
+            Backup_Daily()
             Assert.False(Directory.Exists(Path.ChangeExtension(Zip, Nothing)))
             ' The zip holds the database of the day: restoring it brings its data back.
             UpDateData("CardA", "[F0101] = 'SECOND'", "")
