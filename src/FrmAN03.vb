@@ -262,12 +262,7 @@ Public Class FrmAN03
                                & "[Text77] = '" & SqlText(Text77.Text.Trim) & "', [Text78] = '" & SqlText(Text78.Text.Trim) & "', [Text79] = '" & SqlText(Text79.Text.Trim) & "', [Text80] = '" & SqlText(Text80.Text.Trim) & "', [Text81] = '" & SqlText(Text81.Text.Trim) & "', [Text82] = '" & SqlText(Text82.Text.Trim) & "', " _
                                & "[Text83] = '" & SqlText(Text83.Text.Trim) & "', [Text84] = '" & SqlText(Text84.Text.Trim) & "', [Text85] = '" & SqlText(Text85.Text.Trim) & "', [Text86] = '" & SqlText(Text86.Text.Trim) & "', [Customer] = '" & SqlText(Customer.Text.Trim) & "', [Date] = '" & Format$(SDate.Value, S_Date) & "'",
                                 " Where [UUID] = '" & UUID & "'")
-        If Err.Number <> 0 Then
-            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
-            Ok = False
-            Close_Net()
-            Exit Sub
-        End If
+        If Show_Error(Err) Then Ok = False : Close_Net() : Exit Sub
 
         '------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------
         NewEdit = Users_CheckL(22)
@@ -326,8 +321,7 @@ Public Class FrmAN03
         '--------------------
         dbTemp.Execute("Delete * From [CardL]")
         dbTemp.Execute("Delete * From [Constants]")
-        If Err.Number <> 0 Then
-            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
+        If Show_Error(Err) Then
             If dbTemp.State = 1 Then dbTemp.Close()
             Exit Sub
         End If

@@ -174,7 +174,6 @@ Public Class FrmCA3
         If bDoNotEdit Then PSetCellValue(LastCol, LastRow)
         On Error Resume Next
         Dim I As Integer
-        Dim Failed As Boolean = False
         Open_Net()
 
         DeleteData("Card4", "")
@@ -182,11 +181,10 @@ Public Class FrmCA3
             For I = 0 To .RowCount - 1
                 If .Item(1, I).Value <> "" Then
                     InsertData("Card4", "[T], [RT], [RT1]", "'" & Replace(CStr(.Item(1, I).Value), "'", "''") & "', '" & Replace(CStr(.Item(0, I).Value), "'", "''") & "', '" & Replace(CStr(.Item(2, I).Value), "'", "''") & "'")
-                    If Err.Number <> 0 Then Failed = True
                 End If
             Next
         End With
-        If Not Failed Then IsChanged = False
+        If Show_Error(Err) Then Ok = False Else IsChanged = False
         Majed()
         Close_Net()
     End Sub

@@ -177,12 +177,7 @@ Public Class FrmCA5
                 End If
             Next
         End With
-        If Err.Number = 0 Then
-            IsChanged = False
-        Else
-            Ok = False
-            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
-        End If
+        If Show_Error(Err) Then Ok = False Else IsChanged = False
         Majed()
         Close_Net()
     End Sub

@@ -161,12 +161,7 @@ Public Class FrmCA6
 
         ' Under On Error Resume Next a failing step does not stop the rest, so the flag is cleared
         ' and the connection closed either way.
-        If Err.Number = 0 Then
-            IsChanged = False
-        Else
-            Ok = False
-            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
-        End If
+        If Show_Error(Err) Then Ok = False Else IsChanged = False
         Majed()
         Close_Net()
     End Sub

@@ -165,9 +165,7 @@ Public Class FrmCA8
         On Error Resume Next
         Call Open_Net()
         '=====================================
-        Dim SaveFailed As Boolean = False
         Call DeleteData("Card3", "")
-        If Err.Number <> 0 Then SaveFailed = True
         With DG1
             For i As Integer = 0 To .RowCount - 1
                 ' Rows with an empty description are not written, even when they have a code; this
@@ -176,12 +174,10 @@ Public Class FrmCA8
                     ' Single quotes are doubled so they stay inside the SQL literals; for example
                     ' O'Neil is sent as O''Neil.
                     Call InsertData("Card3", "[T], [RT]", ("'" & Replace(CStr(.Item(1, i).Value), "'", "''") & "', '" & Replace(CStr(.Item(0, i).Value), "'", "''") & "'"))
-                    If Err.Number <> 0 Then SaveFailed = True
                 End If
             Next i
         End With
-        IsChanged = SaveFailed
-        If SaveFailed Then Ok = False
+        If Show_Error(Err) Then Ok = False Else IsChanged = False
         Call Majed()
         Call Close_Net()
     End Sub

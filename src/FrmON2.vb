@@ -72,12 +72,7 @@ Public Class FrmON2
         ' Single quotes are doubled to stay inside the SQL literals. Code, descriptions and note
         ' are trimmed; Type and the fees are sent as typed.
         Data_Doc_UpDate("Customs", "[Code] = '" & SCode.Text.Trim.Replace("'", "''") & "', [DescA] = '" & DescA.Text.Trim.Replace("'", "''") & "', [DescE] = '" & DescE.Text.Trim.Replace("'", "''") & "', [NoteA] = '" & NoteA.Text.Trim.Replace("'", "''") & "', [Type] = '" & SType.Text.Replace("'", "''") & "', [Fee1] = '" & Fee1.Text.Replace("'", "''") & "', [Fee2] = '" & Fee2.Text.Replace("'", "''") & "', [Fee3] = '" & Fee3.Text.Replace("'", "''") & "', [Fee4] = '" & Fee4.Text.Replace("'", "''") & "', [Fee5] = '" & Fee5.Text.Replace("'", "''") & "', [Fee6] = '" & Fee6.Text.Replace("'", "''") & "'", " Where [Number] = " & NumRec)
-        If Err.Number <> 0 Then
-            Ok = False
-            MsgBox(Err.Description, MsgBoxStyle.Critical, STitle)
-        Else
-            Text = "بطاقة البند الجمركي ..."
-        End If
+        If Show_Error(Err) Then Ok = False Else Text = "بطاقة البند الجمركي ..."
         Close_Net()
         Cursor = Cursors.Default
     End Sub

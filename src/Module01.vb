@@ -110,6 +110,15 @@ Public Module Module01
     ''' <summary>
     ''' The literal a bit column takes: bare True/False for Access, quoted for SQL Server.
     ''' </summary>
+    ''' <summary>
+    ''' For code run under On Error Resume Next: shows the error E holds, if any, and tells whether
+    ''' it held one.
+    ''' </summary>
+    Public Function Show_Error(ByVal E As ErrObject) As Boolean
+        If E.Number <> 0 Then MsgBox(E.Description, MsgBoxStyle.Critical, STitle)
+        Return E.Number <> 0
+    End Function
+
     Public Function Change_To_String(ByVal Value As Boolean) As String
         If DatabaseType = 1 Then Return IIf(Value, "True", "False")
         Return IIf(Value, "'True'", "'False'")
