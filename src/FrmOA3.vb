@@ -137,9 +137,9 @@ Public Class FrmOA3
                 If R1.DataGridView Is Nothing Then Continue For
                 ' Each selected row's UUID is deleted from Items1, and rows referencing it through
                 ' I_UUID are deleted from Items2, before every line of that item leaves the grid.
-                DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, R1.Index).Value & "'")
-                DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, R1.Index).Value & "'")
                 Dim UUID As Object = DG.Item(0, R1.Index).Value
+                DeleteData("Items1", " Where [UUID] = '" & UUID & "'")
+                DeleteData("Items2", " Where I_UUID = '" & UUID & "'")
                 For Each Row As DataRow In DT.Select()
                     If Row("UUID").Equals(UUID) Then Row.Delete()
                 Next

@@ -146,10 +146,10 @@ Public Class FrmOL3
             For Each DGRow In DG.SelectedRows
                 ' A line that left the grid with an earlier selected line of its item is passed over.
                 If DGRow.DataGridView Is Nothing Then Continue For
-                DeleteData("Items1", " Where [UUID] = '" & DG.Item(0, DGRow.Index).Value & "'")
-                DeleteData("Items2", " Where I_UUID = '" & DG.Item(0, DGRow.Index).Value & "'")
-
                 Dim UUID As Object = DG.Item(0, DGRow.Index).Value
+                DeleteData("Items1", " Where [UUID] = '" & UUID & "'")
+                DeleteData("Items2", " Where I_UUID = '" & UUID & "'")
+
                 For Each Row As DataRow In DT.Select()
                     If Row("UUID").Equals(UUID) Then Row.Delete()
                 Next
