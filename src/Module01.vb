@@ -106,10 +106,13 @@ Public Module Module01
     Public Sub UpDateData(ByVal TableName As String, ByVal SetList As String, Optional ByVal SWhere As String = "")
         Execute("UPDATE [" & TableName & "] SET " & SetList & SWhere)
     End Sub
-
     ''' <summary>
-    ''' The literal a bit column takes: bare True/False for Access, quoted for SQL Server.
+    ''' The same with Values bound in order to the ? marks of SetList and SWhere, for typed text.
     ''' </summary>
+    Public Sub UpDateData(ByVal TableName As String, ByVal SetList As String, ByVal SWhere As String, ByVal ParamArray Values() As Object)
+        New_Cmd("UPDATE [" & TableName & "] SET " & SetList & SWhere, Values).ExecuteNonQuery()
+    End Sub
+
     ''' <summary>
     ''' For code run under On Error Resume Next: shows the error E holds, if any, and tells whether
     ''' it held one.
@@ -119,6 +122,9 @@ Public Module Module01
         Return E.Number <> 0
     End Function
 
+    ''' <summary>
+    ''' The literal a bit column takes: bare True/False for Access, quoted for SQL Server.
+    ''' </summary>
     Public Function Change_To_String(ByVal Value As Boolean) As String
         If DatabaseType = 1 Then Return IIf(Value, "True", "False")
         Return IIf(Value, "'True'", "'False'")

@@ -23,9 +23,9 @@ Public Class CardTests
     <Fact>
     Public Sub Declaration_is_saved_and_reread_with_its_items()
         Dim F As FrmAN01 = New_Declaration("F0101", "IM", "F2501", "3", "F_2601", "بري", "F3107_1", "شاي", "F_3104_1", "صناديق", "F4201_1", "12.5")
-        ' Item 2 goes on the first continuation sheet.
+        ' Item 2 goes on the first continuation sheet; a quote in its text is stored as typed.
         With_Dialog(Of FrmAM01)(Sub(D)
-                                    D.F3107_1.Text = "بن"
+                                    D.F3107_1.Text = "بن 'يمني'"
                                     D.F4102_1.Text = "7"
                                     D.CmdSave1.PerformClick()
                                     D.CmdExit1.PerformClick()
@@ -47,7 +47,7 @@ Public Class CardTests
         Assert.False(G.CmdSave.Enabled)
         G.Close()
         Dim Items = Rows("SELECT * FROM CardB Where [B_UUID] = '" & UUID & "' Order By [F3201]", "CardB")
-        Assert.Equal({"1 0 شاي", "2 1 بن", "3 1 ", "4 1 "}, Items.Cast(Of DataRow).Select(Function(R) R("F3201") & " " & R("Code") & " " & R("F3107")).ToArray)
+        Assert.Equal({"1 0 شاي", "2 1 بن 'يمني'", "3 1 ", "4 1 "}, Items.Cast(Of DataRow).Select(Function(R) R("F3201") & " " & R("Code") & " " & R("F3107")).ToArray)
         Assert.Equal(7.0, CDbl(Items(1)("F4102")))
         ' A fourth item on the sheets gets a page of its own, where the unused slots stay empty.
         UpDateData("CardB", "[F3107] = 'قهوة'", " Where [F3201] = 3")
