@@ -691,6 +691,7 @@ Public Class FrmAM03
                     bKeyF2 = False
                 ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                     .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value = .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index - 1).Value
+                    Call SumNumbers()
                     Call SomethingChanged()
                 ElseIf e.KeyCode = Keys.F4 And .CurrentCell.ColumnIndex = 0 Then
                     Call Activation_FrmOL3(.Item(0, .CurrentRow.Index).Value, 0)

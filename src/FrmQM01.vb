@@ -1290,6 +1290,7 @@ Public Class FrmQM01
                 Call pEditGrid(Chr(0), .CurrentCell.ColumnIndex, .CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And .CurrentCell.RowIndex > 0 Then
                 .Item((.CurrentCell.ColumnIndex), .CurrentRow.Index).Value = .Item((.CurrentCell.ColumnIndex), (.CurrentRow.Index - 1)).Value
+                Call SumNumbers()
                 Call SomethingChanged()
             ElseIf e.KeyCode = Keys.F4 And .CurrentCell.ColumnIndex = 1 Then
                 Call Activation_FrmOL3(.Item(1, .CurrentRow.Index).Value, 0)

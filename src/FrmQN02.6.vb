@@ -273,7 +273,7 @@ Partial Public Class FrmQN02
             ElseIf e.KeyCode = Keys.F3 And DG.CurrentCell.RowIndex > 0 Then
                 ' F3 copies the value from the cell directly above, so the first row is excluded.
                 DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index).Value = DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index - 1).Value
-                SomethingChanged()
+                SumNumbers() : SomethingChanged()
             ElseIf e.KeyCode = Keys.F4 And DG.CurrentCell.ColumnIndex = 1 Then
                 ' F4 on the description column opens the item list for that description. On the
                 ' type column and column 10, it fills ACombo1 with the matching choices and

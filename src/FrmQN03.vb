@@ -1136,6 +1136,7 @@ Public Class FrmQN03
                 pEditGrid(Chr(0), DG.CurrentCell.ColumnIndex, DG.CurrentCell.RowIndex)
             ElseIf e.KeyCode = Keys.F3 And DG.CurrentCell.RowIndex > 0 Then
                 DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index).Value = DG.Item(DG.CurrentCell.ColumnIndex, DG.CurrentRow.Index - 1).Value
+                SumNumbers()
                 SomethingChanged()
             ElseIf e.KeyCode = Keys.F4 And DG.CurrentCell.ColumnIndex = 3 Then
                 Activation_FrmOL3(DG.Item(3, DG.CurrentRow.Index).Value, 0)

@@ -83,6 +83,9 @@ Public Class ShippingTests
         G.Show()
         Assert.Equal({"O'Neil Trading", "Inv000001", "المرسل", "102", "Olive oil", "دزينة", "108"}, {G.Customer.Text, G.NumErs.Text, G.FNameA.Text, G.SolAll.Text, G.DG(1, 1).Value.ToString, G.DG(5, 0).Value.ToString, G.DG(7, 0).Value.ToString})
         Assert.True(G.CmdQN3.Enabled And G.Cmd1.Enabled)
+        ' F3 copies the cell above and the totals follow: the last line's 5 packages become 3.
+        G.DG.CurrentCell = G.DG(9, 2) : Raise(G.DG, "OnKeyDown", New KeyEventArgs(Keys.F3))
+        Assert.Equal("6", G.NumTard.Text)
         G.Close()
     End Sub
 
@@ -98,21 +101,23 @@ Public Class ShippingTests
                                                               Dim P() As String = V.Split(","c)
                                                               Type_Cell(Q.DG, Q.Text1, CInt(P(0)), CInt(P(1)), P(2))
                                                           Next
+                                                          ' F3 copies the 4 packages of the line above, and the totals follow.
+                                                          Q.DG.CurrentCell = Q.DG(2, 1) : Raise(Q.DG, "OnKeyDown", New KeyEventArgs(Keys.F3))
                                                           Q.CmdSave.PerformClick()
                                                           Q.CmdExit.PerformClick()
                                                       End Sub)
         F.Close()
         Assert.Equal("O'Neil Trading", Header)
         Assert.True(Is_Save(2))
-        Assert.Equal({"1 Green coffee bags 1 4 4 120 125", "2 Olive oil 5 7 3 9 60"},
+        Assert.Equal({"1 Green coffee bags 1 4 4 120 125", "2 Olive oil 5 7 4 9 60"},
                      Rows("SELECT * FROM CardQ Order By [NumP]", "CardQ").Cast(Of DataRow).Select(Function(R) String.Join(" ", R("NumP"), R("DescA"), R("FTard"), R("TTard"), R("NumTrd"), R("Num"), R("Kg"))).ToArray)
         Dim O1 As DataRow = Rows("SELECT * FROM CardO", "CardO")(0)
-        Assert.Equal("7 185", O1("NumTard") & " " & O1("KgAll"))
+        Assert.Equal("8 185", O1("NumTard") & " " & O1("KgAll"))
         ' Reopened from the packing-list list.
         T_UUID = O1("UUID").ToString : New_Edit(2) = True : GSearch(2) = ""
         Dim G As New FrmQN03 With {.Tag = "Ar"}
         G.Show()
-        Assert.Equal({"O'Neil Trading", "Olive oil", "185", "7"}, {G.Customer.Text, G.DG(3, 1).Value.ToString, G.KgAll.Text, G.NumTard.Text})
+        Assert.Equal({"O'Neil Trading", "Olive oil", "185", "8"}, {G.Customer.Text, G.DG(3, 1).Value.ToString, G.KgAll.Text, G.NumTard.Text})
         G.Close()
     End Sub
 
@@ -137,6 +142,9 @@ Public Class ShippingTests
         Dim G As New FrmQM01 With {.Tag = "Ar", .NewEdit = True}
         G.Show()
         Assert.Equal({"Ship Aurora", "Syria", "Dried dates", "102"}, {G.Text01.Text, G.Text09.Text, G.DG(1, 2).Value.ToString, G.SolAll.Text})
+        ' F3 copies the amount above, and the total follows.
+        G.DG.CurrentCell = G.DG(0, 2) : Raise(G.DG, "OnKeyDown", New KeyEventArgs(Keys.F3))
+        Assert.Equal("108", G.SolAll.Text)
         G.Close()
     End Sub
 End Class
