@@ -142,6 +142,7 @@ Public Class FrmAM02
             End If
 
         End With
+        Ok = Not Show_Error(Err)
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -155,7 +156,7 @@ Public Class FrmAM02
 
         DG.Focus()
 
-        IsChanged = False
+        IsChanged = Not Ok
 
         Call Majed()
 
