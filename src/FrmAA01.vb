@@ -293,6 +293,8 @@ Public Class FrmAA01
 
                 ' Stock_I rows linked to the card are removed as well.
                 DeleteData("Stock_I", " Where I_UUID = '" & Replace(T_UUID, "'", "''") & "'")
+                ' A failed delete is shown and its row stays listed, so deleting it again finishes it.
+                If Show_Error(Err) Then Exit For
 
                 dgvRow.DataBoundItem.Row.Delete()
                 Application.DoEvents()

@@ -247,6 +247,8 @@ Public Class FrmAA02
 
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & _
                         "'")
+                ' A failed delete is shown and its row stays listed, so deleting it again finishes it.
+                If Show_Error(Err) Then Exit For
 
                 T_Rows.DataBoundItem.Row.Delete()
                 Application.DoEvents()

@@ -200,6 +200,8 @@ Public Class FrmQA01
                 DeleteData("Card_C", " Where C_UUID = '" & T_UUID & "'")
 
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & "'")
+                ' A failed delete is shown and its row stays listed, so deleting it again finishes it.
+                If Show_Error(Err) Then Exit For
 
                 row.DataBoundItem.Row.Delete()  'It will remove the selected row from grid.
                 Application.DoEvents()

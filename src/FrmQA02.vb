@@ -215,6 +215,8 @@ Public Class FrmQA02
                 DeleteData("Card_B", " Where B_UUID = '" & T_UUID & "'")
                 DeleteData("Card_C", " Where C_UUID = '" & T_UUID & "'")
                 DeleteData("Stock_I", " Where I_UUID = '" & T_UUID & "'")
+                ' A failed delete is shown and its row stays listed, so deleting it again finishes it.
+                If Show_Error(Err) Then Exit For
 
                 Selected_Row.DataBoundItem.Row.Delete()
                 Application.DoEvents()
