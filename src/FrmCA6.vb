@@ -159,8 +159,8 @@ Public Class FrmCA6
             Next
         End With
 
-        ' Under On Error Resume Next a failing step does not stop the rest, so the flag is cleared
-        ' and the connection closed either way.
+        ' Under On Error Resume Next a failing step does not stop the rest; a failure is shown here
+        ' and keeps the list marked as changed, and the connection is closed either way.
         If Show_Error(Err) Then Ok = False Else IsChanged = False
         Majed()
         Close_Net()
