@@ -265,7 +265,8 @@ Partial Public Class FrmAM01
         Call Update_Items(F3107_3.Text, "", F3301_3.Text, F3302_3.Text, F4703_3.Text, 0)
 
         Is_Save(0) = True
-        IsChanged = False
+        ' A failed update is shown and keeps the sheet marked as changed.
+        IsChanged = Show_Error(Err)
         Call Majed()
 
         Call Close_Net()
