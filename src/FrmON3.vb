@@ -226,9 +226,11 @@ Public Class FrmON3
         ' descriptions and price is inserted, and the card always keeps at least one Items2 row.
         If j = 1 Then Call InsertData("Items2", "[I_UUID], [Lines], [Code], [Item], [ItemE], [Soler]", "'" & SqlText(UUID) & "', '', '" & SqlText(SCode.Text) & "', '" & SqlText(SDesc.Text.Trim) & "', '" & SqlText(DescE.Text.Trim) & "', " & Val(Soler.Text))
         Me.Text = "بطاقة الأصناف التجارية ..."
+        Ok = Not Show_Error(Err)
         Call Close_Net()
 
-        Call Ref()
+        ' A failed save keeps the grid as typed and the card marked as changed.
+        If Ok Then Call Ref()
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub S_Save()
@@ -245,7 +247,7 @@ Public Class FrmON3
             Call SS_Save()
             Is_Save(10) = True ' الإشارة إلى الحفظ في خالة الإغلاق 
             Lines.Focus()
-            IsChanged = False
+            IsChanged = Not Ok
             Call Majed()
             Exit Sub
         End If

@@ -524,6 +524,7 @@ Public Class FrmQM01
         ' The header stores the totals from the four boxes as they are, so totals the user typed
         ' by hand are saved rather than recomputed.
         Call UpDateData("CardO", "[Text01] = '" & SqlText(Text01.Text.Trim) & "', [Text02] = '" & SqlText(Text02.Text.Trim) & "', [Text03] = '" & SqlText(Text03.Text.Trim) & "', [Text04] = '" & SqlText(Text04.Text.Trim) & "', [Text05] = '" & SqlText(Text05.Text.Trim) & "', [Text06] = '" & SqlText(Text06.Text.Trim) & "', [Text07] = '" & SqlText(Text07.Text.Trim) & "', [Text08] = '" & SqlText(Text08.Text.Trim) & "', [Text09] = '" & SqlText(Text09.Text.Trim) & "', [NumTard] = " & Val(NumTard.Text) & ", [KgAll] = " & Val(KgAll.Text) & ", [KgNet] = " & Val(KgNet.Text) & ", [SolAll] = " & Val(SolAll.Text) & ", [Note4] = '" & SqlText(Note4.Text.Trim) & "'", " Where [UUID] = '" & SqlText(UUID) & "'")
+        Ok = Not Show_Error(Err)
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
@@ -545,6 +546,8 @@ Public Class FrmQM01
             DG.Focus()
         Else
             Call SS_Save()
+            ' A failed save keeps the grid as typed and the card marked as changed.
+            If Not Ok Then Call Close_Net() : Exit Sub
             Call Ref()
             ' Calling Ref after the save makes the grid show the rows exactly as stored,
             ' renumbered and without blank lines.

@@ -552,13 +552,14 @@ Public Class FrmQN03
 
 
         UpDateData("CardO", "[Date] = '" & Format(SDate.Value, S_Date) & "', [City] = '" & SqlText(City.Text.Trim) & "', [Customer] = '" & SqlText(Customer.Text.Trim) & "', [NumErs] = '" & SqlText(NumErs.Text.Trim) & "', [FNameA] = '" & SqlText(FNameA.Text.Trim) & "', [FAddrA] = '" & SqlText(FAddrA.Text.Trim) & "', [TNameA] = '" & SqlText(TNameA.Text.Trim) & "', [TAddrA] = '" & SqlText(TAddrA.Text.Trim) & "', [FNameE] = '" & SqlText(FNameE.Text.Trim) & "', [FAddrE] = '" & SqlText(FAddrE.Text.Trim) & "', [TNameE] = '" & SqlText(TNameE.Text.Trim) & "', [TAddrE] = '" & SqlText(TAddrE.Text.Trim) & "', [NumTard] = " & Val(NumTard.Text) & ", [KgAll] = " & Val(KgAll.Text) & ", [Note1] = '" & SqlText(Note1.Text.Trim) & "'", " Where [UUID] = '" & UUID & "'")
+        Ok = Not Show_Error(Err)
 
         Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
-    ''' Save sequence inside one Open_Net/Close_Net pair: write, mark Is_Save(2), reload the grid
-    ''' from what was stored, refresh the edit rights, then clear the changed flag. Check_For_Edit
+    ''' Save sequence inside one Open_Net/Close_Net pair: write, mark Is_Save(2), and once the write
+    ''' went through (Ok) reload the grid from what was stored, refresh the edit rights, then clear the changed flag. Check_For_Edit
     ''' is called first with False and then with True, and only the second result is kept in
     ''' NewEdit.
     ''' </summary>
@@ -569,6 +570,8 @@ Public Class FrmQN03
         Open_Net()
         SS_Save()
         Is_Save(2) = True
+        ' A failed save keeps the grid as typed and the card marked as changed.
+        If Not Ok Then Close_Net() : Exit Sub
         Ref()
 
         NewEdit = Users_CheckL(52)
