@@ -444,6 +444,8 @@ Public Class FrmNew
             ' Both connections are closed on every successful path, whether or not the template
             ' copy ran.
             AccessConnection.Close() : GSQLConnection.Close()
+            ' A step that failed under Resume Next is shown before the form closes.
+            Show_Error(Err)
 
             Me.Cursor = Cursors.Default
 
