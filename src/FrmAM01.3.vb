@@ -265,8 +265,8 @@ Partial Public Class FrmAM01
         Call Update_Items(F3107_3.Text, "", F3301_3.Text, F3302_3.Text, F4703_3.Text, 0)
 
         Is_Save(0) = True
-        ' A failed update is shown and keeps the sheet marked as changed.
-        IsChanged = Show_Error(Err)
+        ' A failed update is shown and keeps the sheet marked as changed and the form open.
+        If Show_Error(Err) Then Ok = False Else IsChanged = False
         Call Majed()
 
         Call Close_Net()
