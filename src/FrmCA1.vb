@@ -45,9 +45,6 @@ Public Class FrmCA1
     Private Sub S_Save()
         On Error Resume Next
 
-        Dim Failed As Boolean = False
-        Dim Msg As String = ""
-
         Call Open_Net()
 
         Last_UUID_History = UUID
@@ -56,19 +53,13 @@ Public Class FrmCA1
         ' sent as "O''Neil". KindR goes through Val, so "1.5x" is stored as 1.5 and non-numeric
         ' text as 0. Digits is also run through Val and is written unquoted.
         Call UpDateData("Constants", "[Check28] = " & Change_To_String(Check28.Checked) & ", [Check29] = " & Change_To_String(Check29.Checked) & ", [KindR] = '" & Val(KindR.Text) & "', [Money] = '" & Replace(Money.Text.Trim, "'", "''") & "', [SalePrice] = '" & Replace(SalePrice.Text, "'", "''") & "', [Name1] = '" & Replace(Token.Text.Trim, "'", "''") & "', [Name2] = '" & Replace(InstanceID.Text.Trim, "'", "''") & "', [Title1] = '" & Replace(Title1.Text.Trim, "'", "''") & "', [Title2] = '" & Replace(Title2.Text.Trim, "'", "''") & "', [Title3] = '" & Replace(Title3.Text.Trim, "'", "''") & "', [SDataBase] = '" & Replace(DocFolder.Text.Trim, "'", "''") & "', [Digits] = " & Val(Digits.Text), "")
-        If Err.Number <> 0 Then Failed = True : Msg = Err.Description
         ' This update is limited to the row whose Number equals NumRec, which is the user
         ' currently selected in Users_List.
         Call UpDateData("Constants", "[Check0] = " & Change_To_String(Check0.Checked) & ", [Check1] = " & Change_To_String(Check1.Checked) & ", [Check2] = " & Change_To_String(Check2.Checked) & ", [Check3] = " & Change_To_String(Check3.Checked) & ", [Check10] = " & Change_To_String(Check10.Checked) & ", [Check17] = " & Change_To_String(Check17.Checked) & ", [Check36] = " & Change_To_String(Check36.Checked), " Where [Number] = " & NumRec)
 
-        If Err.Number <> 0 Then Failed = True : Msg = Err.Description
-
         Call Close_Net()
 
-        If Failed Then
-            Ok = False
-            MsgBox(Msg, MsgBoxStyle.Critical, STitle)
-        End If
+        If Show_Error(Err) Then Ok = False
 
         Call Read_Constants()
 

@@ -28,9 +28,7 @@ Public Class FrmCA2
         If NumRec = 0 Then
             ResR = True
             NumRec = Add_Empty_Rec(2, "Users", 0, "", "", UUID)
-            If Err.Number <> 0 Then Ok = False
             NumRec = Add_Empty_Rec(4, "Constants", 0, "", "", UUID)
-            If Err.Number <> 0 Then Ok = False
         End If
         If ResR Then
             For I As Integer = 0 To 39
@@ -41,7 +39,6 @@ Public Class FrmCA2
                 End If
             Next
             UpDateData("Constants", Str1 & "[KindR] = '" & Users_SolM & "', [Money] = '" & Users_Money & "', [SalePrice] = '" & Users_Format & "', [Name1] = '" & Users_Token & "', [Name2] = '" & Users_InstanceID & "', [Title1] = '" & Users_Title1 & "', [Title2] = '" & Users_Title2 & "', [Title3] = '" & Users_Title3 & "', [Digits] = " & Users_Digits, " Where [Number] = " & NumRec)
-            If Err.Number <> 0 Then Ok = False
         End If
         If OldPass.Text = PassW Then PassW = NewPass.Text
         If DatabaseType = 1 Then
@@ -50,21 +47,20 @@ Public Class FrmCA2
                 Str1 = Str1 & "[U" & Trim(Str(I)) & "] = " & CheckList(I) & ", "
             Next
             UpDateData("Users", "[UserName] = '" & Replace(UserName.Text, "'", "''") & "', [PassWord] = '" & Replace(PassW, "'", "''") & "', [Code] = " & Check0.Checked & ", " & Str1 & "[U169] = " & CheckList(169), " Where [Number] = " & NumRec)
-            If Err.Number <> 0 Then Ok = False
             Str1 = ""
             For I As Integer = 85 To 168
                 Str1 = Str1 & "[U" & Trim(Str(I)) & "] = " & CheckList(I) & ", "
             Next
             UpDateData("Users", "[UserName] = '" & Replace(UserName.Text, "'", "''") & "', [PassWord] = '" & Replace(PassW, "'", "''") & "', [Code] = " & Check0.Checked & ", " & Str1 & "[U169] = " & CheckList(169), " Where [Number] = " & NumRec)
-            If Err.Number <> 0 Then Ok = False
         Else
             Str1 = ""
             For I As Integer = 1 To 168
                 Str1 = Str1 & "[U" & Trim(Str(I)) & "] = '" & CheckList(I) & "', "
             Next
             UpDateData("Users", "[UserName] = '" & Replace(UserName.Text, "'", "''") & "', [PassWord] = '" & Replace(PassW, "'", "''") & "', [Code] = '" & Check0.Checked & "', " & Str1 & "[U169] = '" & CheckList(169) & "'", " Where [Number] = " & NumRec)
-            If Err.Number <> 0 Then Ok = False
         End If
+        ' Under Resume Next an error stays in Err through the later calls, so one check sees any.
+        If Err.Number <> 0 Then Ok = False
         Call Close_Net()
         If NumRec = Users_Number Then
             Users_UserName = UserName.Text
